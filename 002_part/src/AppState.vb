@@ -1,0 +1,83 @@
+Option Strict off
+Imports Microsoft.VisualBasic
+Imports ComponentFactory.Krypton
+Imports ComponentFactory.Krypton.Toolkit
+
+
+Friend Module AppState
+
+
+    Friend _documentsFolder As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\RMX"
+    ''' <summary>
+    ''' Must stay declared after _documentsFolder, because module fields are initialised in
+    ''' declaration order.
+    ''' </summary>
+    Friend _fullPath As String = "Data Source=" & _documentsFolder & "\MAIN.dbm"
+    Friend _isEnabled As Boolean = False
+
+
+#Region "KryptonManager1"
+
+    Friend WithEvents KryptonManager1 As New KryptonManager
+
+#End Region
+
+    Friend _profileStore As New DataServices.LocalDatabase
+    Friend _dataCache As New ContextQueueHelpers.ContextQueueWorker
+    Friend _isLoaded As Boolean = False
+    Friend _label As String = ""
+    ''' <summary>
+    ''' Upper bound 15 gives sixteen bytes, indices 0 through 15.
+    ''' </summary>
+    Friend _keyBuffer(15) As Byte
+    Friend _values() As String
+    Friend _locoStore As New DeviceModule.Commands
+    Friend WithEvents wRMX As New DeviceModule.Commands
+
+
+    ''' <summary>
+    ''' Copies the twelve remembered loco numbers between user settings and _locoStore, slot n
+    ''' matching LocoNo n.
+    ''' </summary>
+    Public NotInheritable Class LocoNumberPersister
+
+        Public Sub LoadLocoNumbers()
+            ' Slots are numbered 1 to 12, not 0 to 11.
+            _locoStore.SetCategoryValue(1, AppSettings.GetSettings().LocoNo1)
+            _locoStore.SetCategoryValue(2, AppSettings.GetSettings().LocoNo2)
+            _locoStore.SetCategoryValue(3, AppSettings.GetSettings().LocoNo3)
+            _locoStore.SetCategoryValue(4, AppSettings.GetSettings().LocoNo4)
+            _locoStore.SetCategoryValue(5, AppSettings.GetSettings().LocoNo5)
+            _locoStore.SetCategoryValue(6, AppSettings.GetSettings().LocoNo6)
+            _locoStore.SetCategoryValue(7, AppSettings.GetSettings().LocoNo7)
+            _locoStore.SetCategoryValue(8, AppSettings.GetSettings().LocoNo8)
+            _locoStore.SetCategoryValue(9, AppSettings.GetSettings().LocoNo9)
+            _locoStore.SetCategoryValue(10, AppSettings.GetSettings().LocoNo10)
+            _locoStore.SetCategoryValue(11, AppSettings.GetSettings().LocoNo11)
+            _locoStore.SetCategoryValue(12, AppSettings.GetSettings().LocoNo12)
+        End Sub
+
+        Public Sub SaveLocoNumbers()
+            ' Slot order must mirror LoadLocoNumbers so each number returns to the setting it came
+            ' from.
+            AppSettings.GetSettings().LocoNo1 = _locoStore.GetCategoryValue(1)
+            AppSettings.GetSettings().LocoNo2 = _locoStore.GetCategoryValue(2)
+            AppSettings.GetSettings().LocoNo3 = _locoStore.GetCategoryValue(3)
+            AppSettings.GetSettings().LocoNo4 = _locoStore.GetCategoryValue(4)
+            AppSettings.GetSettings().LocoNo5 = _locoStore.GetCategoryValue(5)
+            AppSettings.GetSettings().LocoNo6 = _locoStore.GetCategoryValue(6)
+            AppSettings.GetSettings().LocoNo7 = _locoStore.GetCategoryValue(7)
+            AppSettings.GetSettings().LocoNo8 = _locoStore.GetCategoryValue(8)
+            AppSettings.GetSettings().LocoNo9 = _locoStore.GetCategoryValue(9)
+            AppSettings.GetSettings().LocoNo10 = _locoStore.GetCategoryValue(10)
+            AppSettings.GetSettings().LocoNo11 = _locoStore.GetCategoryValue(11)
+            AppSettings.GetSettings().LocoNo12 = _locoStore.GetCategoryValue(12)
+            ' One save after all twelve assignments; without it the values last only until the
+            ' application exits.
+            AppSettings.GetSettings().Save()
+        End Sub
+
+    End Class
+
+
+End Module

@@ -1,0 +1,44 @@
+<System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
+<System.CodeDom.Compiler.GeneratedCode("MyTemplate", "8.0.0.0")> _
+Friend NotInheritable Class ApplicationStartup
+    Inherits Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Public Sub New()
+        MyBase.New(Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+        ' A second launch hands its arguments to this running instance instead of opening another
+        ' window.
+        Me.IsSingleInstance = True
+        Me.EnableVisualStyles = True
+        Me.SaveMySettingsOnExit = True
+        Me.ShutdownStyle = Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+    End Sub
+
+    <STAThread()> _
+    <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Advanced)> _
+    <System.Diagnostics.DebuggerHidden()> _
+    Friend Shared Sub Main(ByVal args As String())
+        Try
+            ' Must run before any window is created; a later call throws
+            ' InvalidOperationException.
+            System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(UseCompatibleTextRendering)
+        Finally
+        End Try
+        AppInfoProvider.amy().Run(args)
+    End Sub
+
+    Private Sub HandleUnhandledException(ByVal sender As Object, _
+                    ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) _
+    Handles Me.UnhandledException
+        ' Logs the full text with stack trace before the blocking message box, which shows only
+        ' the message.
+        LogModule.LogWriter.WriteLine(e.Exception.ToString())
+        MsgBox(StringDecoder.DecodeString(2001819861) & e.Exception.Message, MsgBoxStyle.Critical, StringDecoder.DecodeString(2001819900))
+        e.ExitApplication = True
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Protected Overrides Sub OnCreateMainForm()
+        Me.MainForm = AppInfoProvider.ana().aoe()
+    End Sub
+End Class

@@ -1,0 +1,442 @@
+Imports System.Threading
+
+Partial Module DeviceModule
+
+    Partial Friend NotInheritable Class Commands
+
+#Region "Events"
+        Public Shared Event ValueChanged As IndexUpdateHandler
+        Public Shared Event SourceValueChanged As IndexChangedHandler
+        Public Shared Event RowValueChanged As RowValueHandler
+        Public Shared Event DisplayValueChanged As DisplayValueHandler
+        Public Shared Event Reloaded As ItemAddedHandler
+        Public Shared Event IndexChanged As IndexChangedHandler2
+        Public Shared Event CountChanged As CountChangedHandler
+        Public Shared Event LevelChanged As ErrorHandler
+        Public Shared Event StatusChanged As DataReceivedHandler
+        Public Shared Event SessionChanged As SessionHandler
+        Public Shared Event StateChanged As ClosedHandler
+        Public Shared Event PositionChanged As PairHandler
+        Public Shared Event ListChanged As ListChangedHandler
+        Public Shared Event Reset As GlobalCounterChangedHandler
+        Public Shared Event ModeChanged As GlobalValueChangedHandler
+        Public Shared Event [Error] As ConnectedChangedHandler
+        Public Shared Event Refresh As PauseHandler
+        Public Shared Event MapUpdated As BlockWriteHandler
+        Public Shared Event BlockUpdated As BlockHandler
+        Public Shared Event Started As ResumeHandler
+        Public Shared Event Stopped As StopHandler
+        Public Shared Event Completed As CompleteHandler
+        Public Shared Event Connected As ConnectedHandler
+        Public Shared Event Disconnected As BusyChangedHandler
+        Public Shared Event TimedOut As ErrorChangedHandler
+        Public Shared Event Closing As ClosingHandler
+        Public Shared Event Initialized As CounterResetHandler
+        Public Shared Event Message As MessageHandler
+        Public Shared Event Notify As NotifyHandler
+        Public Shared Event Progress As ProgressHandler
+        Public Shared Event Item As GlobalSetHandler
+        Public Shared Event CategoryChanged As CategoryChangedHandler
+#End Region
+
+        Private Shared _pendingCount As Integer
+        ''' <summary>
+        ''' Record ids from the database index this array directly, so they must lie in 0 to 9999.
+        ''' </summary>
+        Private Shared _records As Record() = New Record(9999) {}
+        ''' <summary>
+        ''' Reverse of each record's link: slot n holds the index of the record whose link is n, or
+        ''' 0 when none. Links must lie in 0 to 103.
+        ''' </summary>
+        Private Shared _parentLinks As Integer() = New Integer(103) {}
+        ''' <summary>
+        ''' Thirteen slots with slot 0 unused. Categories run 1 to 12, and category 1 holds every
+        ''' loaded record.
+        ''' </summary>
+        Private Shared _categoryIds As List(Of Integer)() = New List(Of Integer)(12) {}
+        Private Shared _categoryNames As List(Of String)() = New List(Of String)(12) {}
+        Private Shared _categoryValues As Integer() = New Integer(12) {}
+        Private Shared _dataSet As RMXPCZ.RMXDataDataSet = New RMXPCZ.RMXDataDataSet()
+        Private Shared _dataGateway As DataGateway = New DataGateway()
+        Private Shared _flags As Boolean() = New Boolean(9999) {}
+
+        Public Function GetCategoryValue(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_categoryValues(index)))
+        End Function
+
+        ''' <summary>
+        ''' Only categories 1 to 12 are stored. CategoryChanged fires only when the stored value
+        ''' actually changes.
+        ''' </summary>
+        Public Sub SetCategoryValue(ByVal index As Integer, ByVal value As Integer)
+            If index >= 1 And index <= 12 AndAlso Interlocked.Exchange(_categoryValues(index), value) <> value Then
+                RaiseEvent CategoryChanged(index, value)
+            End If
+        End Sub
+
+        Public Sub QueueRefreshNotify()
+            AppState._dataCache.Enqueue(AddressOf InitializeAndRaise, New Object)
+        End Sub
+
+        ''' <summary>
+        ''' Closing is queued rather than raised here, so it runs on the data queue after any work
+        ''' already waiting there.
+        ''' </summary>
+        Public Sub InitializeAndRaise()
+            LoadRecords()
+            RaiseEvent Initialized()
+            AppState._dataCache.Enqueue(AddressOf RaiseClosing, New Object)
+        End Sub
+
+        Private Sub RaiseClosing(ByVal state As Object)
+            RaiseEvent Closing()
+        End Sub
+
+        ''' <summary>
+        ''' Builds new arrays instead of clearing the old ones. A caller holding a list from an
+        ''' earlier load keeps that old content, and every record field not read below returns to
+        ''' zero.
+        ''' </summary>
+        Public Sub LoadRecords()
+            _dataGateway.ddm().ConnectionString = AppState._fullPath
+            _records = New Record(9999) {}
+            _categoryIds = New List(Of Integer)(12) {}
+            _categoryNames = New List(Of String)(12) {}
+
+            Dim i As Integer
+            For i = 1 To 12
+                _categoryIds(i) = New List(Of Integer)
+                _categoryNames(i) = New List(Of String)
+            Next
+
+            Dim records As RMXPCZ.RMXDataDataSet.RecordCollection
+            ' The setting only picks which query runs; the lists take the row order that query
+            ' returns.
+            If AppSettings.GetSettings().LocoAlphaSorting Then
+                _dataGateway.__nd1341948588b4fd6d92eee5c(_dataSet.frk())
+                records = _dataGateway.__n9aef08351d67b9ed760a3495()
+            Else
+                _dataGateway.__nad4dae3dfce060c3052ea627(_dataSet.frk())
+                records = _dataGateway.__n8eea5b487790a16a5d883652()
+            End If
+
+            Dim id As Integer
+            Dim row As DataRow
+            For Each row In records
+                id = CInt(row(0))
+                _records(id).eup = CStr(row(3))
+                _records(id).euo = CInt(row(1))
+                _records(id).eug = CInt(row(17))
+                _records(id).euh = CInt(row(2))
+                _records(id).euq = CInt(row(4))
+                _records(id).eur = CInt(row(5))
+                ' Ids and names are added in pairs, so position k in _categoryIds(i) and
+                ' _categoryNames(i) always refers to the same record.
+                _categoryIds(1).Add(id)
+                _categoryNames(1).Add(_records(id).eup)
+                ' Flag columns 6 to 16 map to categories 2 to 12; for example, column 9 decides
+                ' category 5.
+                For i = 2 To 12
+                    If row(i + 4) = True Then
+                        _categoryIds(i).Add(id)
+                        _categoryNames(i).Add(_records(id).eup)
+                    End If
+                Next
+            Next
+        End Sub
+
+        Public Function GetRootCategory() As List(Of Integer)
+            Return _categoryIds(1)
+        End Function
+
+        ''' <summary>
+        ''' Any category outside 2 to 12, including 0, falls back to the list of all records.
+        ''' </summary>
+        Public Function GetCategoryIds(ByRef category As Integer) As List(Of Integer)
+            Select Case category
+                Case 2 To 12
+                    Return _categoryIds(category)
+                Case Else
+                    Return _categoryIds(1)
+            End Select
+        End Function
+
+        ''' <summary>
+        ''' Uses the same fallback as GetCategoryIds, so ids and names fetched with one category
+        ''' number stay aligned.
+        ''' </summary>
+        Public Function GetCategoryNames(ByRef category As Integer) As List(Of String)
+            Select Case category
+                Case 2 To 12
+                    Return _categoryNames(category)
+                Case Else
+                    Return _categoryNames(1)
+            End Select
+        End Function
+
+        Public Sub QueueStopNotify()
+            AppState._dataCache.Enqueue(AddressOf RaiseProgress, New Object)
+        End Sub
+
+        Public Sub RaiseProgress()
+            RaiseEvent Progress()
+        End Sub
+
+        Public Sub QueueItemNotify(ByVal id As Integer)
+            AppState._dataCache.Enqueue(AddressOf RaiseItem, id)
+        End Sub
+
+        Public Sub RaiseItem(ByVal id As Integer)
+            RaiseEvent Item(id)
+        End Sub
+
+        Public Sub RaiseRefresh()
+            RaiseEvent Refresh()
+        End Sub
+
+        Public Sub RaiseMapUpdated(ByRef map As Integer(,), ByVal data As Byte())
+            RaiseEvent MapUpdated(map, data)
+        End Sub
+
+        Public Sub RaiseBlockUpdated(ByRef map As Integer(,), ByVal data As Byte())
+            RaiseEvent BlockUpdated(map, data)
+        End Sub
+
+        Public Sub RaiseStarted()
+            RaiseEvent Started()
+        End Sub
+
+        Public Sub RaiseStopped()
+            RaiseEvent Stopped()
+        End Sub
+
+        Public Sub RaiseCompleted()
+            RaiseEvent Completed()
+        End Sub
+
+        ''' <summary>
+        ''' Each message gets its own thread, so Message is raised off the caller's thread and two
+        ''' messages may arrive in either order.
+        ''' </summary>
+        Public Sub StartBackgroundMessage(ByVal text As String)
+            Dim worker As New Thread(AddressOf RaiseMessage)
+            worker.Start(text)
+        End Sub
+
+        Private Sub RaiseMessage(ByVal text As String)
+            RaiseEvent Message(text)
+        End Sub
+
+        Public Function GetLevel(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).euq))
+        End Function
+
+        ''' <summary>
+        ''' Unlike the setters below, this raises no event and does not check for a change.
+        ''' </summary>
+        Public Sub SetLevel(ByVal index As Integer, ByVal value As Integer)
+            Interlocked.Exchange(_records(index).euq, value)
+        End Sub
+
+        Public Function GetGroup(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).eur))
+        End Function
+
+        Public Sub SetGroup(ByVal index As Integer, ByVal value As Integer)
+            Interlocked.Exchange(_records(index).eur, value)
+        End Sub
+
+        ''' <summary>
+        ''' Deferred through the data queue; the change check and events happen when SetPriority
+        ''' runs there.
+        ''' </summary>
+        Public Sub QueueValueChanged(ByVal index As Integer, ByVal value As Integer)
+            Dim change As CellChange
+            change.eue = index
+            change.euf = value
+            AppState._dataCache.Enqueue(AddressOf ForwardIndexChange, change)
+        End Sub
+
+        Private Sub ForwardIndexChange(ByVal change As CellChange)
+            SetPriority(change.eue, change.euf)
+        End Sub
+
+        Public Function GetPriority(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).eui))
+        End Function
+
+        ''' <summary>
+        ''' IndexChanged fires at once on the calling thread, and ValueChanged follows later from
+        ''' the data queue. No event fires if the value is unchanged.
+        ''' </summary>
+        Public Sub SetPriority(ByVal index As Integer, ByVal value As Integer)
+            If Interlocked.Exchange(_records(index).eui, value) <> value Then
+                Dim change As CellChange
+                change.eue = index
+                change.euf = value
+                RaiseEvent IndexChanged(index, value)
+                AppState._dataCache.Enqueue(AddressOf RaiseValueChanged, change)
+            End If
+        End Sub
+
+        Private Sub RaiseValueChanged(ByVal change As CellChange)
+            RaiseEvent ValueChanged(change.eue, change.euf)
+        End Sub
+
+        Public Sub QueueSourceValue(ByVal index As Integer, ByVal value As Integer)
+            Dim change As CellChange
+            change.eue = index
+            change.euf = value
+            AppState._dataCache.Enqueue(AddressOf ForwardSourceValue, change)
+        End Sub
+
+        Private Sub ForwardSourceValue(ByVal change As CellChange)
+            SetCount(change.eue, change.euf)
+        End Sub
+
+        Public Function GetCount(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).euj))
+        End Function
+
+        ''' <summary>
+        ''' Same pattern: CountChanged fires now, and SourceValueChanged fires later from the queue.
+        ''' </summary>
+        Public Sub SetCount(ByVal index As Integer, ByVal value As Integer)
+            If Interlocked.Exchange(_records(index).euj, value) <> value Then
+                Dim change As CellChange
+                change.eue = index
+                change.euf = value
+                RaiseEvent CountChanged(index, value)
+                AppState._dataCache.Enqueue(AddressOf RaiseSourceValue, change)
+            End If
+        End Sub
+
+        Private Sub RaiseSourceValue(ByVal change As CellChange)
+            RaiseEvent SourceValueChanged(change.eue, change.euf)
+        End Sub
+
+        Public Sub QueueStateChange(ByVal index As Integer, ByVal value As Integer)
+            Dim change As CellChange
+            change.eue = index
+            change.euf = value
+            AppState._dataCache.Enqueue(AddressOf ForwardStateChange, change)
+        End Sub
+
+        Private Sub ForwardStateChange(ByVal change As CellChange)
+            SetOffset(change.eue, change.euf)
+        End Sub
+
+        Public Function GetOffset(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).euk))
+        End Function
+
+        ''' <summary>
+        ''' LevelChanged fires now, and RowValueChanged fires later from the queue.
+        ''' </summary>
+        Public Sub SetOffset(ByVal index As Integer, ByVal value As Integer)
+            If Interlocked.Exchange(_records(index).euk, value) <> value Then
+                Dim change As CellChange
+                change.eue = index
+                change.euf = value
+                RaiseEvent LevelChanged(index, value)
+                AppState._dataCache.Enqueue(AddressOf RaiseRowValue, change)
+            End If
+        End Sub
+
+        Private Sub RaiseRowValue(ByVal change As CellChange)
+            RaiseEvent RowValueChanged(change.eue, change.euf)
+        End Sub
+
+        Public Sub QueueRowValue(ByVal index As Integer, ByVal value As Integer)
+            Dim change As CellChange
+            change.eue = index
+            change.euf = value
+            AppState._dataCache.Enqueue(AddressOf ForwardRowValue, change)
+        End Sub
+
+        Private Sub ForwardRowValue(ByVal change As CellChange)
+            SetWeight(change.eue, change.euf)
+        End Sub
+
+        Public Function GetWeight(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).eul))
+        End Function
+
+        ''' <summary>
+        ''' StatusChanged fires now, and DisplayValueChanged fires later from the queue.
+        ''' </summary>
+        Public Sub SetWeight(ByVal index As Integer, ByVal value As Integer)
+            If Interlocked.Exchange(_records(index).eul, value) <> value Then
+                Dim change As CellChange
+                change.eue = index
+                change.euf = value
+                RaiseEvent StatusChanged(index, value)
+                AppState._dataCache.Enqueue(AddressOf RaiseDisplayValue, change)
+            End If
+        End Sub
+
+        Private Sub RaiseDisplayValue(ByVal change As CellChange)
+            RaiseEvent DisplayValueChanged(change.eue, change.euf)
+        End Sub
+
+        Public Function GetLink(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).eum))
+        End Function
+
+        Public Sub SetLink(ByVal index As Integer, ByVal value As Integer)
+            Dim oldLink As Long
+            Dim change As CellChange
+            ' Read before the exchange, because clearing the reverse slot needs the link being
+            ' replaced.
+            oldLink = Interlocked.Read(_records(index).eum)
+            If Interlocked.Exchange(_records(index).eum, value) <> value Then
+                ' A zero link clears the reverse slot of the old link, and a nonzero link points
+                ' its slot at this record. For example, SetLink(7, 42) makes GetParentLink(42)
+                ' return 7.
+                If value = 0 Then
+                    Interlocked.Exchange(_parentLinks(CInt(oldLink)), 0)
+                Else
+                    Interlocked.Exchange(_parentLinks(value), index)
+                End If
+                change.eue = index
+                change.euf = value
+                RaiseEvent StateChanged(index, value)
+                AppState._dataCache.Enqueue(AddressOf RaisePositionChanged, change)
+            End If
+        End Sub
+
+        Private Sub RaisePositionChanged(ByVal change As CellChange)
+            RaiseEvent PositionChanged(change.eue, change.euf)
+        End Sub
+
+        ''' <summary>
+        ''' Returns the index of the record holding this link, or 0 when no record holds it.
+        ''' </summary>
+        Public Function GetParentLink(ByVal link As Byte) As Integer
+            Return CInt(Interlocked.Read(_parentLinks(link)))
+        End Function
+
+        Public Function GetTag(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).eug))
+        End Function
+
+        ''' <summary>
+        ''' A changed tag looks up its code in the profile store, keyed by the tag as text. When no
+        ''' entry exists the code keeps its old value, and a non-numeric entry makes CInt throw.
+        ''' </summary>
+        Public Sub SetTag(ByVal index As Integer, ByVal value As Integer)
+            If Interlocked.Exchange(_records(index).eug, value) <> value Then
+                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
+                If code IsNot Nothing Then
+                    _records(index).euh = CInt(code)
+                End If
+            End If
+        End Sub
+
+        Public Function GetCode(ByVal index As Integer) As Integer
+            Return CInt(Interlocked.Read(_records(index).euh))
+        End Function
+
+    End Class
+
+End Module

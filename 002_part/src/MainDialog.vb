@@ -1,0 +1,15 @@
+Option Strict off
+Imports Microsoft.VisualBasic
+Imports ComponentFactory.Krypton
+Imports ComponentFactory.Krypton.Toolkit
+
+Friend Class MainDialog
+
+    ''' <summary>
+    ''' The form has no control box, so this is its close path.
+    ''' </summary>
+    Private Sub View_KdbTE_Me() Handles KdbTools1.ManagerClose
+        Me.Close()
+    End Sub
+
+End Class

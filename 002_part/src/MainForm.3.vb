@@ -1,0 +1,189 @@
+Partial Friend NotInheritable Class MainForm
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents _headerGroupFour As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents _buttonSpecHeaderFive As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents _panelFour As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents _locoSeven As MonthlyScheduleControl
+    Friend WithEvents _tabPageFourB As System.Windows.Forms.TabPage
+    Friend WithEvents _headerGroupFive As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents _locoSix As MonthlyScheduleControl
+    Friend WithEvents _locoFive As MonthlyScheduleControl
+    Friend WithEvents _locoFour As MonthlyScheduleControl
+    Friend WithEvents _locoThree As MonthlyScheduleControl
+    Friend WithEvents _locoTwo As MonthlyScheduleControl
+    Friend WithEvents _locoTwelve As MonthlyScheduleControl
+    Friend WithEvents _locoEleven As MonthlyScheduleControl
+    Friend WithEvents _locoTen As MonthlyScheduleControl
+    Friend WithEvents _locoNine As MonthlyScheduleControl
+    Friend WithEvents _locoEight As MonthlyScheduleControl
+    Friend WithEvents _tabPageThreeB As System.Windows.Forms.TabPage
+    Friend WithEvents _locoTable As LocoEditor
+    Friend WithEvents _decoderProgrammer As DecoderProgrammer
+    Friend WithEvents _buttonSpecHeaderSix As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents _panelFive As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents _headerGroupSix As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents _buttonSpecHeaderSeven As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents _panelSix As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents _functionProgrammer As ModeSwitchView
+    Friend WithEvents _switchPanel As CentralHeaderView
+    Friend WithEvents _systemOptions As ScrollPanel
+    Friend WithEvents _joystickMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _debugModeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _lastTestMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _toolMenuItemOne As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _infoMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _drivePultTwoViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _customQueryMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _pcRemoteMaintenanceMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _office2010BlueMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _office2010SilverMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _office2010BlackMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _statusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents _progressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents _changeLicenseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorFour As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _sortLocoListMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _startToolButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _connectToolButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents _rmxConnection As DeviceModule.Commands
+    Private WithEvents _cuConnection As DeviceModule.PortSettings
+
+    Private Sub OnMainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
+        ApplyLoadedSettings()
+        LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001855237))
+        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        If My.Settings.SystemPanelCollapsed Then
+            ' Restore the collapsed state before the click handler is attached, so this simulated
+            ' click does not run OnPanelToggleEvent.
+            GetActionButtonSpec.PerformClick()
+        End If
+        AddHandler GetActionButtonSpec.Click, AddressOf OnPanelToggleEvent
+        ' These subscriptions are made on the shared Commands type rather than on an instance, so
+        ' each one needs a matching removal when the form closes.
+        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
+        DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
+        DeviceModule.Commands.AddDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
+        DeviceModule.Commands.AddConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
+        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
+        DeviceModule.Commands.AddRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
+    End Sub
+
+    Private Sub ApplyLoadedSettings()
+        Dim titleSuffix As String = String.Empty
+        If LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Demo Then
+            titleSuffix = StringDecoder.DecodeString(2001855291)
+            ' Demo licences never see the debug mode menu.
+            _debugModeMenu.Visible = False
+        End If
+        ' The arguments are passed in the order major, minor, suffix. The suffix stays empty
+        ' unless the licence is Demo.
+        Text = String.Format(StringDecoder.DecodeString(2001855698), CStr(My.Application.Info.Version.Major), CStr(My.Application.Info.Version.Minor), titleSuffix)
+        ' Both values are read before the panel visibility below is applied.
+        _loadStep = GetMainSplitContainer.SplitterDistance
+        _retryCount = GetTopHeader.Height
+        GetSettingsItems.Visible = My.Settings.CentralHeaderVisible
+        GetListHeaderGroup.Visible = My.Settings.MonitorVisible
+        GetBottomHeaderGroup.Visible = My.Settings.SwitchboardVisible
+        GetLocoboardHeaderGroup.Visible = My.Settings.LocoboardVisible
+        _headerGroupFour.Visible = My.Settings.Locoboard2Visible
+        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        GetGroupItems.SetRmxMode(My.Settings.MonitorRMXMode)
+        ' CByte throws OverflowException if the stored bus number is outside 0 to 255.
+        GetGroupItems.SetSxBus(CByte(My.Settings.MonitorSXBus))
+        ' This assumes the outlook bar has at least one button. Selecting it before setting the
+        ' heading lets SelectedButton be read on the next line.
+        GetOutlookBar.Buttons(0).Selected = True
+        GetContentHeaderGroup.ValuesPrimary.Heading = GetOutlookBar.SelectedButton.ToString()
+        ' The status and button state is drawn once here, because the device event subscriptions
+        ' in OnMainFormLoad are only made after this method returns.
+        RefreshStatusPanelSafe()
+        UpdateFirstButtonSafe()
+        UpdateSecondButtonSafe()
+        HideControlsOutsideBounds(GetLowerPanel)
+        HideControlsOutsideBounds(GetFooterPanel)
+        HideControlsOutsideBounds(_panelFour)
+        ' The nine watchdog pages map one to one onto the settings WDActiveBus1..9 and WDAddr1..9.
+        ' This order must match SaveSettingsOnClose.
+        GetFirstPage.SetActiveBus(My.Settings.WDActiveBus1)
+        GetFirstPage.SetAddress(My.Settings.WDAddr1)
+        GetSecondPage.SetActiveBus(My.Settings.WDActiveBus2)
+        GetSecondPage.SetAddress(My.Settings.WDAddr2)
+        GetThirdPage.SetActiveBus(My.Settings.WDActiveBus3)
+        GetThirdPage.SetAddress(My.Settings.WDAddr3)
+        GetFourthPage.SetActiveBus(My.Settings.WDActiveBus4)
+        GetFourthPage.SetAddress(My.Settings.WDAddr4)
+        GetFifthPage.SetActiveBus(My.Settings.WDActiveBus5)
+        GetFifthPage.SetAddress(My.Settings.WDAddr5)
+        GetSixthPage.SetActiveBus(My.Settings.WDActiveBus6)
+        GetSixthPage.SetAddress(My.Settings.WDAddr6)
+        GetSeventhPage.SetActiveBus(My.Settings.WDActiveBus7)
+        GetSeventhPage.SetAddress(My.Settings.WDAddr7)
+        GetEighthPage.SetActiveBus(My.Settings.WDActiveBus8)
+        GetEighthPage.SetAddress(My.Settings.WDAddr8)
+        GetNinthPage.SetActiveBus(My.Settings.WDActiveBus9)
+        GetNinthPage.SetAddress(My.Settings.WDAddr9)
+    End Sub
+
+    Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButtonAlt))
+        DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
+        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanelAlt))
+        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButtonAlt))
+        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButtonAlt))
+        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButtonAlt))
+        ' Settings are saved only after the device handlers are removed.
+        SaveSettingsOnClose()
+    End Sub
+
+    Private Sub SaveSettingsOnClose()
+        My.Settings.WDActiveBus1 = GetFirstPage.GetActiveBus()
+        ' CByte throws OverflowException for an address outside 0 to 255. The exception leaves
+        ' My.Settings.Save at the end unreached, so nothing from this close is persisted.
+        My.Settings.WDAddr1 = CByte(GetFirstPage.GetAddress())
+        My.Settings.WDActiveBus2 = GetSecondPage.GetActiveBus()
+        My.Settings.WDAddr2 = CByte(GetSecondPage.GetAddress())
+        My.Settings.WDActiveBus3 = GetThirdPage.GetActiveBus()
+        My.Settings.WDAddr3 = CByte(GetThirdPage.GetAddress())
+        My.Settings.WDActiveBus4 = GetFourthPage.GetActiveBus()
+        My.Settings.WDAddr4 = CByte(GetFourthPage.GetAddress())
+        My.Settings.WDActiveBus5 = GetFifthPage.GetActiveBus()
+        My.Settings.WDAddr5 = CByte(GetFifthPage.GetAddress())
+        My.Settings.WDActiveBus6 = GetSixthPage.GetActiveBus()
+        My.Settings.WDAddr6 = CByte(GetSixthPage.GetAddress())
+        My.Settings.WDActiveBus7 = GetSeventhPage.GetActiveBus()
+        My.Settings.WDAddr7 = CByte(GetSeventhPage.GetAddress())
+        My.Settings.WDActiveBus8 = GetEighthPage.GetActiveBus()
+        My.Settings.WDAddr8 = CByte(GetEighthPage.GetAddress())
+        My.Settings.WDActiveBus9 = GetNinthPage.GetActiveBus()
+        My.Settings.WDAddr9 = CByte(GetNinthPage.GetAddress())
+        ' The palette mode is saved alongside the layout so the theme is restored on the next
+        ' start.
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        ' ArrowRight is stored as collapsed and ArrowLeft as expanded. Any other button style
+        ' leaves the stored flag as it was.
+        Select Case GetActionButtonSpec.Type
+            Case ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle.ArrowRight
+                My.Settings.SystemPanelCollapsed = True
+            Case ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle.ArrowLeft
+                My.Settings.SystemPanelCollapsed = False
+        End Select
+        My.Settings.Save()
+    End Sub
+
+    Private Sub OnLayoutTimerTick(sender As Object, e As EventArgs)
+        ' The returned value is kept and passed back in on the next tick, so each tick works from
+        ' the previous result.
+        _isBusy = SetCompactLayout(_isBusy)
+    End Sub
+
+    Private Sub OnOutlookBarSelectionChanged(sender As Object, e As EventArgs)
+        Dim bar As AC.ExtendedRenderer.Navigator.OutlookBar = DirectCast(sender, AC.ExtendedRenderer.Navigator.OutlookBar)
+        ' The visible tab follows the button's BuddyPage2. The heading is then set the same way as
+        ' at load, keeping title and content in step.
+        GetContentTabControl.SelectedTab = GetContentTabControl.TabPages(bar.SelectedButton.BuddyPage2)
+        GetContentHeaderGroup.ValuesPrimary.Heading = bar.SelectedButton.ToString()
+    End Sub
+End Class

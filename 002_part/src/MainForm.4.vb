@@ -1,0 +1,631 @@
+Imports ComponentFactory.Krypton.Toolkit
+
+Partial Friend NotInheritable Class MainForm
+    Inherits KryptonForm
+
+#Region "Methods"
+
+    '=============================================================
+    ' SetCompactLayout
+    '=============================================================
+    ' Toggles the layout of the top header between its expanded
+    ' and its compact form
+    '-------------------------------------------------------------
+    Private Function SetCompactLayout(ByVal firstClick As Boolean) As Boolean
+
+        If firstClick Then
+            ' Panel1 is fixed in both layouts, so resizing the window changes only the other panel
+            ' and the splitter distance set here stays put.
+            GetSystemSplitContainer().FixedPanel = Windows.Forms.FixedPanel.Panel1
+            ' The expanded form puts back the splitter distance and header height kept in
+            ' _loadStep and _retryCount; the compact form below uses a fixed distance of 44
+            ' instead.
+            GetSystemSplitContainer().SplitterDistance = _loadStep
+            GetTopHeader().ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Inherit
+            GetTopHeader().Orientation = VisualOrientation.Top
+            GetTopHeader().AutoSize = True
+            GetTopHeader().Height = _retryCount
+            GetTopHeader().StateNormal.Border.DrawBorders = PaletteDrawBorders.Top Or PaletteDrawBorders.Left Or PaletteDrawBorders.Right
+
+        Else
+            GetSystemSplitContainer().FixedPanel = Windows.Forms.FixedPanel.Panel1
+            GetSystemSplitContainer().SplitterDistance = 44
+            GetTopHeader().ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Near
+            GetTopHeader().Orientation = VisualOrientation.Right
+            GetTopHeader().AutoSize = False
+            ' In the compact form the header fills the space left above the outlook bar, e.g. a
+            ' panel 600 high with a bar 200 high gives a header 400 high.
+            GetTopHeader().Height = GetSystemSplitContainer().Panel1.Height - GetOutlookBar().Height
+            GetTopHeader().StateNormal.Border.DrawBorders = PaletteDrawBorders.All
+
+        End If
+        ' Returns the opposite of its argument, so the caller can pass the result back in on the
+        ' next click and alternate between the two layouts.
+        Return (Not firstClick)
+    End Function
+#End Region
+
+#Region "Button Clicks"
+    Private Sub OnCloseButtonClick(sender As Object, e As EventArgs)
+        Me.Close()
+    End Sub
+
+    Private Sub OnCloseLinkClick(sender As Object, e As EventArgs)
+        Me.Close()
+    End Sub
+
+
+    '=============================================================
+    ' ApplyPaletteMode
+    '=============================================================
+
+    '*************************************************************
+    '  Sets the global palette mode and stores it in the settings
+    '*************************************************************
+    Private Sub ApplyPaletteMode5(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
+        ' The setting is read back from the manager, so it stores the mode the manager actually
+        ' holds. Every ApplyPaletteMode handler follows this same pattern.
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+    Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+    Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+    Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleBlue
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleOrange
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs)
+        AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparklePurple
+        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+    End Sub
+
+    '=============================================================
+    ' ToggleTabPanelVisibility
+    '=============================================================
+
+    '*************************************************************
+    '  Shows or hides the settings items and selects the tab
+    '*************************************************************
+    Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs)
+        Dim showing As Boolean = GetGridLinesMenuItem().Checked
+        GetSettingsItems().Visible = showing
+        ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
+        ' when they are hidden.
+        If showing Then
+            GetNavigatorTabs().SelectedIndex = 1
+        Else
+            GetNavigatorTabs().SelectedIndex = 0
+        End If
+    End Sub
+
+
+    '=============================================================
+    ' ToggleFirstPanelVisibility
+    '=============================================================
+
+    '*************************************************************
+    '  Shows or hides the list panel
+    '*************************************************************
+    Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs)
+        ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
+        ' while the item is checked.
+        GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
+    End Sub
+
+    '=============================================================
+    ' ToggleSecondPanelVisibility
+    '=============================================================
+
+    '*************************************************************
+    '  Shows or hides the bottom panel
+    '*************************************************************
+    Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs)
+        GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
+    End Sub
+
+    '=============================================================
+    ' ToggleThirdPanelVisibility
+    '=============================================================
+
+    '*************************************************************
+    '  Shows or hides the third panel
+    '*************************************************************
+    Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs)
+        GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
+    End Sub
+
+    '=============================================================
+    ' ToggleFourthPanelVisibility
+    '=============================================================
+
+    '*************************************************************
+    '  Shows or hides the fourth panel
+    '*************************************************************
+    Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs)
+        GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
+    End Sub
+
+    '=============================================================
+    ' SaveLocoAlphaSorting
+    '=============================================================
+
+    '*************************************************************
+    '  sort the loco list alphabetically
+    '*************************************************************
+    Private Sub SaveLocoAlphaSorting(sender As Object, e As EventArgs)
+        ' Sorts only when the setting actually changes, so unchecking and rechecking to the same
+        ' value does not re-sort the list.
+        If AppSettings.GetSettings().LocoAlphaSorting <> GetAlphaSortMenuItem().Checked Then
+            AppSettings.GetSettings().LocoAlphaSorting = GetAlphaSortMenuItem().Checked
+            GetLocoManager().LocoQuickSort()
+        End If
+    End Sub
+
+    '=============================================================
+    ' ShowPointerDialogOne
+    '=============================================================
+
+    '*************************************************************
+    '  Shows a settings dialog at the mouse position
+    '*************************************************************
+    Private Sub ShowPointerDialogOne(sender As Object, e As EventArgs)
+        Dim AlertForm As New VrmxSettingsForm
+        ' Manual start position is needed for DesktopLocation to take effect; the mouse position
+        ' is in screen coordinates, so the dialog opens at the pointer.
+        AlertForm.StartPosition = FormStartPosition.Manual
+        AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
+        AlertForm.ShowDialog()
+        ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here once
+        ' the call returns.
+        AlertForm.Dispose()
+    End Sub
+
+    '=============================================================
+    ' ShowPointerDialogTwo
+    '=============================================================
+
+    '*************************************************************
+    '  Shows a settings dialog at the mouse position
+    '*************************************************************
+    Private Sub ShowPointerDialogTwo(sender As Object, e As EventArgs)
+        Dim AlertForm As New PositionedSettingsDialog
+        AlertForm.StartPosition = FormStartPosition.Manual
+        AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
+        AlertForm.ShowDialog()
+        AlertForm.Dispose()
+    End Sub
+
+    '=============================================================
+    ' ShowPointerDialogThree
+    '=============================================================
+
+    '*************************************************************
+    '  Shows a settings dialog at the mouse position
+    '*************************************************************
+    Private Sub ShowPointerDialogThree(sender As Object, e As EventArgs)
+        Dim AlertForm As New VsxSettingsForm
+        AlertForm.StartPosition = FormStartPosition.Manual
+        AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
+        AlertForm.ShowDialog()
+        AlertForm.Dispose()
+    End Sub
+#End Region
+
+    '----------------------------------------------------------------------------
+    '   Status updates. They invoke the update code in the UI thread
+    '   when they are called from another thread.
+    '----------------------------------------------------------------------------
+    Private Sub RefreshStatusPanelSafe()
+        ' Any exception here or in the update is swallowed, so the buttons keep whatever state
+        ' they had.
+        Try
+            ' Marshals to the UI thread only while the form is visible; otherwise it runs in
+            ' place. Invoke waits until the UI thread has run the update.
+            If Me.Visible AndAlso Me.InvokeRequired Then
+                Me.Invoke(New MethodInvoker(AddressOf RefreshStatusPanel))
+                Return
+            End If
+            RefreshStatusPanel()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UpdateFirstButtonSafe()
+        If Me.Visible AndAlso Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(AddressOf UpdateFirstButtonEnabled))
+        Else
+            UpdateFirstButtonEnabled()
+        End If
+    End Sub
+
+    Private Sub UpdateSecondButtonSafe()
+        If Me.Visible AndAlso Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(AddressOf UpdateSecondButtonEnabled))
+        Else
+            UpdateSecondButtonEnabled()
+        End If
+    End Sub
+
+    Private Sub UpdateThirdButtonSafe()
+        If Me.Visible AndAlso Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(AddressOf UpdateThirdButtonEnabled))
+        Else
+            UpdateThirdButtonEnabled()
+        End If
+    End Sub
+
+    Private Sub RefreshStatusPanel()
+        Try
+            ' When the system is on, the toggle button text and image are refreshed too. An
+            ' exception at any step skips the enable updates after it.
+            If GetLocoManager().IsSystemOn() Then
+                GetStatusButton().Text = StringDecoder.DecodeString(2001826586)
+                GetStatusButton().Image = ImageResources.GetBitmap04()
+                RefreshToggleButton()
+            Else
+                GetStatusButton().Text = StringDecoder.DecodeString(2001820133)
+                GetStatusButton().Image = ImageResources.GetBitmap06()
+            End If
+
+            ' The toggle button works only while the system is on. The zoom, import, logo and full
+            ' screen items work only while it is off.
+            GetToggleButton().Enabled = GetLocoManager().IsSystemOn()
+            GetZoomMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
+            GetImportMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
+            GetLogoMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
+            GetFullScreenMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub UpdateFirstButtonEnabled()
+        GetZoomOutMenuItem().Enabled = Not GetLocoManager().IsCvOSTaskRunning()
+    End Sub
+
+    Private Sub UpdateSecondButtonEnabled()
+        GetZoomResetMenuItem().Enabled = Not GetLocoManager().IsReadAllRunning()
+    End Sub
+
+    Private Sub UpdateThirdButtonEnabled()
+        GetZoomInMenuItem().Enabled = Not GetLocoManager().IsWriteAllRunning()
+    End Sub
+
+    Private Sub RefreshToggleButtonSafe()
+        Try
+            ' Unlike the other wrappers, this one marshals whenever it is called from another
+            ' thread, whether the form is visible or not.
+            If Me.InvokeRequired Then
+                Me.Invoke(New MethodInvoker(AddressOf RefreshToggleButton))
+                Return
+            End If
+            RefreshToggleButton()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    '=============================================================
+    ' RefreshToggleButton
+    '=============================================================
+
+    '*************************************************************
+    '  Updates the state of the toggle button
+    '*************************************************************
+    Private Sub RefreshToggleButton()
+        Try
+            If GetController().IsActive() Then
+                GetToggleButton().Image = ImageResources.GetBitmap04()
+                GetToggleButton().Text = StringDecoder.DecodeString(2001820367)
+            Else
+                GetToggleButton().Image = ImageResources.GetBitmap08()
+                GetToggleButton().Text = StringDecoder.DecodeString(2001819690)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    '=============================================================
+    ' OnToggleButtonClick
+    '=============================================================
+
+    '*************************************************************
+    '  Toggles the active state of the controller
+    '*************************************************************
+    Private Sub OnToggleButtonClick(sender As Object, e As EventArgs)
+        Try
+            ' Flips the controller between active and inactive; any error is swallowed and leaves
+            ' the state as it was.
+            GetController().SetActive(Not GetController().IsActive())
+        Catch ex As Exception
+
+        End Try
+
+
+    End Sub
+
+    Private Sub UpdateImageSafe()
+        If Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(AddressOf ResetStatusImage))
+        Else
+            ResetStatusImage()
+        End If
+    End Sub
+
+    Private Sub OnStatusButtonClick(sender As Object, e As EventArgs)
+        ' Connects when the system is off and disconnects when it is on. The button text and image
+        ' change only when RefreshStatusPanel runs.
+        If Not GetLocoManager().IsSystemOn() Then
+            GetController().Connect(0)
+        Else
+            GetController().Disconnect()
+        End If
+    End Sub
+
+    '=============================================================
+    ' ResetStatusImage
+    '=============================================================
+
+    '*************************************************************
+    '   updates the image of the status button
+    '*************************************************************
+    Private Sub ResetStatusImage()
+        Try
+            GetStatusButton().Image = ImageResources.GetBitmap10()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs)
+        Dim AboutForm As New MainDialog
+        AboutForm.ShowDialog()
+        AboutForm.Dispose()
+    End Sub
+
+    '=============================================================
+    ' HideControlsOutsideBounds
+    '=============================================================
+    ' Makes sure Buttons, Links and Labels do not appear
+    ' outside the Visible Line
+    '-------------------------------------------------------------
+    Private Sub OnPanelResize(ByVal sender As Object, ByVal e As EventArgs)
+        ' Skipped in the designer so that controls are not hidden while the form is being laid
+        ' out.
+        If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
+    End Sub
+    Private Sub OnPanelLayout(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
+    End Sub
+
+    Private Sub OnPanelSizeChanged(sender As Object, e As EventArgs)
+        If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
+    End Sub
+
+    Private Sub HideControlsOutsideBounds(ByVal e As Control)
+        ' Calculate the min and MaxPosX of the Visible Line
+        Dim min = e.Location.X
+        Dim max = min + e.ClientSize.Width
+        Dim ctrl As Control
+        For Each ctrl In e.Controls
+            ' If a Ctrl is within the Range of the Visible Line show it else hide it.
+            If ctrl.Location.X + ctrl.ClientSize.Width > max Then
+                ctrl.Visible = False
+            Else
+                ctrl.Visible = True
+            End If
+        Next
+
+
+    End Sub
+
+    Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs)
+        ' Mirrors the check box into the shared flag on every change.
+        AppState._isEnabled = GetSaveCheckBox().Checked
+    End Sub
+
+    Private Sub ShowTopMostNotice(sender As Object, e As EventArgs)
+        Dim Alert = New ToolWindowForm
+        ' Shown modeless and kept above other windows. A form opened with Show is disposed when it
+        ' closes, so there is no Dispose here.
+        Alert.TopMost = True
+        Alert.Show()
+    End Sub
+
+    Private Sub ShowConfirmDialog(sender As Object, e As EventArgs)
+        Dim Alert = New SimpleDialog
+        Alert.ShowDialog()
+        Alert.Dispose()
+    End Sub
+
+    Private Sub ShowPointerDialogFour(sender As Object, e As EventArgs)
+        Dim AboutForm As New HsxSettingsForm
+        AboutForm.StartPosition = FormStartPosition.Manual
+        AboutForm.DesktopLocation = Windows.Forms.Control.MousePosition
+        AboutForm.ShowDialog()
+        AboutForm.Dispose()
+    End Sub
+
+#Region "App Window Controls"
+
+    '=============================================================
+    ' OnWindowStateChanged
+    '=============================================================
+    Private Sub OnWindowStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' Resize fires on every size change, but the settings are saved only when the window is
+        ' minimized.
+        If Me.WindowState = FormWindowState.Minimized Then
+            SaveSettingsOnClose()
+        End If
+    End Sub
+
+#End Region
+
+#Region "Keyboard Inputs"
+    '=============================================================
+    ' OnFunctionKeyDown
+    '=============================================================
+    Private Sub OnFunctionKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+
+
+        Select Case e.KeyCode
+
+            Case Keys.Escape
+                ' Escape cancels through the frame builder whatever tab or panel is active.
+                DeviceModule.FrameBuilder.Cancel(False)
+
+            Case Keys.F1
+
+                ' Each function key selects the outlook button and the function tab at the same
+                ' index. The two sets must keep the same order, and each needs at least four
+                ' entries for F1 to F4.
+                GetOutlookBar().Buttons(0).Selected = True
+                GetFunctionTabs().SelectedIndex = 0
+                ' The heading is taken from the button just selected, so it always matches the
+                ' chosen tab.
+                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(0).ToString
+
+
+            Case Keys.F2
+
+                GetOutlookBar().Buttons(1).Selected = True
+                GetFunctionTabs().SelectedIndex = 1
+                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(1).ToString
+
+
+            Case Keys.F3
+
+                GetOutlookBar().Buttons(2).Selected = True
+                GetFunctionTabs().SelectedIndex = 2
+                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(2).ToString
+
+
+            Case Keys.F4
+                GetOutlookBar().Buttons(3).Selected = True
+                GetFunctionTabs().SelectedIndex = 3
+                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(3).ToString
+
+
+        End Select
+
+    End Sub
+#End Region
+
+    Private Sub OnPlaceholderClick(sender As Object, e As EventArgs)
+
+    End Sub
+
+    '=============================================================
+    ' ToggleSystemPanelCollapsed
+    '=============================================================
+
+    '*************************************************************
+    '  Expands or collapses the System panel
+    '*************************************************************
+    Private Sub ToggleSystemPanelCollapsed()
+        ' The arrow shows the panel state: left means expanded and right means collapsed. Any
+        ' other button type leaves both the arrow and the setting unchanged.
+        Select Case GetActionButtonSpec().Type
+            Case PaletteButtonSpecStyle.ArrowRight
+                GetActionButtonSpec().Type = PaletteButtonSpecStyle.ArrowLeft
+                AppSettings.GetSettings().SystemPanelCollapsed = False
+            Case PaletteButtonSpecStyle.ArrowLeft
+                GetActionButtonSpec().Type = PaletteButtonSpecStyle.ArrowRight
+                AppSettings.GetSettings().SystemPanelCollapsed = True
+        End Select
+    End Sub
+
+    '=============================================================
+    ' OnLaunchExternalClick
+    '=============================================================
+
+    '*************************************************************
+    '  Opens the Application Folder on the PC
+    '*************************************************************
+    Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs)
+        Try
+            ' A failure to start the process is written to the log and not shown to the user.
+            Shell(AppInfoProvider.GetInstance().Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)
+        Catch ex As Exception
+            LogModule.LogWriter.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    '=============================================================
+    ' OnConfirmDialogClick
+    '=============================================================
+
+    '*************************************************************
+    '  Closes the window when the dialog is confirmed
+    '*************************************************************
+    Private Sub OnConfirmDialogClick(sender As Object, e As EventArgs)
+        Dim iform As New RegistryValueDialog
+
+        Dim dlgr As DialogResult = iform.ShowDialog()
+
+        ' The loaded flag is set only when the dialog returns OK, and before Close, so the closing
+        ' code can already see it.
+        If dlgr = Windows.Forms.DialogResult.OK Then
+            AppState._isLoaded = True
+            Me.Close()
+        End If
+    End Sub
+
+    '=============================================================
+    ' OnPreferencesClick
+    '=============================================================
+
+    '*************************************************************
+    '  Opens the preferences form
+    '*************************************************************
+    Private Sub OnPreferencesClick(sender As Object, e As EventArgs)
+        Dim iform As New PreferencesDialog
+
+        Dim dlgr As DialogResult = iform.ShowDialog()
+
+        iform.Dispose()
+    End Sub
+
+End Class

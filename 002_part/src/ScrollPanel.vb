@@ -1,0 +1,139 @@
+''' <summary>
+''' Side panel of five setup buttons. Each button's enabled state follows one device flag read from
+''' RMX.
+''' </summary>
+Public NotInheritable Class ScrollPanel
+
+#Region " Fields "
+
+    'required fields
+    Private WithEvents RMX As DeviceModule.Commands = AppState.GetRmxStore()
+
+#End Region
+
+#Region " Event Handlers "
+
+    Private Sub openRMXEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton1.Click
+        Dim frm As New PositionedSettingsDialog
+        ' Manual placement keeps the location set next, so the dialog opens at the mouse cursor,
+        ' in screen coordinates.
+        frm.StartPosition = FormStartPosition.Manual
+        frm.DesktopLocation = MousePosition
+        frm.ShowDialog()
+        frm = Nothing
+    End Sub
+
+    Private Sub openLineEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
+        Dim frm As New HsxSettingsForm
+        frm.StartPosition = FormStartPosition.Manual
+        frm.DesktopLocation = MousePosition
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub openEquipEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton3.Click
+        Dim frm As New VrmxSettingsForm
+        frm.StartPosition = FormStartPosition.Manual
+        frm.DesktopLocation = MousePosition
+        frm.ShowDialog()
+        frm = Nothing
+    End Sub
+
+    Private Sub openPartEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
+        Dim frm As New VsxSettingsForm
+        frm.StartPosition = FormStartPosition.Manual
+        frm.DesktopLocation = MousePosition
+        frm.ShowDialog()
+        frm = Nothing
+    End Sub
+
+    Private Sub openTreeEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton5.Click
+        Dim frm As New PreferencesDialog
+        Dim result As DialogResult = frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+#End Region
+
+#Region " Threading "
+
+    Private Sub ThreadingUpdateUIHandleRMX()
+        ' Any exception is discarded, so a failed update leaves the buttons as they were.
+        Try
+            ' The update is marshalled to the UI thread only while the panel is visible. When
+            ' hidden, it runs on the calling thread.
+            If Visible AndAlso InvokeRequired Then
+                Invoke(New MethodInvoker(AddressOf UpdateUIHandleRMX))
+            Else
+                UpdateUIHandleRMX()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ThreadingUpdateUIHandleLines()
+        Try
+            If Visible AndAlso InvokeRequired Then
+                Invoke(New MethodInvoker(AddressOf UpdateUIHandleLines))
+            Else
+                UpdateUIHandleLines()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ThreadingUpdateUIHandleEquipment()
+        Try
+            If Visible AndAlso InvokeRequired Then
+                Invoke(New MethodInvoker(AddressOf UpdateUIHandleEquipment))
+            Else
+                UpdateUIHandleEquipment()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ThreadingUpdateUIHandleParts()
+        Try
+            If Visible AndAlso InvokeRequired Then
+                Invoke(New MethodInvoker(AddressOf UpdateUIHandleParts))
+            Else
+                UpdateUIHandleParts()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub UpdateUIHandleRMX()
+        ' Buttons 1 and 5 stay usable only while the device is not connected.
+        KryptonButton1.Enabled = Not RMX.GetConnectedFlag()
+        KryptonButton5.Enabled = Not RMX.GetConnectedFlag()
+    End Sub
+
+    Private Sub UpdateUIHandleLines()
+        KryptonButton3.Enabled = Not RMX.GetBusyFlag()
+    End Sub
+
+    Private Sub UpdateUIHandleEquipment()
+        KryptonButton4.Enabled = Not RMX.GetReadyFlag()
+    End Sub
+
+    Private Sub UpdateUIHandleParts()
+        KryptonButton2.Enabled = Not RMX.GetErrorFlag()
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Each device event refreshes only its own buttons. Error updates buttons 1 and 5, timeout
+    ''' updates button 2, disconnect updates button 3 and connect updates button 4.
+    ''' </summary>
+    Private Sub ScrollPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'event handles - threading
+        DeviceModule.Commands.AddError(AddressOf ThreadingUpdateUIHandleRMX)
+        DeviceModule.Commands.AddTimedOut(AddressOf ThreadingUpdateUIHandleParts)
+        DeviceModule.Commands.AddDisconnected(AddressOf ThreadingUpdateUIHandleLines)
+        DeviceModule.Commands.AddConnected(AddressOf ThreadingUpdateUIHandleEquipment)
+    End Sub
+
+End Class

@@ -1,0 +1,83 @@
+Partial Friend NotInheritable Class VrmxSettingsForm
+
+    Public Sub New()
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+    Private Sub SaveVRMXSettings()
+
+        AppSettings.GetSettings().VRMXAutoConnect = AutoConnectCheckBox.Checked
+        AppSettings.GetSettings().VRMXEventHandling = EventHandlingCheckBox.Checked
+        AppSettings.GetSettings().VRMXPort = PortComboBox.Text
+        ' CInt needs a selected baud rate; an empty Text throws here.
+        AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
+
+        AppSettings.GetSettings().Save()
+
+    End Sub
+
+    Private Sub LoadVRMXSettings()
+
+        AutoConnectCheckBox.Checked = AppSettings.GetSettings().VRMXAutoConnect
+        EventHandlingCheckBox.Checked = AppSettings.GetSettings().VRMXEventHandling
+
+        ' Clearing first keeps a reload from listing the entries twice.
+        PortComboBox.Items.Clear()
+        BaudRateComboBox.Items.Clear()
+
+        For Each s As String In DeviceModule.DeviceChannel.GetPortNames()
+            PortComboBox.Items.Add(s)
+        Next
+
+        ' If the stored port is not among the present ports, no item is selected. A match fires
+        ' SelectedIndexChanged, which writes the same value back.
+        PortComboBox.Text = AppSettings.GetSettings().VRMXPort
+        ' Items must be added before Text is set, because a drop-down list can only show a value
+        ' that is one of its items.
+        BaudRateComboBox.Items.AddRange(DeviceModule.DeviceChannel.GetBaudRates())
+        BaudRateComboBox.Text = CStr(AppSettings.GetSettings().VRMXBaudRate)
+
+
+    End Sub
+
+    Private Sub VrmxSettingsForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+
+        LoadVRMXSettings()
+
+    End Sub
+
+    Private Sub AutoConnectCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles AutoConnectCheckBox.CheckedChanged
+
+        AppSettings.GetSettings().VRMXAutoConnect = AutoConnectCheckBox.Checked
+
+    End Sub
+
+    Private Sub EventHandlingCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles EventHandlingCheckBox.CheckedChanged
+
+        AppSettings.GetSettings().VRMXEventHandling = EventHandlingCheckBox.Checked
+
+    End Sub
+
+    Private Sub PortComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PortComboBox.SelectedIndexChanged
+
+        AppSettings.GetSettings().VRMXPort = PortComboBox.Text
+
+    End Sub
+
+    Private Sub BaudRateComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BaudRateComboBox.SelectedIndexChanged
+
+        AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
+
+    End Sub
+
+    Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
+
+        SaveVRMXSettings()
+        Me.Close()
+
+    End Sub
+End Class
