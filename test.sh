@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Builds both parts, the stand-ins and the tests, then runs the tests under Mono and a virtual X
+# display.
+set -euo pipefail
+cd "$(dirname "$0")"
+for s in stubs/*/build.sh; do [ -f "$s" ] && bash "$s"; done
+dotnet build RMX.slnx -nologo -v q
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+export MONO_IOMAP=all
+xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/Tests.dll -parallel none
