@@ -4,6 +4,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 for s in stubs/*/build.sh; do [ -f "$s" ] && bash "$s"; done
+export LD_LIBRARY_PATH="$PWD/stubs/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 dotnet build RMX.slnx -nologo -v q
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
