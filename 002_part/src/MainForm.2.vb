@@ -10,90 +10,90 @@ Partial Friend NotInheritable Class MainForm
     ''' clauses. Assigning another control to the field moves those handlers to the new control, and
     ''' setting it to Nothing detaches them.
     ''' </summary>
-    Private WithEvents _mainToolStripContainer As System.Windows.Forms.ToolStripContainer
-    Private WithEvents _splitContainerMain As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-    Private WithEvents _panelMain As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Private WithEvents _navigatorTabsLeft As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
-    Private WithEvents _tabLeftOne As System.Windows.Forms.TabPage
-    Private WithEvents _tabLeftTwo As System.Windows.Forms.TabPage
-    Private WithEvents _outlookBar As AC.ExtendedRenderer.Navigator.OutlookBar
-    Private WithEvents _headerCollapser As ComponentFactory.Krypton.Toolkit.KryptonHeader
-    Private WithEvents _headerGroupMain As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Private WithEvents _navigatorTabsRight As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
-    Private WithEvents _tabRightOne As System.Windows.Forms.TabPage
-    Private WithEvents _tabRightTwo As System.Windows.Forms.TabPage
-    Private WithEvents _menuStrip As System.Windows.Forms.MenuStrip
-    Private WithEvents _fileMenu As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents _closeMenu As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MainContainer As System.Windows.Forms.ToolStripContainer
+    Private WithEvents SplitContainer As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Private WithEvents ContentPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Private WithEvents NavigatorTabs As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
+    Private WithEvents FirstTab As System.Windows.Forms.TabPage
+    Private WithEvents SecondTab As System.Windows.Forms.TabPage
+    Private WithEvents OutlookBar As AC.ExtendedRenderer.Navigator.OutlookBar
+    Private WithEvents TopHeader As ComponentFactory.Krypton.Toolkit.KryptonHeader
+    Private WithEvents LBGroup As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private WithEvents SecondNavigatorTabs As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
+    Private WithEvents ThirdTab As System.Windows.Forms.TabPage
+    Private WithEvents FourthTab As System.Windows.Forms.TabPage
+    Private WithEvents MainMenu As System.Windows.Forms.MenuStrip
+    Private WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' From here on the fields are Friend rather than Private, so any type in the assembly can
     ''' reach these controls. Narrowing or renaming them can break code outside this form.
     ''' </summary>
-    Friend WithEvents _statusStrip As System.Windows.Forms.StatusStrip
-    Friend WithEvents _headerGroupOne As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _buttonSpecHeaderThree As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _headerGroupTwo As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _connectDisconnectMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _rmxSystemMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sxSystemMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _virtualRmxInterfaceMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _virtualSxInterfaceMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _separatorOne As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _databaseMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _editMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _printLocoListMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _settingsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusBar As System.Windows.Forms.StatusStrip
+    Friend WithEvents BottomHeaderGroup As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents SpecHeaderGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents SideHeaderGroup As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PageSetupMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecentMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' A ToolStripItem belongs to one owner at a time, so offering the same choice in a second menu
     ''' needs a separate item like these. Checked and enabled state is not shared between such
     ''' copies.
     ''' </summary>
-    Friend WithEvents _rmxSystemMenuTwo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sxSystemMenuTwo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _virtualRmxInterfaceMenuTwo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _virtualSxInterfaceMenuTwo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _helpMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _designMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2007BlueMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2007SilverMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2007BlackMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2003Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _systemThemeMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sparkleBlueMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sparkleOrangeMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sparklePurpleMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _buttonSpecHeaderTwo As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _panelOne As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents ZoomMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomInMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomOutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomResetMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mmiInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RedoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolbarSpecGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents LowerPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
     ''' <summary>
     ''' The nine tiles are separate fields rather than an array, so a handler for all of them must
     ''' name each one in its Handles list.
     ''' </summary>
-    Friend WithEvents _switcherOne As StatusTile
-    Friend WithEvents _switcherTwo As StatusTile
-    Friend WithEvents _switcherThree As StatusTile
-    Friend WithEvents _switcherFour As StatusTile
-    Friend WithEvents _switcherFive As StatusTile
-    Friend WithEvents _switcherSix As StatusTile
-    Friend WithEvents _switcherSeven As StatusTile
-    Friend WithEvents _switcherEight As StatusTile
-    Friend WithEvents _switcherNine As StatusTile
-    Friend WithEvents _panelTwo As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents _locoOne As MonthlyScheduleControl
-    Friend WithEvents _centralControlOne As RemoteControlPanel
-    Private WithEvents _buttonSpecAnyOne As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
-    Friend WithEvents _buttonSpecHeaderOne As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _headerGroupThree As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _buttonSpecHeaderFour As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _panelThree As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents _busMonitorOne As BusMonitor
-    Friend WithEvents _centralControlSmallOne As StatusPanelControl
-    Friend WithEvents _separatorTwo As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _tabsViewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _separatorThree As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _operationMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _monitorViewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _switchPultViewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _drivePultViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FirstPage As StatusTile
+    Friend WithEvents SecondPage As StatusTile
+    Friend WithEvents ThirdPage As StatusTile
+    Friend WithEvents FourthPage As StatusTile
+    Friend WithEvents FifthPage As StatusTile
+    Friend WithEvents SixthPage As StatusTile
+    Friend WithEvents SeventhPage As StatusTile
+    Friend WithEvents EighthPage As StatusTile
+    Friend WithEvents NinthPage As StatusTile
+    Friend WithEvents FooterPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents DetailsPane As MonthlyScheduleControl
+    Friend WithEvents ProgressView As RemoteControlPanel
+    Private WithEvents ActionButtonSpec As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents ToolbarHeaderGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ListHeaderGroup As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents ListSpecGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ListPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents GroupItems As BusMonitor
+    Friend WithEvents SettingsItems As StatusPanelControl
+    Friend WithEvents ToolbarSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GridLinesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ShowRulersMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowStatusMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowToolbarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastMenuItem As System.Windows.Forms.ToolStripMenuItem
 #End Region
 
 End Class

@@ -1,55 +1,57 @@
 Partial Friend NotInheritable Class MainForm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Friend WithEvents _headerGroupFour As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _buttonSpecHeaderFive As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _panelFour As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents _locoSeven As MonthlyScheduleControl
-    Friend WithEvents _tabPageFourB As System.Windows.Forms.TabPage
-    Friend WithEvents _headerGroupFive As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _locoSix As MonthlyScheduleControl
-    Friend WithEvents _locoFive As MonthlyScheduleControl
-    Friend WithEvents _locoFour As MonthlyScheduleControl
-    Friend WithEvents _locoThree As MonthlyScheduleControl
-    Friend WithEvents _locoTwo As MonthlyScheduleControl
-    Friend WithEvents _locoTwelve As MonthlyScheduleControl
-    Friend WithEvents _locoEleven As MonthlyScheduleControl
-    Friend WithEvents _locoTen As MonthlyScheduleControl
-    Friend WithEvents _locoNine As MonthlyScheduleControl
-    Friend WithEvents _locoEight As MonthlyScheduleControl
-    Friend WithEvents _tabPageThreeB As System.Windows.Forms.TabPage
-    Friend WithEvents _locoTable As LocoEditor
-    Friend WithEvents _decoderProgrammer As DecoderProgrammer
-    Friend WithEvents _buttonSpecHeaderSix As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _panelFive As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents _headerGroupSix As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents _buttonSpecHeaderSeven As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents _panelSix As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents _functionProgrammer As ModeSwitchView
-    Friend WithEvents _switchPanel As CentralHeaderView
-    Friend WithEvents _systemOptions As ScrollPanel
-    Friend WithEvents _joystickMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _debugModeMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _lastTestMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _toolMenuItemOne As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _infoMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _drivePultTwoViewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _customQueryMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _pcRemoteMaintenanceMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2010BlueMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2010SilverMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _office2010BlackMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _statusLabel As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents _progressBar As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents _changeLicenseMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _separatorFour As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _sortLocoListMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _startToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _connectToolButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents kpnl_LoGDirect As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents BHGLoco_Direct As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents kryptonPanelLoco As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents bHGLokdirect6 As MonthlyScheduleControl
+    Friend WithEvents tabControl_Loco As System.Windows.Forms.TabPage
+    Friend WithEvents grpBox_Weichen As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents bHGLokFunk1 As MonthlyScheduleControl
+    Friend WithEvents bHGLokFunk2 As MonthlyScheduleControl
+    Friend WithEvents bHGLokFunk3 As MonthlyScheduleControl
+    Friend WithEvents bHGLokFunk4 As MonthlyScheduleControl
+    Friend WithEvents bHGLokFunk5 As MonthlyScheduleControl
+    Friend WithEvents bHGlokdirect1 As MonthlyScheduleControl
+    Friend WithEvents bHGLokdirect2 As MonthlyScheduleControl
+    Friend WithEvents bHGLokdirect3 As MonthlyScheduleControl
+    Friend WithEvents bHGLokdirect4 As MonthlyScheduleControl
+    Friend WithEvents bHGLokdirect5 As MonthlyScheduleControl
+    Friend WithEvents tap_Routen As System.Windows.Forms.TabPage
+    Friend WithEvents ucRoute As LocoEditor
+    Friend WithEvents ucTurnout As DecoderProgrammer
+    Friend WithEvents BHGWeichen As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents pnl_Turnout As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents grpBoxSignal As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Friend WithEvents BHGSignal As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents pnl_Signal As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents ucSignals As ModeSwitchView
+    Friend WithEvents ucLocoBild As CentralHeaderView
+    Friend WithEvents ucGleisBild As ScrollPanel
+    Friend WithEvents tstStopAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mmiLogTimespanOnOff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeTimeSpanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeMobilePCtoDisplayToolbar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Locoboard2MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mmiLocobase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RMXPCZTooltipsAktivToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportFirstMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportSecondMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportThirdMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents miProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents RMXPCZToolbarSpeicherortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SortSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mmiLocoAlpha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiStop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MachineStop As System.Windows.Forms.ToolStripButton
     Private WithEvents _rmxConnection As DeviceModule.Commands
     Private WithEvents _cuConnection As DeviceModule.PortSettings
 
     Private Sub OnMainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
+        AppState.GetManager().GlobalPaletteMode = My.Settings.KGlobalPalette
+        Call New AppState.LocoNumberPersister().LoadLocoNumbers()
         ApplyLoadedSettings()
         LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001855237))
         GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
@@ -59,7 +61,7 @@ Partial Friend NotInheritable Class MainForm
             ' click does not run OnPanelToggleEvent.
             GetActionButtonSpec.PerformClick()
         End If
-        AddHandler GetActionButtonSpec.Click, AddressOf OnPanelToggleEvent
+        AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
         ' These subscriptions are made on the shared Commands type rather than on an instance, so
         ' each one needs a matching removal when the form closes.
         DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
@@ -75,7 +77,7 @@ Partial Friend NotInheritable Class MainForm
         If LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Demo Then
             titleSuffix = StringDecoder.DecodeString(2001855291)
             ' Demo licences never see the debug mode menu.
-            _debugModeMenu.Visible = False
+            mmiLogTimespanOnOff.Visible = False
         End If
         ' The arguments are passed in the order major, minor, suffix. The suffix stays empty
         ' unless the licence is Demo.
@@ -87,7 +89,7 @@ Partial Friend NotInheritable Class MainForm
         GetListHeaderGroup.Visible = My.Settings.MonitorVisible
         GetBottomHeaderGroup.Visible = My.Settings.SwitchboardVisible
         GetLocoboardHeaderGroup.Visible = My.Settings.LocoboardVisible
-        _headerGroupFour.Visible = My.Settings.Locoboard2Visible
+        kpnl_LoGDirect.Visible = My.Settings.Locoboard2Visible
         GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
         GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
         GetGroupItems.SetRmxMode(My.Settings.MonitorRMXMode)
@@ -104,7 +106,7 @@ Partial Friend NotInheritable Class MainForm
         UpdateSecondButtonSafe()
         HideControlsOutsideBounds(GetLowerPanel)
         HideControlsOutsideBounds(GetFooterPanel)
-        HideControlsOutsideBounds(_panelFour)
+        HideControlsOutsideBounds(kryptonPanelLoco)
         ' The nine watchdog pages map one to one onto the settings WDActiveBus1..9 and WDAddr1..9.
         ' This order must match SaveSettingsOnClose.
         GetFirstPage.SetActiveBus(My.Settings.WDActiveBus1)
@@ -128,13 +130,14 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButtonAlt))
+        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
         DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
-        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanelAlt))
-        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButtonAlt))
-        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButtonAlt))
-        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButtonAlt))
+        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
+        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
+        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
+        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
         ' Settings are saved only after the device handlers are removed.
+        Call New AppState.LocoNumberPersister().SaveLocoNumbers()
         SaveSettingsOnClose()
     End Sub
 
@@ -173,13 +176,13 @@ Partial Friend NotInheritable Class MainForm
         My.Settings.Save()
     End Sub
 
-    Private Sub OnLayoutTimerTick(sender As Object, e As EventArgs)
+    Private Sub OnLayoutTimerTick(sender As Object, e As EventArgs) Handles ActionButtonSpec.Click
         ' The returned value is kept and passed back in on the next tick, so each tick works from
         ' the previous result.
         _isBusy = SetCompactLayout(_isBusy)
     End Sub
 
-    Private Sub OnOutlookBarSelectionChanged(sender As Object, e As EventArgs)
+    Private Sub OnOutlookBarSelectionChanged(sender As Object, e As EventArgs) Handles OutlookBar.SelectedButtonChanged
         Dim bar As AC.ExtendedRenderer.Navigator.OutlookBar = DirectCast(sender, AC.ExtendedRenderer.Navigator.OutlookBar)
         ' The visible tab follows the button's BuddyPage2. The heading is then set the same way as
         ' at load, keeping title and content in step.

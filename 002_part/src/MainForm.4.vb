@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region "Button Clicks"
-    Private Sub OnCloseButtonClick(sender As Object, e As EventArgs)
+    Private Sub OnCloseButtonClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         Me.Close()
     End Sub
 
@@ -62,56 +62,56 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Sets the global palette mode and stores it in the settings
     '*************************************************************
-    Private Sub ApplyPaletteMode5(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode5(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
         ' The setting is read back from the manager, so it stores the mode the manager actually
         ' holds. Every ApplyPaletteMode handler follows this same pattern.
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs) Handles FindMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs) Handles CutMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleBlue
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleOrange
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs)
+    Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparklePurple
         AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows or hides the settings items and selects the tab
     '*************************************************************
-    Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
         Dim showing As Boolean = GetGridLinesMenuItem().Checked
         GetSettingsItems().Visible = showing
         ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
@@ -143,7 +143,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows or hides the list panel
     '*************************************************************
-    Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
         ' while the item is checked.
         GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
@@ -156,7 +156,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows or hides the bottom panel
     '*************************************************************
-    Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
         GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
     End Sub
 
@@ -167,7 +167,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows or hides the third panel
     '*************************************************************
-    Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
         GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
     End Sub
 
@@ -178,7 +178,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows or hides the fourth panel
     '*************************************************************
-    Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
         GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
     End Sub
 
@@ -189,12 +189,12 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  sort the loco list alphabetically
     '*************************************************************
-    Private Sub SaveLocoAlphaSorting(sender As Object, e As EventArgs)
+    Private Sub SaveLocoAlphaSorting(sender As Object, e As EventArgs) Handles mmiLocoAlpha.Click
         ' Sorts only when the setting actually changes, so unchecking and rechecking to the same
         ' value does not re-sort the list.
         If AppSettings.GetSettings().LocoAlphaSorting <> GetAlphaSortMenuItem().Checked Then
             AppSettings.GetSettings().LocoAlphaSorting = GetAlphaSortMenuItem().Checked
-            GetLocoManager().LocoQuickSort()
+            GetLocoManager().QueueRefreshNotify()
         End If
     End Sub
 
@@ -205,7 +205,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogOne(sender As Object, e As EventArgs)
+    Private Sub ShowPointerDialogOne(sender As Object, e As EventArgs) Handles ZoomOutMenuItem.Click
         Dim AlertForm As New VrmxSettingsForm
         ' Manual start position is needed for DesktopLocation to take effect; the mouse position
         ' is in screen coordinates, so the dialog opens at the pointer.
@@ -224,7 +224,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogTwo(sender As Object, e As EventArgs)
+    Private Sub ShowPointerDialogTwo(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click
         Dim AlertForm As New PositionedSettingsDialog
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -239,7 +239,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogThree(sender As Object, e As EventArgs)
+    Private Sub ShowPointerDialogThree(sender As Object, e As EventArgs) Handles ZoomResetMenuItem.Click
         Dim AlertForm As New VsxSettingsForm
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -296,7 +296,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             ' When the system is on, the toggle button text and image are refreshed too. An
             ' exception at any step skips the enable updates after it.
-            If GetLocoManager().IsSystemOn() Then
+            If GetLocoManager().GetConnectedFlag() Then
                 GetStatusButton().Text = StringDecoder.DecodeString(2001826586)
                 GetStatusButton().Image = ImageResources.GetBitmap04()
                 RefreshToggleButton()
@@ -307,11 +307,11 @@ Partial Friend NotInheritable Class MainForm
 
             ' The toggle button works only while the system is on. The zoom, import, logo and full
             ' screen items work only while it is off.
-            GetToggleButton().Enabled = GetLocoManager().IsSystemOn()
-            GetZoomMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
-            GetImportMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
-            GetLogoMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
-            GetFullScreenMenuItem().Enabled = Not GetLocoManager().IsSystemOn()
+            GetToggleButton().Enabled = GetLocoManager().GetConnectedFlag()
+            GetZoomMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetImportMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetLogoMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetFullScreenMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
         Catch ex As Exception
 
         End Try
@@ -319,15 +319,15 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateFirstButtonEnabled()
-        GetZoomOutMenuItem().Enabled = Not GetLocoManager().IsCvOSTaskRunning()
+        GetZoomOutMenuItem().Enabled = Not GetLocoManager().GetBusyFlag()
     End Sub
 
     Private Sub UpdateSecondButtonEnabled()
-        GetZoomResetMenuItem().Enabled = Not GetLocoManager().IsReadAllRunning()
+        GetZoomResetMenuItem().Enabled = Not GetLocoManager().GetReadyFlag()
     End Sub
 
     Private Sub UpdateThirdButtonEnabled()
-        GetZoomInMenuItem().Enabled = Not GetLocoManager().IsWriteAllRunning()
+        GetZoomInMenuItem().Enabled = Not GetLocoManager().GetErrorFlag()
     End Sub
 
     Private Sub RefreshToggleButtonSafe()
@@ -372,7 +372,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Toggles the active state of the controller
     '*************************************************************
-    Private Sub OnToggleButtonClick(sender As Object, e As EventArgs)
+    Private Sub OnToggleButtonClick(sender As Object, e As EventArgs) Handles tsmiStop.Click
         Try
             ' Flips the controller between active and inactive; any error is swallowed and leaves
             ' the state as it was.
@@ -392,10 +392,10 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnStatusButtonClick(sender As Object, e As EventArgs)
+    Private Sub OnStatusButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
         ' Connects when the system is off and disconnects when it is on. The button text and image
         ' change only when RefreshStatusPanel runs.
-        If Not GetLocoManager().IsSystemOn() Then
+        If Not GetLocoManager().GetConnectedFlag() Then
             GetController().Connect(0)
         Else
             GetController().Disconnect()
@@ -419,7 +419,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs)
+    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
         Dim AboutForm As New MainDialog
         AboutForm.ShowDialog()
         AboutForm.Dispose()
@@ -431,16 +431,16 @@ Partial Friend NotInheritable Class MainForm
     ' Makes sure Buttons, Links and Labels do not appear
     ' outside the Visible Line
     '-------------------------------------------------------------
-    Private Sub OnPanelResize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPanelResize(ByVal sender As Object, ByVal e As EventArgs) Handles LowerPanel.Resize
         ' Skipped in the designer so that controls are not hidden while the form is being laid
         ' out.
         If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
     End Sub
-    Private Sub OnPanelLayout(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPanelLayout(ByVal sender As Object, ByVal e As EventArgs) Handles FooterPanel.Layout
         If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
     End Sub
 
-    Private Sub OnPanelSizeChanged(sender As Object, e As EventArgs)
+    Private Sub OnPanelSizeChanged(sender As Object, e As EventArgs) Handles kryptonPanelLoco.SizeChanged
         If Not Me.DesignMode Then HideControlsOutsideBounds(DirectCast(sender, Control))
     End Sub
 
@@ -461,12 +461,12 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs)
+    Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
         ' Mirrors the check box into the shared flag on every change.
         AppState._isEnabled = GetSaveCheckBox().Checked
     End Sub
 
-    Private Sub ShowTopMostNotice(sender As Object, e As EventArgs)
+    Private Sub ShowTopMostNotice(sender As Object, e As EventArgs) Handles ChangeTimeSpanToolStripMenuItem.Click
         Dim Alert = New ToolWindowForm
         ' Shown modeless and kept above other windows. A form opened with Show is disposed when it
         ' closes, so there is no Dispose here.
@@ -474,13 +474,13 @@ Partial Friend NotInheritable Class MainForm
         Alert.Show()
     End Sub
 
-    Private Sub ShowConfirmDialog(sender As Object, e As EventArgs)
+    Private Sub ShowConfirmDialog(sender As Object, e As EventArgs) Handles ChangeMobilePCtoDisplayToolbar.Click
         Dim Alert = New SimpleDialog
         Alert.ShowDialog()
         Alert.Dispose()
     End Sub
 
-    Private Sub ShowPointerDialogFour(sender As Object, e As EventArgs)
+    Private Sub ShowPointerDialogFour(sender As Object, e As EventArgs) Handles ZoomInMenuItem.Click
         Dim AboutForm As New HsxSettingsForm
         AboutForm.StartPosition = FormStartPosition.Manual
         AboutForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -584,7 +584,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Opens the Application Folder on the PC
     '*************************************************************
-    Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs)
+    Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
         Try
             ' A failure to start the process is written to the log and not shown to the user.
             Shell(AppInfoProvider.GetInstance().Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)
@@ -600,7 +600,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Closes the window when the dialog is confirmed
     '*************************************************************
-    Private Sub OnConfirmDialogClick(sender As Object, e As EventArgs)
+    Private Sub OnConfirmDialogClick(sender As Object, e As EventArgs) Handles RMXPCZToolbarSpeicherortToolStripMenuItem.Click
         Dim iform As New RegistryValueDialog
 
         Dim dlgr As DialogResult = iform.ShowDialog()
@@ -620,7 +620,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Opens the preferences form
     '*************************************************************
-    Private Sub OnPreferencesClick(sender As Object, e As EventArgs)
+    Private Sub OnPreferencesClick(sender As Object, e As EventArgs) Handles tstStopAll.Click
         Dim iform As New PreferencesDialog
 
         Dim dlgr As DialogResult = iform.ShowDialog()

@@ -50,3 +50,11 @@ Public NotInheritable Class PaletteAwareControl
     End Sub
 
 End Class
+
+''' <summary>
+''' The form-like base of PaletteAwareControl, with the event its DefaultEvent names.
+''' </summary>
+Public Class PaletteControlBase
+    Inherits Form
+    Public Event ValueChanged As EventHandler
+End Class

@@ -6,3 +6,10 @@ Partial Friend NotInheritable Class ToolWindowForm
     End Sub
 
 End Class
+
+''' <summary>
+''' The panel ToolWindowForm hosts.
+''' </summary>
+Friend NotInheritable Class ControlHost
+    Inherits UserControl
+End Class
