@@ -125,6 +125,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
         Dim showing As Boolean = GetGridLinesMenuItem().Checked
+        AppSettings.GetSettings().CentralHeaderVisible = showing
         GetSettingsItems().Visible = showing
         ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
         ' when they are hidden.
@@ -145,7 +146,9 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
-        ' while the item is checked.
+        ' while the item is checked. The setting is written first: the panel's binding to it only
+        ' starts once the panel is created, and then takes the setting's value.
+        AppSettings.GetSettings().MonitorVisible = GetShowStatusMenuItem().Checked
         GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
     End Sub
 
@@ -157,6 +160,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the bottom panel
     '*************************************************************
     Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
+        AppSettings.GetSettings().SwitchboardVisible = GetShowToolbarMenuItem().Checked
         GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
     End Sub
 
@@ -168,6 +172,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the third panel
     '*************************************************************
     Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
+        AppSettings.GetSettings().LocoboardVisible = GetLastMenuItem().Checked
         GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
     End Sub
 
@@ -179,6 +184,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the fourth panel
     '*************************************************************
     Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
+        AppSettings.GetSettings().Locoboard2Visible = GetFourthPanelMenuItem().Checked
         GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
     End Sub
 

@@ -8,11 +8,12 @@ Friend NotInheritable Class MonthlyScheduleControl
     Inherits UserControl
 
     Private WithEvents RMX As DeviceModule.Commands = AppState.GetRmxStore()
-    Private ReadOnly _recordLabel As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.ControlText}
+    Private ReadOnly _recordLabel As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.ControlText, .BackColor = SystemColors.Window}
     Private _slot As Integer
     Private _loco As Integer
 
     Public Sub New()
+        BorderStyle = BorderStyle.FixedSingle
         Controls.Add(_recordLabel)
     End Sub
 

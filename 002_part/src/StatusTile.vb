@@ -9,7 +9,7 @@ Friend NotInheritable Class StatusTile
     Private WithEvents SX As New DeviceModule.BitStore
     Private WithEvents _busBox As New NumericUpDown With {.Maximum = 16, .Dock = DockStyle.Top}
     Private WithEvents _addressBox As New NumericUpDown With {.Maximum = 127, .Dock = DockStyle.Top}
-    Private ReadOnly _valueLabel As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.ControlText}
+    Private ReadOnly _valueLabel As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.ControlText, .BackColor = SystemColors.Window}
     ''' <summary>
     ''' Copies of the two boxes, so store events from other threads never read the controls.
     ''' </summary>
@@ -21,6 +21,7 @@ Friend NotInheritable Class StatusTile
     Private _offset As Integer
 
     Public Sub New()
+        BorderStyle = BorderStyle.FixedSingle
         Controls.Add(_valueLabel)
         Controls.Add(_addressBox)
         Controls.Add(_busBox)

@@ -1,0 +1,41 @@
+Public Class DialogTests
+
+    ' the central settings dialog saves port, baud rate and the four flags and shows them again
+    <Fact>
+    Public Sub CentralSettingsRoundTrip()
+        Dim dialog As New PositionedSettingsDialog
+        dialog.Show()
+        dialog.BaudRateComboBox.Text = "19200"
+        dialog.WatchDogCheckBox.Checked = True
+        dialog.SaveRMX0CheckBox.Checked = False
+        dialog.SaveRMX1CheckBox.Checked = True
+        dialog.StopOnDisconnectCheckBox.Checked = True
+        Dim port As String = dialog.PortComboBox.Text
+        dialog.OkButton.PerformClick()
+        AppSettings.GetSettings().Reload()
+        Assert.Equal(19200, AppSettings.GetSettings().RMXBaudRate)
+        Assert.True(AppSettings.GetSettings().RMXWatchDog)
+        dialog = New PositionedSettingsDialog
+        Try
+            dialog.Show()
+            Assert.Equal(port, dialog.PortComboBox.Text)
+            Assert.Equal("19200", dialog.BaudRateComboBox.Text)
+            Assert.Equal({True, False, True, True}, {dialog.WatchDogCheckBox.Checked, dialog.SaveRMX0CheckBox.Checked, dialog.SaveRMX1CheckBox.Checked, dialog.StopOnDisconnectCheckBox.Checked})
+        Finally
+            dialog.Close()
+        End Try
+    End Sub
+
+    ' the licence dialog keeps its update button off for a made-up serial and for an empty one
+    <Fact>
+    Public Sub LicenceDialogRefusesMadeUpAndEmptySerial()
+        Using dialog As New RegistryValueDialog
+            dialog.Show()
+            dialog.KryptonMaskedTextBox1.Text = "123456789012"
+            Assert.False(dialog.KryptonButton2.Enabled)
+            dialog.KryptonMaskedTextBox1.Text = ""
+            Assert.False(dialog.KryptonButton2.Enabled)
+        End Using
+    End Sub
+
+End Class
