@@ -30,10 +30,17 @@ Friend Module AppState
     ''' Upper bound 15 gives sixteen bytes, indices 0 through 15.
     ''' </summary>
     Friend _keyBuffer(15) As Byte
-    Friend _values() As String
+    Friend _values() As String = IO.Ports.SerialPort.GetPortNames()
     Friend _locoStore As New DeviceModule.Commands
     Friend WithEvents wRMX As New DeviceModule.Commands
 
+    Friend Function GetRmxStore() As DeviceModule.Commands
+        Return wRMX
+    End Function
+
+    Friend Function GetManager() As KryptonManager
+        Return KryptonManager1
+    End Function
 
     ''' <summary>
     ''' Copies the twelve remembered loco numbers between user settings and _locoStore, slot n

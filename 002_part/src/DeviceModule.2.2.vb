@@ -9,27 +9,117 @@ Partial Module DeviceModule
         Public Shared Event SourceValueChanged As IndexChangedHandler
         Public Shared Event RowValueChanged As RowValueHandler
         Public Shared Event DisplayValueChanged As DisplayValueHandler
-        Public Shared Event Reloaded As ItemAddedHandler
+        Public Shared Custom Event Reloaded As ItemAddedHandler
+            AddHandler(ByVal value As ItemAddedHandler)
+                _reloaded = [Delegate].Combine(_reloaded, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ItemAddedHandler)
+                _reloaded = [Delegate].Remove(_reloaded, value)
+            End RemoveHandler
+            RaiseEvent(ByRef index As Integer, ByRef value As Integer)
+                If _reloaded IsNot Nothing Then _reloaded.Invoke(index, value)
+            End RaiseEvent
+        End Event
         Public Shared Event IndexChanged As IndexChangedHandler2
         Public Shared Event CountChanged As CountChangedHandler
         Public Shared Event LevelChanged As ErrorHandler
         Public Shared Event StatusChanged As DataReceivedHandler
-        Public Shared Event SessionChanged As SessionHandler
+        Public Shared Custom Event SessionChanged As SessionHandler
+            AddHandler(ByVal value As SessionHandler)
+                _session = [Delegate].Combine(_session, value)
+            End AddHandler
+            RemoveHandler(ByVal value As SessionHandler)
+                _session = [Delegate].Remove(_session, value)
+            End RemoveHandler
+            RaiseEvent(ByRef index As Integer, ByRef value As Integer)
+                If _session IsNot Nothing Then _session.Invoke(index, value)
+            End RaiseEvent
+        End Event
         Public Shared Event StateChanged As ClosedHandler
         Public Shared Event PositionChanged As PairHandler
-        Public Shared Event ListChanged As ListChangedHandler
-        Public Shared Event Reset As GlobalCounterChangedHandler
-        Public Shared Event ModeChanged As GlobalValueChangedHandler
-        Public Shared Event [Error] As ConnectedChangedHandler
+        Public Shared Custom Event ListChanged As ListChangedHandler
+            AddHandler(ByVal value As ListChangedHandler)
+                _listChanged = [Delegate].Combine(_listChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ListChangedHandler)
+                _listChanged = [Delegate].Remove(_listChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByRef index As Integer, ByRef title As String)
+                If _listChanged IsNot Nothing Then _listChanged.Invoke(index, title)
+            End RaiseEvent
+        End Event
+        Public Shared Custom Event Reset As GlobalCounterChangedHandler
+            AddHandler(ByVal value As GlobalCounterChangedHandler)
+                _globalCounterChangedHandler = [Delegate].Combine(_globalCounterChangedHandler, value)
+            End AddHandler
+            RemoveHandler(ByVal value As GlobalCounterChangedHandler)
+                _globalCounterChangedHandler = [Delegate].Remove(_globalCounterChangedHandler, value)
+            End RemoveHandler
+            RaiseEvent(ByRef value As Integer)
+                If _globalCounterChangedHandler IsNot Nothing Then _globalCounterChangedHandler.Invoke(value)
+            End RaiseEvent
+        End Event
+        Public Shared Custom Event ModeChanged As GlobalValueChangedHandler
+            AddHandler(ByVal value As GlobalValueChangedHandler)
+                _globalValueChangedHandler = [Delegate].Combine(_globalValueChangedHandler, value)
+            End AddHandler
+            RemoveHandler(ByVal value As GlobalValueChangedHandler)
+                _globalValueChangedHandler = [Delegate].Remove(_globalValueChangedHandler, value)
+            End RemoveHandler
+            RaiseEvent(ByRef value As Integer)
+                If _globalValueChangedHandler IsNot Nothing Then _globalValueChangedHandler.Invoke(value)
+            End RaiseEvent
+        End Event
+        Public Shared Custom Event [Error] As ConnectedChangedHandler
+            AddHandler(ByVal value As ConnectedChangedHandler)
+                _connectedChangedHandler = [Delegate].Combine(_connectedChangedHandler, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ConnectedChangedHandler)
+                _connectedChangedHandler = [Delegate].Remove(_connectedChangedHandler, value)
+            End RemoveHandler
+            RaiseEvent(ByRef Value As Boolean)
+                If _connectedChangedHandler IsNot Nothing Then _connectedChangedHandler.Invoke(Value)
+            End RaiseEvent
+        End Event
         Public Shared Event Refresh As PauseHandler
         Public Shared Event MapUpdated As BlockWriteHandler
         Public Shared Event BlockUpdated As BlockHandler
         Public Shared Event Started As ResumeHandler
         Public Shared Event Stopped As StopHandler
         Public Shared Event Completed As CompleteHandler
-        Public Shared Event Connected As ConnectedHandler
-        Public Shared Event Disconnected As BusyChangedHandler
-        Public Shared Event TimedOut As ErrorChangedHandler
+        Public Shared Custom Event Connected As ConnectedHandler
+            AddHandler(ByVal value As ConnectedHandler)
+                _connected = [Delegate].Combine(_connected, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ConnectedHandler)
+                _connected = [Delegate].Remove(_connected, value)
+            End RemoveHandler
+            RaiseEvent(ByRef Value As Boolean)
+                If _connected IsNot Nothing Then _connected.Invoke(Value)
+            End RaiseEvent
+        End Event
+        Public Shared Custom Event Disconnected As BusyChangedHandler
+            AddHandler(ByVal value As BusyChangedHandler)
+                _busyChangedHandler = [Delegate].Combine(_busyChangedHandler, value)
+            End AddHandler
+            RemoveHandler(ByVal value As BusyChangedHandler)
+                _busyChangedHandler = [Delegate].Remove(_busyChangedHandler, value)
+            End RemoveHandler
+            RaiseEvent(ByRef Value As Boolean)
+                If _busyChangedHandler IsNot Nothing Then _busyChangedHandler.Invoke(Value)
+            End RaiseEvent
+        End Event
+        Public Shared Custom Event TimedOut As ErrorChangedHandler
+            AddHandler(ByVal value As ErrorChangedHandler)
+                _errorChangedHandler = [Delegate].Combine(_errorChangedHandler, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ErrorChangedHandler)
+                _errorChangedHandler = [Delegate].Remove(_errorChangedHandler, value)
+            End RemoveHandler
+            RaiseEvent(ByRef Value As Boolean)
+                If _errorChangedHandler IsNot Nothing Then _errorChangedHandler.Invoke(Value)
+            End RaiseEvent
+        End Event
         Public Shared Event Closing As ClosingHandler
         Public Shared Event Initialized As CounterResetHandler
         Public Shared Event Message As MessageHandler
@@ -38,6 +128,62 @@ Partial Module DeviceModule
         Public Shared Event Item As GlobalSetHandler
         Public Shared Event CategoryChanged As CategoryChangedHandler
 #End Region
+
+        Public Shared Sub AddError(ByVal handler As ConnectedChangedHandler)
+            AddHandler [Error], handler
+        End Sub
+
+        Public Shared Sub RemoveError(ByVal handler As ConnectedChangedHandler)
+            RemoveHandler [Error], handler
+        End Sub
+
+        Public Shared Sub AddTimedOut(ByVal handler As ErrorChangedHandler)
+            AddHandler TimedOut, handler
+        End Sub
+
+        Public Shared Sub RemoveTimedOut(ByVal handler As ErrorChangedHandler)
+            RemoveHandler TimedOut, handler
+        End Sub
+
+        Public Shared Sub AddDisconnected(ByVal handler As BusyChangedHandler)
+            AddHandler Disconnected, handler
+        End Sub
+
+        Public Shared Sub RemoveDisconnected(ByVal handler As BusyChangedHandler)
+            RemoveHandler Disconnected, handler
+        End Sub
+
+        Public Shared Sub AddConnected(ByVal handler As ConnectedHandler)
+            AddHandler Connected, handler
+        End Sub
+
+        Public Shared Sub RemoveConnected(ByVal handler As ConnectedHandler)
+            RemoveHandler Connected, handler
+        End Sub
+
+        Public Shared Sub AddReset(ByVal handler As GlobalCounterChangedHandler)
+            AddHandler Reset, handler
+        End Sub
+
+        Public Shared Sub RemoveReset(ByVal handler As GlobalCounterChangedHandler)
+            RemoveHandler Reset, handler
+        End Sub
+
+        Public Shared Sub AddRefresh(ByVal handler As PauseHandler)
+            AddHandler Refresh, handler
+        End Sub
+
+        Public Shared Sub RemoveRefresh(ByVal handler As PauseHandler)
+            RemoveHandler Refresh, handler
+        End Sub
+
+        Public Shared Sub AddStarted(ByVal handler As ResumeHandler)
+            AddHandler Started, handler
+        End Sub
+
+        Public Shared Sub RemoveStarted(ByVal handler As ResumeHandler)
+            RemoveHandler Started, handler
+        End Sub
 
         Private Shared _pendingCount As Integer
         ''' <summary>
@@ -124,22 +270,22 @@ Partial Module DeviceModule
             Dim row As DataRow
             For Each row In records
                 id = CInt(row(0))
-                _records(id).eup = CStr(row(3))
-                _records(id).euo = CInt(row(1))
-                _records(id).eug = CInt(row(17))
-                _records(id).euh = CInt(row(2))
-                _records(id).euq = CInt(row(4))
-                _records(id).eur = CInt(row(5))
+                _records(id).Title = CStr(row(3))
+                _records(id).Flags = CInt(row(1))
+                _records(id).Groups = CInt(row(17))
+                _records(id).Index = CInt(row(2))
+                _records(id).GraphAxis = CInt(row(4))
+                _records(id).NewMelsecMap = CInt(row(5))
                 ' Ids and names are added in pairs, so position k in _categoryIds(i) and
                 ' _categoryNames(i) always refers to the same record.
                 _categoryIds(1).Add(id)
-                _categoryNames(1).Add(_records(id).eup)
+                _categoryNames(1).Add(_records(id).Title)
                 ' Flag columns 6 to 16 map to categories 2 to 12; for example, column 9 decides
                 ' category 5.
                 For i = 2 To 12
                     If row(i + 4) = True Then
                         _categoryIds(i).Add(id)
-                        _categoryNames(i).Add(_records(id).eup)
+                        _categoryNames(i).Add(_records(id).Title)
                     End If
                 Next
             Next
@@ -228,22 +374,22 @@ Partial Module DeviceModule
         End Sub
 
         Public Function GetLevel(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).euq))
+            Return CInt(Interlocked.Read(_records(index).GraphAxis))
         End Function
 
         ''' <summary>
         ''' Unlike the setters below, this raises no event and does not check for a change.
         ''' </summary>
         Public Sub SetLevel(ByVal index As Integer, ByVal value As Integer)
-            Interlocked.Exchange(_records(index).euq, value)
+            Interlocked.Exchange(_records(index).GraphAxis, value)
         End Sub
 
         Public Function GetGroup(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).eur))
+            Return CInt(Interlocked.Read(_records(index).NewMelsecMap))
         End Function
 
         Public Sub SetGroup(ByVal index As Integer, ByVal value As Integer)
-            Interlocked.Exchange(_records(index).eur, value)
+            Interlocked.Exchange(_records(index).NewMelsecMap, value)
         End Sub
 
         ''' <summary>
@@ -252,17 +398,17 @@ Partial Module DeviceModule
         ''' </summary>
         Public Sub QueueValueChanged(ByVal index As Integer, ByVal value As Integer)
             Dim change As CellChange
-            change.eue = index
-            change.euf = value
+            change.Index = index
+            change.Value = value
             AppState._dataCache.Enqueue(AddressOf ForwardIndexChange, change)
         End Sub
 
         Private Sub ForwardIndexChange(ByVal change As CellChange)
-            SetPriority(change.eue, change.euf)
+            SetPriority(change.Index, change.Value)
         End Sub
 
         Public Function GetPriority(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).eui))
+            Return CInt(Interlocked.Read(_records(index).Page))
         End Function
 
         ''' <summary>
@@ -270,117 +416,117 @@ Partial Module DeviceModule
         ''' the data queue. No event fires if the value is unchanged.
         ''' </summary>
         Public Sub SetPriority(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).eui, value) <> value Then
+            If Interlocked.Exchange(_records(index).Page, value) <> value Then
                 Dim change As CellChange
-                change.eue = index
-                change.euf = value
+                change.Index = index
+                change.Value = value
                 RaiseEvent IndexChanged(index, value)
                 AppState._dataCache.Enqueue(AddressOf RaiseValueChanged, change)
             End If
         End Sub
 
         Private Sub RaiseValueChanged(ByVal change As CellChange)
-            RaiseEvent ValueChanged(change.eue, change.euf)
+            RaiseEvent ValueChanged(change.Index, change.Value)
         End Sub
 
         Public Sub QueueSourceValue(ByVal index As Integer, ByVal value As Integer)
             Dim change As CellChange
-            change.eue = index
-            change.euf = value
+            change.Index = index
+            change.Value = value
             AppState._dataCache.Enqueue(AddressOf ForwardSourceValue, change)
         End Sub
 
         Private Sub ForwardSourceValue(ByVal change As CellChange)
-            SetCount(change.eue, change.euf)
+            SetCount(change.Index, change.Value)
         End Sub
 
         Public Function GetCount(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).euj))
+            Return CInt(Interlocked.Read(_records(index).Row))
         End Function
 
         ''' <summary>
         ''' Same pattern: CountChanged fires now, and SourceValueChanged fires later from the queue.
         ''' </summary>
         Public Sub SetCount(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).euj, value) <> value Then
+            If Interlocked.Exchange(_records(index).Row, value) <> value Then
                 Dim change As CellChange
-                change.eue = index
-                change.euf = value
+                change.Index = index
+                change.Value = value
                 RaiseEvent CountChanged(index, value)
                 AppState._dataCache.Enqueue(AddressOf RaiseSourceValue, change)
             End If
         End Sub
 
         Private Sub RaiseSourceValue(ByVal change As CellChange)
-            RaiseEvent SourceValueChanged(change.eue, change.euf)
+            RaiseEvent SourceValueChanged(change.Index, change.Value)
         End Sub
 
         Public Sub QueueStateChange(ByVal index As Integer, ByVal value As Integer)
             Dim change As CellChange
-            change.eue = index
-            change.euf = value
+            change.Index = index
+            change.Value = value
             AppState._dataCache.Enqueue(AddressOf ForwardStateChange, change)
         End Sub
 
         Private Sub ForwardStateChange(ByVal change As CellChange)
-            SetOffset(change.eue, change.euf)
+            SetOffset(change.Index, change.Value)
         End Sub
 
         Public Function GetOffset(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).euk))
+            Return CInt(Interlocked.Read(_records(index).DIn))
         End Function
 
         ''' <summary>
         ''' LevelChanged fires now, and RowValueChanged fires later from the queue.
         ''' </summary>
         Public Sub SetOffset(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).euk, value) <> value Then
+            If Interlocked.Exchange(_records(index).DIn, value) <> value Then
                 Dim change As CellChange
-                change.eue = index
-                change.euf = value
+                change.Index = index
+                change.Value = value
                 RaiseEvent LevelChanged(index, value)
                 AppState._dataCache.Enqueue(AddressOf RaiseRowValue, change)
             End If
         End Sub
 
         Private Sub RaiseRowValue(ByVal change As CellChange)
-            RaiseEvent RowValueChanged(change.eue, change.euf)
+            RaiseEvent RowValueChanged(change.Index, change.Value)
         End Sub
 
         Public Sub QueueRowValue(ByVal index As Integer, ByVal value As Integer)
             Dim change As CellChange
-            change.eue = index
-            change.euf = value
+            change.Index = index
+            change.Value = value
             AppState._dataCache.Enqueue(AddressOf ForwardRowValue, change)
         End Sub
 
         Private Sub ForwardRowValue(ByVal change As CellChange)
-            SetWeight(change.eue, change.euf)
+            SetWeight(change.Index, change.Value)
         End Sub
 
         Public Function GetWeight(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).eul))
+            Return CInt(Interlocked.Read(_records(index).AutoArm))
         End Function
 
         ''' <summary>
         ''' StatusChanged fires now, and DisplayValueChanged fires later from the queue.
         ''' </summary>
         Public Sub SetWeight(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).eul, value) <> value Then
+            If Interlocked.Exchange(_records(index).AutoArm, value) <> value Then
                 Dim change As CellChange
-                change.eue = index
-                change.euf = value
+                change.Index = index
+                change.Value = value
                 RaiseEvent StatusChanged(index, value)
                 AppState._dataCache.Enqueue(AddressOf RaiseDisplayValue, change)
             End If
         End Sub
 
         Private Sub RaiseDisplayValue(ByVal change As CellChange)
-            RaiseEvent DisplayValueChanged(change.eue, change.euf)
+            RaiseEvent DisplayValueChanged(change.Index, change.Value)
         End Sub
 
         Public Function GetLink(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).eum))
+            Return CInt(Interlocked.Read(_records(index).Signal))
         End Function
 
         Public Sub SetLink(ByVal index As Integer, ByVal value As Integer)
@@ -388,8 +534,8 @@ Partial Module DeviceModule
             Dim change As CellChange
             ' Read before the exchange, because clearing the reverse slot needs the link being
             ' replaced.
-            oldLink = Interlocked.Read(_records(index).eum)
-            If Interlocked.Exchange(_records(index).eum, value) <> value Then
+            oldLink = Interlocked.Read(_records(index).Signal)
+            If Interlocked.Exchange(_records(index).Signal, value) <> value Then
                 ' A zero link clears the reverse slot of the old link, and a nonzero link points
                 ' its slot at this record. For example, SetLink(7, 42) makes GetParentLink(42)
                 ' return 7.
@@ -398,15 +544,15 @@ Partial Module DeviceModule
                 Else
                     Interlocked.Exchange(_parentLinks(value), index)
                 End If
-                change.eue = index
-                change.euf = value
+                change.Index = index
+                change.Value = value
                 RaiseEvent StateChanged(index, value)
                 AppState._dataCache.Enqueue(AddressOf RaisePositionChanged, change)
             End If
         End Sub
 
         Private Sub RaisePositionChanged(ByVal change As CellChange)
-            RaiseEvent PositionChanged(change.eue, change.euf)
+            RaiseEvent PositionChanged(change.Index, change.Value)
         End Sub
 
         ''' <summary>
@@ -417,7 +563,7 @@ Partial Module DeviceModule
         End Function
 
         Public Function GetTag(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).eug))
+            Return CInt(Interlocked.Read(_records(index).Groups))
         End Function
 
         ''' <summary>
@@ -425,16 +571,16 @@ Partial Module DeviceModule
         ''' entry exists the code keeps its old value, and a non-numeric entry makes CInt throw.
         ''' </summary>
         Public Sub SetTag(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).eug, value) <> value Then
+            If Interlocked.Exchange(_records(index).Groups, value) <> value Then
                 Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
                 If code IsNot Nothing Then
-                    _records(index).euh = CInt(code)
+                    _records(index).Index = CInt(code)
                 End If
             End If
         End Sub
 
         Public Function GetCode(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).euh))
+            Return CInt(Interlocked.Read(_records(index).Index))
         End Function
 
     End Class

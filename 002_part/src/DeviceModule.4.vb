@@ -23,8 +23,8 @@ Partial Friend Module DeviceModule
 
             While Interlocked.Read(_callbackPending)
                 SyncLock _syncLock
-                    If ComPort.IsOpen Then
-                        bytesAvailable = ComPort.BytesToRead
+                    If _comPort.IsOpen Then
+                        bytesAvailable = _comPort.BytesToRead
                         ' Unsolicited frames are only read within 3 seconds of the last poll.
                         ' Bytes arriving later stay in the port and are consumed by the poll
                         ' exchange below, which dispatches whatever it reads.
@@ -88,7 +88,7 @@ Partial Friend Module DeviceModule
                     _logger.LogText("Port in error state")
                     Me.SetPowerState(False)
                     Me.ClosePort()
-                    Me.CommandTarget.StartBackgroundMessage("8")
+                    Me._rmxStore.StartBackgroundMessage("8")
                     Exit While
                 Else
                     Thread.Sleep(1)
@@ -107,7 +107,7 @@ Partial Friend Module DeviceModule
             ' skipping stray bytes already consumed the next start byte, so the following call
             ' must not wait for one.
             Static _hasPendingByte As Boolean = False
-            If ComPort.IsOpen Then
+            If _comPort.IsOpen Then
                 Try
                     If _hasPendingByte Then
 
@@ -116,7 +116,7 @@ Partial Friend Module DeviceModule
                     Else
 
                         deadline = Now.AddMilliseconds(timeoutMs)
-                        Do While ComPort.BytesToRead < 1
+                        Do While _comPort.BytesToRead < 1
                             Thread.Sleep(0)
                             If (deadline < Now) Then
                                 Me._logger.LogText("Timeout 1 " & timeoutMs & " ms read elapsed")
@@ -124,18 +124,18 @@ Partial Friend Module DeviceModule
 
                             End If
                         Loop
-                        ComPort.Read(raw, 0, 1)
+                        _comPort.Read(raw, 0, 1)
                         ' A first byte other than 125 means the stream is out of step. The bytes
                         ' waiting now are read up to the next 125, which is held back for the next
                         ' call, and the skipped bytes are logged.
                         If raw(0) <> 125 Then
 
-                            pending = ComPort.BytesToRead
+                            pending = _comPort.BytesToRead
                             ReDim excess(pending)
                             excess(0) = raw(0)
                             If pending > 0 Then
                                 For index = 1 To pending
-                                    ComPort.Read(excess, index, 1)
+                                    _comPort.Read(excess, index, 1)
                                     If excess(index) = 125 Then
                                         _hasPendingByte = True
                                         ReDim Preserve excess(index - 1)
@@ -150,7 +150,7 @@ Partial Friend Module DeviceModule
                     End If
 
                     deadline = Now.AddMilliseconds(timeoutMs)
-                    Do While ComPort.BytesToRead < 4
+                    Do While _comPort.BytesToRead < 4
                         Thread.Sleep(0)
                         If (deadline < Now) Then
                             ReDim excess(0)
@@ -162,7 +162,7 @@ Partial Friend Module DeviceModule
                         End If
                     Loop
 
-                    ComPort.Read(raw, 1, 4)
+                    _comPort.Read(raw, 1, 4)
                     frameLength = 5
 
                     ' raw(1) is the total frame length, counting start byte and checksum. Values 0
@@ -174,7 +174,7 @@ Partial Friend Module DeviceModule
                     ElseIf raw(1) < 21 Then
 
                         deadline = Now.AddMilliseconds(timeoutMs)
-                        Do While ComPort.BytesToRead < raw(1) - 5
+                        Do While _comPort.BytesToRead < raw(1) - 5
                             Thread.Sleep(0)
                             If (deadline < Now) Then
 
@@ -185,10 +185,10 @@ Partial Friend Module DeviceModule
 
                             End If
                         Loop
-                        ComPort.Read(raw, 5, raw(1) - 5)
+                        _comPort.Read(raw, 5, raw(1) - 5)
                         frameLength = raw(1)
                     Else
-                        pending = ComPort.BytesToRead
+                        pending = _comPort.BytesToRead
                         ReDim Preserve raw(pending + 4)
                         Me._logger.LogBytes(raw)
                         Return 255
@@ -242,13 +242,13 @@ Partial Friend Module DeviceModule
             Select Case frame(0)
                 Case 4
                     Interlocked.Exchange(Me._lastStatus, frame(1))
-                    Me.CommandTarget.WriteGlobalCounter(frame(1))
+                    Me._rmxStore.WriteGlobalCounter(frame(1))
                 Case 6
                     ' Only entries with frame(1) = 1 are stored, so this writes column 1 of
                     ' _channelMatrix only.
                     If frame(1) = 1 AndAlso UBound(frame) >= 3 AndAlso frame(2) <= UBound(Me._channelMatrix, 1) AndAlso frame(1) <= UBound(Me._channelMatrix, 2) Then
                         Interlocked.Exchange(Me._channelMatrix(frame(2), frame(1)), frame(3))
-                        Me.StateStore.SetState(frame(2), frame(1), frame(3))
+                        Me._sxStore.SetState(frame(2), frame(1), frame(3))
                     End If
                 Case 8
                     If UBound(frame) < 4 Then
@@ -270,13 +270,13 @@ Partial Friend Module DeviceModule
                         Exit Select
                     End If
                     Interlocked.Exchange(Me._channels(slot).Mode, frame(4))
-                    info.Slot = slot
-                    info.Flags = frame(3)
-                    info.TagName = text
-                    info.Tag = frame(4)
-                    Me.CommandTarget.SetSlotFlags(slot, info.Flags)
-                    Me.CommandTarget.SetTagName(slot, info.TagName)
-                    Me.CommandTarget.SetTag(slot, info.Tag)
+                    info.Address = slot
+                    info.Channel = frame(3)
+                    info.Text = text
+                    info.Bit = frame(4)
+                    Me._rmxStore.SetSlotFlags(slot, info.Channel)
+                    Me._rmxStore.SetTagName(slot, info.Text)
+                    Me._rmxStore.SetTag(slot, info.Bit)
                     info = Nothing
                     slot = 0
                     text = Nothing
@@ -294,17 +294,17 @@ Partial Friend Module DeviceModule
                     If frame(4) = 0 AndAlso frame(5) = 0 Then
                         Interlocked.Exchange(Me._channels(channel).Extra, 0)
                         Interlocked.Exchange(Me._channelIndexes(frame(3)), 0)
-                        Me.CommandTarget.SetLink(channel, 0)
+                        Me._rmxStore.SetLink(channel, 0)
                     Else
 
                         Interlocked.Exchange(Me._channels(channel).Extra, frame(3))
                         Interlocked.Exchange(Me._channels(channel).Mode, frame(4))
-                        Interlocked.Exchange(Me._channels(channel).Limit, frame(5))
+                        Interlocked.Exchange(Me._channels(channel).Flags, frame(5))
 
                         Interlocked.Exchange(Me._channelIndexes(frame(3)), channel)
                         Me._channelFlags(channel) = False
-                        Me.CommandTarget.SetTag(channel, frame(4))
-                        Me.CommandTarget.SetLink(channel, frame(3))
+                        Me._rmxStore.SetTag(channel, frame(4))
+                        Me._rmxStore.SetLink(channel, frame(3))
                     End If
                     channel = 0
                 Case 36
@@ -316,12 +316,12 @@ Partial Friend Module DeviceModule
                     If Interlocked.Read(Me._channelIndexes(frame(1))) > 0 Then
                         ' A StateLow above the channel's Limit is dropped along with its
                         ' StateHigh, without any notice.
-                        If Interlocked.Read(Me._channels(Interlocked.Read(Me._channelIndexes(frame(1)))).Limit) >= frame(2) Then
+                        If Interlocked.Read(Me._channels(Interlocked.Read(Me._channelIndexes(frame(1)))).Flags) >= frame(2) Then
                             Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).StateLow, frame(2))
                             Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).StateHigh, frame(3))
 
-                            Me.CommandTarget.WriteCounter(Me._channelIndexes(frame(1)), frame(3))
-                            Me.CommandTarget.SetWeight(Me._channelIndexes(frame(1)), frame(2))
+                            Me._rmxStore.WriteCounter(Me._channelIndexes(frame(1)), frame(3))
+                            Me._rmxStore.SetWeight(Me._channelIndexes(frame(1)), frame(2))
                         End If
                     End If
                 Case 40
@@ -333,9 +333,9 @@ Partial Friend Module DeviceModule
                         Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).LevelMid, frame(3))
                         Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).LevelHigh, frame(4))
 
-                        Me.CommandTarget.SetPriority(Me._channelIndexes(frame(1)), frame(2))
-                        Me.CommandTarget.SetCount(Me._channelIndexes(frame(1)), frame(3))
-                        Me.CommandTarget.SetOffset(Me._channelIndexes(frame(1)), frame(4))
+                        Me._rmxStore.SetPriority(Me._channelIndexes(frame(1)), frame(2))
+                        Me._rmxStore.SetCount(Me._channelIndexes(frame(1)), frame(3))
+                        Me._rmxStore.SetOffset(Me._channelIndexes(frame(1)), frame(4))
                     End If
 
             End Select
@@ -360,9 +360,9 @@ Partial Friend Module DeviceModule
                     packet(index + 2) = frame(index)
                 Next
                 packet(length) = ComputeChecksum(packet)
-                If ComPort.IsOpen Then
+                If _comPort.IsOpen Then
                     Try
-                        ComPort.Write(packet, 0, length + 1)
+                        _comPort.Write(packet, 0, length + 1)
                         If packet(2) <> 208 Then
                             Me._logger.LogSizedBytes(packet)
                         End If
@@ -380,7 +380,7 @@ Partial Friend Module DeviceModule
             End If
         End Function
         Private Sub StartWorker()
-            Me._dispatcher.Enqueue(New ContextCallback(AddressOf HandleTick), New Object)
+            Me._dispatcher.Enqueue(New ContextCallback(AddressOf SendStatusRequest), New Object)
         End Sub
         ''' <summary>
         ''' The reply is not read here; the reader loop picks it up. The lock keeps this write from
@@ -397,13 +397,13 @@ Partial Friend Module DeviceModule
         ''' Copies row and value now and leaves the work to the dispatcher thread. Rows for which
         ''' GetTag is false are ignored.
         ''' </summary>
-        Private Sub QueueChannelIndex(ByRef row As Integer, ByRef value As Integer)
-            If Me.CommandTarget.GetTag(row) Then
+        Private Sub QueueChannelIndex(ByRef row As Integer, ByRef value As Integer) Handles _rmxStore.StatusChanged
+            If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf OnRecordAdded), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExt), update)
             End If
         End Sub
         ''' <summary>
@@ -414,12 +414,12 @@ Partial Friend Module DeviceModule
         Private Sub PushChannelExt(ByVal update As ChannelUpdate)
             Dim request(3), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
-            If Me.CommandTarget.GetTag(update.Row) Then
+            If Me._rmxStore.GetTag(update.Row) Then
 
                 If Interlocked.Exchange(Me._channels(update.Row).StateLow, update.Column) <> update.Column Then
 
                     request(0) = 36
-                    request(1) = Me.GetSlotAddress(update.Row)
+                    request(1) = Me.GetChannelExtra(update.Row)
                     request(2) = update.Column
                     request(3) = Interlocked.Read(Me._channels(update.Row).StateHigh)
 
@@ -549,13 +549,13 @@ Partial Friend Module DeviceModule
 
             Return data
         End Function
-        Private Sub QueueChannelExpValue(ByRef row As Integer, ByRef value As Byte)
-            If Me.CommandTarget.GetTag(row) Then
+        Private Sub QueueChannelExpValue(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.SessionChanged
+            If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf OnRecordRemoved), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExv), update)
             End If
         End Sub
         ''' <summary>
@@ -565,10 +565,10 @@ Partial Friend Module DeviceModule
         Private Sub PushChannelExv(ByVal update As ChannelUpdate)
             Dim request(3), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
-            If Me.CommandTarget.GetTag(update.Row) Then
+            If Me._rmxStore.GetTag(update.Row) Then
                 If Interlocked.Exchange(Me._channels(update.Row).StateHigh, update.Column) <> update.Column Then
                     request(0) = 36
-                    request(1) = Me.GetSlotAddress(update.Row)
+                    request(1) = Me.GetChannelExtra(update.Row)
                     request(2) = Interlocked.Read(Me._channels(update.Row).StateLow)
                     request(3) = update.Column
                     If request(1) = 0 Then
@@ -613,13 +613,13 @@ Partial Friend Module DeviceModule
                 End If
             End If
         End Sub
-        Private Sub QueueChannelByteChange(ByRef row As Integer, ByRef value As Byte)
-            If Me.CommandTarget.GetTag(row) Then
+        Private Sub QueueChannelByteChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.IndexChanged
+            If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf OnRecordChanged), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExqGroup), update)
             End If
         End Sub
         ''' <summary>
@@ -629,11 +629,11 @@ Partial Friend Module DeviceModule
         Private Sub PushChannelExqGroup(ByVal update As ChannelUpdate)
             Dim request(4), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
-            If Me.CommandTarget.GetTag(update.Row) Then
+            If Me._rmxStore.GetTag(update.Row) Then
 
                 If Interlocked.Exchange(Me._channels(update.Row).LevelLow, update.Column) <> update.Column Then
                     request(0) = 40
-                    request(1) = Me.GetSlotAddress(update.Row)
+                    request(1) = Me.GetChannelExtra(update.Row)
 
                     request(2) = update.Column
                     request(3) = Interlocked.Read(Me._channels(update.Row).LevelMid)
@@ -682,13 +682,13 @@ Partial Friend Module DeviceModule
                 End If
             End If
         End Sub
-        Private Sub QueueChannelDataChange(ByRef row As Integer, ByRef value As Byte)
-            If Me.CommandTarget.GetTag(row) Then
+        Private Sub QueueChannelDataChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.CountChanged
+            If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf OnRecordSelected), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf SendChannelStateFrame), update)
             End If
         End Sub
 

@@ -17,7 +17,7 @@ Partial Friend Module DeviceModule
 
             retries = 0
 
-            If GetCommands().GetTag(e.Row) <> 0 Then
+            If _rmxStore.GetTag(e.Row) <> 0 Then
 
                 ' Exchange stores the new mid level and returns the old one, so a frame is only
                 ' sent when the value actually changes. The stored level is updated even when
@@ -116,9 +116,9 @@ Partial Friend Module DeviceModule
         End Sub
 
 
-        Private Sub QueueChannelChange(ByRef row As Integer, ByRef value As Byte)
+        Private Sub QueueChannelChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.LevelChanged
 
-            If GetCommands().GetTag(row) <> 0 Then
+            If _rmxStore.GetTag(row) <> 0 Then
 
                 Dim update As ChannelUpdate = Nothing
 
@@ -126,7 +126,7 @@ Partial Friend Module DeviceModule
 
                 update.Column = value
 
-                _dispatcher.Enqueue(AddressOf OnRecordCleared, update)
+                _dispatcher.Enqueue(AddressOf SendChannelStatusFrame, update)
 
             End If
 
@@ -144,7 +144,7 @@ Partial Friend Module DeviceModule
 
             retries = 0
 
-            If GetCommands().GetTag(e.Row) <> 0 Then
+            If _rmxStore.GetTag(e.Row) <> 0 Then
 
                 ' Same protocol as SendChannelStateFrame, but this one changes the high level. Low
                 ' and mid are taken from the stored channel state.
@@ -233,7 +233,7 @@ Partial Friend Module DeviceModule
         End Sub
 
 
-        Private Sub SetLevelValue(ByVal channel As Byte, ByVal value As Byte, ByVal kind As Byte)
+        Private Sub SetLevelValue(ByVal channel As Byte, ByVal value As Byte, ByVal kind As Byte) Handles _sxStore.StateNotified
 
             If kind = 1 Then
 
@@ -247,7 +247,7 @@ Partial Friend Module DeviceModule
 
                     data(1) = value
 
-                    _dispatcher.Enqueue(AddressOf OnFrameReceived, data)
+                    _dispatcher.Enqueue(AddressOf ApplyIncomingFrame, data)
 
                 End If
 
@@ -332,7 +332,7 @@ Partial Friend Module DeviceModule
 
                     ' Bit 7 of the value selects the output state. For example, 128 or 200 enables
                     ' it, and 127 disables it.
-                    SetOutputEnabled((data(1) And 128) <> 0)
+                    OutputEnabled = (data(1) And 128) <> 0
 
             End Select
 
@@ -366,11 +366,11 @@ Partial Friend Module DeviceModule
 
                 System.Threading.Thread.Sleep(300)
 
-                If GetSerialPort().IsOpen AndAlso GetSerialPort().BytesToRead >= 1 Then
+                If _comPort.IsOpen AndAlso _comPort.BytesToRead >= 1 Then
 
-                    ReDim buffer(GetSerialPort().BytesToRead - 1)
+                    ReDim buffer(_comPort.BytesToRead - 1)
 
-                    GetSerialPort().Read(buffer, 0, GetSerialPort().BytesToRead)
+                    _comPort.Read(buffer, 0, _comPort.BytesToRead)
 
                     If buffer IsNot Nothing Then
 
@@ -613,7 +613,7 @@ Partial Friend Module DeviceModule
             ' The callback runs on the dispatcher, not on the caller's thread.
             If System.Threading.Interlocked.Read(_callbackPending) = -1 Then
 
-                _dispatcher.Enqueue(AddressOf OnConnectionReset, Nothing)
+                _dispatcher.Enqueue(AddressOf PollAllChannels, Nothing)
 
             End If
 
@@ -753,7 +753,7 @@ Partial Friend Module DeviceModule
                 ' Output is switched off, every indexed channel's StateLow is zeroed, and output
                 ' is switched back on. Only then are the config values pushed. The caller's output
                 ' state is restored at the end.
-                wasEnabled = GetOutputEnabled()
+                wasEnabled = OutputEnabled
 
                 SetPowerState(False)
 
@@ -770,7 +770,7 @@ Partial Friend Module DeviceModule
 
                             PushChannelExt(update)
 
-                            GetCommands().SetWeight(update.Row, update.Column)
+                            _rmxStore.SetWeight(update.Row, update.Column)
 
                         End If
 
@@ -797,7 +797,7 @@ Partial Friend Module DeviceModule
 
                             ' The command table is updated after each push whether or not the
                             ' device acknowledged it.
-                            GetCommands().WriteCounter(update.Row, update.Column)
+                            _rmxStore.WriteCounter(update.Row, update.Column)
 
                         End If
 
@@ -807,7 +807,7 @@ Partial Friend Module DeviceModule
 
                             PushChannelExqGroup(update)
 
-                            GetCommands().SetPriority(update.Row, update.Column)
+                            _rmxStore.SetPriority(update.Row, update.Column)
 
                         End If
 
@@ -817,7 +817,7 @@ Partial Friend Module DeviceModule
 
                             SendChannelStateFrame(update)
 
-                            GetCommands().SetCount(update.Row, update.Column)
+                            _rmxStore.SetCount(update.Row, update.Column)
 
                         End If
 
@@ -827,7 +827,7 @@ Partial Friend Module DeviceModule
 
                             SendChannelStatusFrame(update)
 
-                            GetCommands().SetOffset(update.Row, update.Column)
+                            _rmxStore.SetOffset(update.Row, update.Column)
 
                         End If
 
@@ -874,7 +874,7 @@ Partial Friend Module DeviceModule
                     ' is sent if CTS never rises.
                     If (Now < deadline) Then
 
-                        If (GetSerialPort().CtsHolding = True) Then
+                        If (_comPort.CtsHolding = True) Then
 
                             Exit Do
 
@@ -1103,13 +1103,13 @@ Partial Friend Module DeviceModule
 
                             End If
 
-                            modules(count).Index = slot
+                            modules(count).Address = slot
 
-                            modules(count).Code = reply(3)
+                            modules(count).Channel = reply(3)
 
-                            modules(count).Name = name
+                            modules(count).Text = name
 
-                            modules(count).Value = reply(4)
+                            modules(count).Bit = reply(4)
 
 
                             count += 1
@@ -1471,9 +1471,9 @@ Partial Friend Module DeviceModule
 
 
             ' While output is off, nothing is queued; the channel is only marked in _channelFlags.
-            If (GetOutputEnabled() = True) Then
+            If (OutputEnabled = True) Then
 
-                _dispatcher.Enqueue(AddressOf OnDeviceIdChanged, channel)
+                _dispatcher.Enqueue(AddressOf GetChannelExtra, channel)
 
 
             Else
@@ -1527,7 +1527,7 @@ Partial Friend Module DeviceModule
                 frame(2) = LowByte(channel)
 
 
-                If GetOutputEnabled() Then
+                If OutputEnabled Then
 
 
                     SyncLock _syncLock

@@ -98,7 +98,7 @@ Partial Friend Module DeviceModule
             Dim i As Byte
             ' When the link reports 0 for this target, no request is sent and the cache is left
             ' untouched.
-            If Transport.GetLink(target) = 0 Then Exit Sub
+            If _rmxStore.GetLink(target) = 0 Then Exit Sub
 
             SyncLock _syncLock
 
@@ -106,11 +106,11 @@ Partial Friend Module DeviceModule
                 ReDim dataout(3), datain(20)
                 dataout(0) = &H24
                 dataout(1) = ch
-                dataout(2) = Transport.GetWeight(target)
+                dataout(2) = _rmxStore.GetWeight(target)
                 ' The cache is written as each byte is built, before the device echoes it. After a
                 ' NAK or an unmatched reply, the cache therefore still holds the new values.
                 _channels(target).StateLow = dataout(2)
-                dataout(3) = Transport.ReadCounter(target)
+                dataout(3) = _rmxStore.ReadCounter(target)
                 _channels(target).StateHigh = dataout(3)
 
                 SendFrame(dataout, False)
@@ -143,11 +143,11 @@ Partial Friend Module DeviceModule
                 ReDim dataout(4)
                 dataout(0) = &H28
                 dataout(1) = ch
-                dataout(2) = Transport.GetPriority(target)
+                dataout(2) = _rmxStore.GetPriority(target)
                 _channels(target).LevelLow = dataout(2)
-                dataout(3) = Transport.GetCount(target)
+                dataout(3) = _rmxStore.GetCount(target)
                 _channels(target).LevelMid = dataout(3)
-                dataout(4) = Transport.GetOffset(target)
+                dataout(4) = _rmxStore.GetOffset(target)
                 _channels(target).LevelHigh = dataout(4)
                 SendFrame(dataout, False)
 
@@ -244,11 +244,11 @@ Partial Friend Module DeviceModule
             End SyncLock
             If value Then
                 ' This runs after _syncLock is released. A True Boolean widens to -1, so indices
-                ' 1-9999 that are flagged each get getAckBit queued, and _channelFlags needs at
+                ' 1-9999 that are flagged each get GetChannelExtra queued, and _channelFlags needs at
                 ' least 10000 entries.
                 For i = 1 To 9999
                     If Interlocked.Read(_channelFlags(i)) = -1 Then
-                        _dispatcher.Enqueue(AddressOf getAckBit, i)
+                        _dispatcher.Enqueue(AddressOf GetChannelExtra, i)
                     End If
                 Next
             End If
@@ -276,7 +276,7 @@ Partial Friend Module DeviceModule
                 dataout(4) = &H8
             End If
             If autoAck Then
-                dataout(1) = getAckBit(ackuring)
+                dataout(1) = GetChannelExtra(ackuring)
                 ' Here autoAck overrides ur, so the command is 0x0B whether ur is set or not.
                 dataout(4) = &HB
             Else
@@ -362,7 +362,7 @@ Partial Friend Module DeviceModule
                 dataout(4) = &H4
             End If
             If autoAck Then
-                dataout(1) = getAckBit(ackuring)
+                dataout(1) = GetChannelExtra(ackuring)
                 ' Adding 1 keeps the ur distinction, giving 5 or 7.
                 dataout(4) += 1
             Else

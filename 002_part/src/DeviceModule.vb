@@ -28,6 +28,9 @@ Partial Friend Module DeviceModule
         Private Shared _currentValues As Integer()
         Private Shared _storedValues As Integer()
         Private Shared _bitStates As Boolean()
+        Private _fastTimer As New Timers.Timer
+        Private _slowTimer As New Timers.Timer
+        Private _source As Commands = AppState.GetRmxStore()
 
         ''' <summary>
         ''' Turning on saves the stored value in _cachedValue and zeroes the current value; turning
@@ -44,8 +47,8 @@ Partial Friend Module DeviceModule
             Dim valueHandler As ChannelValueHandler
             Dim countHandler As CountChangedHandler
             If running Then
-                GetFastTimer().Stop()
-                GetSlowTimer().Stop()
+                _fastTimer.Stop()
+                _slowTimer.Stop()
                 Interlocked.Exchange(_isTimerActive, False)
                 Interlocked.Exchange(_cachedValue, _storedValues(_index))
                 Interlocked.Exchange(_isRunning, False)
@@ -55,9 +58,9 @@ Partial Friend Module DeviceModule
                     valueHandler.Invoke(_channel, 0, _index)
                 End If
                 If _downRate > 0 Then
-                    GetSlowTimer().Interval = _downInterval
+                    _slowTimer.Interval = _downInterval
                     Interlocked.Exchange(_isTimerActive, True)
-                    GetSlowTimer().Start()
+                    _slowTimer.Start()
                 Else
                     Interlocked.Exchange(_storedValues(_index), 0)
                     _history.Enqueue(0)
@@ -65,7 +68,7 @@ Partial Friend Module DeviceModule
                     If countHandler IsNot Nothing Then
                         countHandler.Invoke(0, _index)
                     End If
-                    GetSource().QueueRowValue(_channel, 0)
+                    _source.QueueRowValue(_channel, 0)
                 End If
             Else
                 Dim value As Integer = CInt(Interlocked.Read(_cachedValue))
@@ -75,9 +78,9 @@ Partial Friend Module DeviceModule
                     valueHandler.Invoke(_channel, value, _index)
                 End If
                 If _fastCount > 0 Then
-                    GetFastTimer().Interval = _fastInterval
+                    _fastTimer.Interval = _fastInterval
                     Interlocked.Exchange(_isTimerActive, True)
-                    GetFastTimer().Start()
+                    _fastTimer.Start()
                 Else
                     Interlocked.Exchange(_storedValues(_index), value)
                     _history.Enqueue(value)
@@ -85,7 +88,7 @@ Partial Friend Module DeviceModule
                     If countHandler IsNot Nothing Then
                         countHandler.Invoke(value, _index)
                     End If
-                    GetSource().QueueRowValue(_channel, value)
+                    _source.QueueRowValue(_channel, value)
                 End If
             End If
         End Sub
@@ -160,8 +163,8 @@ Partial Friend Module DeviceModule
                 End If
                 If value <> Interlocked.Read(count) Then
                     If Interlocked.Read(_bitStates(_index)) = False Then
-                        GetFastTimer().Stop()
-                        GetSlowTimer().Stop()
+                        _fastTimer.Stop()
+                        _slowTimer.Stop()
                         Interlocked.Exchange(_currentValues(_index), value)
                         Interlocked.Exchange(_storedValues(_index), value)
                         Interlocked.Exchange(_currentMode, _currentValue)
@@ -192,8 +195,8 @@ Partial Friend Module DeviceModule
         Private Sub OnModeInput(ByRef channel As Integer, ByRef value As Integer)
             If channel = _channel Then
                 If value <> Interlocked.Exchange(_currentValue, value) Then
-                    GetFastTimer().Stop()
-                    GetSlowTimer().Stop()
+                    _fastTimer.Stop()
+                    _slowTimer.Stop()
                     Interlocked.Exchange(_currentMode, value)
                     Interlocked.Exchange(_isRunning, False)
                     Interlocked.Exchange(_isEnabled, False)
@@ -217,13 +220,13 @@ Partial Friend Module DeviceModule
         ''' </summary>
         Public Sub StartUpCounting()
             If _channel > 0 Then
-                GetFastTimer().Stop()
+                _fastTimer.Stop()
                 Dim count As Integer = CInt(Interlocked.Read(_storedValues(_index)))
                 If count < _maxCount Then
                     count += 1
                     Interlocked.Exchange(_storedValues(_index), count)
                     _history.Enqueue(count)
-                    GetSource().QueueRowValue(_channel, count)
+                    _source.QueueRowValue(_channel, count)
                     Interlocked.Exchange(_bitStates(_index), True)
                     Interlocked.Exchange(_currentValues(_index), _maxCount)
                     Dim valueHandler As ChannelValueHandler = _channelValueChanged
@@ -231,8 +234,8 @@ Partial Friend Module DeviceModule
                         valueHandler.Invoke(_channel, count, _index)
                     End If
                 End If
-                GetFastTimer().Interval = _fastInterval
-                GetFastTimer().Start()
+                _fastTimer.Interval = _fastInterval
+                _fastTimer.Start()
             End If
         End Sub
 
@@ -242,13 +245,13 @@ Partial Friend Module DeviceModule
         ''' </summary>
         Public Sub StartDownCounting()
             If _channel > 0 Then
-                GetSlowTimer().Stop()
+                _slowTimer.Stop()
                 Dim count As Integer = CInt(Interlocked.Read(_storedValues(_index)))
                 If count > 0 Then
                     count -= 1
                     Interlocked.Exchange(_storedValues(_index), count)
                     _history.Enqueue(count)
-                    GetSource().QueueRowValue(GetChannel(), count)
+                    _source.QueueRowValue(_channel, count)
                     Interlocked.Exchange(_bitStates(_index), True)
                     Interlocked.Exchange(_currentValues(_index), 0)
                     Dim valueHandler As ChannelValueHandler = _channelValueChanged
@@ -256,8 +259,8 @@ Partial Friend Module DeviceModule
                         valueHandler.Invoke(_channel, count, _index)
                     End If
                 End If
-                GetSlowTimer().Interval = _downInterval
-                GetSlowTimer().Start()
+                _slowTimer.Interval = _downInterval
+                _slowTimer.Start()
             End If
         End Sub
 
@@ -265,8 +268,8 @@ Partial Friend Module DeviceModule
         ''' Clearing _bitStates lets OnCountInput adopt differing inputs again.
         ''' </summary>
         Public Sub ClearChannel()
-            GetFastTimer().Stop()
-            GetSlowTimer().Stop()
+            _fastTimer.Stop()
+            _slowTimer.Stop()
             Interlocked.Exchange(_currentValues(_index), _storedValues(_index))
             Interlocked.Exchange(_bitStates(_index), False)
         End Sub
@@ -286,7 +289,7 @@ Partial Friend Module DeviceModule
                     If valueHandler IsNot Nothing Then
                         valueHandler.Invoke(_channel, count, _index)
                     End If
-                    GetSource().QueueRowValue(_channel, count)
+                    _source.QueueRowValue(_channel, count)
                 End If
             End If
         End Sub
@@ -305,10 +308,18 @@ Partial Friend Module DeviceModule
                     If valueHandler IsNot Nothing Then
                         valueHandler.Invoke(_channel, count, _index)
                     End If
-                    GetSource().QueueRowValue(_channel, count)
+                    _source.QueueRowValue(_channel, count)
                 End If
             End If
         End Sub
+
+        ''' <summary>
+        ''' Bits 0 to 7 come from the low group, 8 to 15 from the mid group, 16 to 23 from the high
+        ''' group.
+        ''' </summary>
+        Private Function GetFlag(ByVal bit As Integer) As Boolean
+            Return ((_bitGroupLowState Or _bitGroupMidState << 8 Or _bitGroupHighState << 16) >> bit And 1) = 1
+        End Function
 
         Public Function GetUpRate() As Integer
             Return _fastCount
@@ -358,11 +369,11 @@ Partial Friend Module DeviceModule
     ''' </summary>
     Friend MustInherit Class ControllerBase
         Public Function GetFlag() As Boolean
-            Return SystemFlags.GetOutputEnabled()
+            Return SystemFlags.OutputEnabled
         End Function
 
         Public Sub SetFlag(ByVal value As Boolean)
-            SystemFlags.SetOutputEnabled(value)
+            SystemFlags.OutputEnabled = value
         End Sub
 
         Public Overridable Function TryReadData(ByVal address As Integer, ByRef data As Byte, ByVal wait As Boolean, ByVal quiet As Boolean, ByVal retries As Integer) As Boolean

@@ -36,7 +36,7 @@ Partial Public NotInheritable Class KdbTools
         ' control from closing, while this one runs.
         Me.DBButtonGroup.Enabled = False
         Me.DBCloseButton.Enabled = False
-        DeviceModule.FrameBuilder.SetActive(False)
+        DeviceModule.FrameBuilder.SetFlag(False)
 
         ' Each watcher is paused only when its matching flag is set.
         If (RMX.GetBusyFlag()) Then DeviceModule.BusyWatcher.Pause()

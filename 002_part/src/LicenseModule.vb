@@ -13,6 +13,20 @@ Friend Module LicenseModule
     Private _random As New Random(Now.Millisecond)
     Friend ValidationCodes(1) As Integer
 
+    ''' <summary>
+    ''' Reads the serial the licence dialog stores and sets the licence state from it. Without a
+    ''' key that TryReadLicense accepts, the kind stays None and the codes 0.
+    ''' </summary>
+    Friend Sub LoadLicense()
+        Try
+            Dim regKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringDecoder.DecodeString(2001813101), False)
+            LicenseSerial = CStr(regKey.GetValue(StringDecoder.DecodeString(2001813055)))
+            regKey.Close()
+        Catch ex As Exception
+        End Try
+        Call New LicenseReader().TryReadLicense(LicenseSerial, ActiveLicenseKind, ValidationCodes(0), ValidationCodes(1), ActivationDate, LicenseFlags)
+    End Sub
+
     Private NotInheritable Class KeyCodec
 
         Friend Shared Function DecodeKey(ByVal eStringToDecode As String) As Byte()
@@ -316,6 +330,10 @@ Friend Module LicenseModule
 
     Friend Enum LicenseKind As Byte
         None = 0
+        Demo = &H8
+        ICM = &H10
+        Trial = &H20
+        Unlimited = &H40
         Licensed = 128
     End Enum
 

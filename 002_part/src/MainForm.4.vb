@@ -514,7 +514,7 @@ Partial Friend NotInheritable Class MainForm
 
             Case Keys.Escape
                 ' Escape cancels through the frame builder whatever tab or panel is active.
-                DeviceModule.FrameBuilder.Cancel(False)
+                DeviceModule.FrameBuilder.SetFlag(False)
 
             Case Keys.F1
 

@@ -125,12 +125,12 @@ Partial Class SignalMonitorForm
             System.Threading.Interlocked.Exchange(_currentSignalIndex, 0)
             System.Threading.Interlocked.Exchange(_extendedOperationActive, False)
 
-            DeviceModule.FrameBuilder.SetAlarm(True)
+            DeviceModule.FrameBuilder.SetFlag(True)
 
             ' The alarm pulse blocks the UI thread for 200 ms.
             Threading.Thread.Sleep(200)
 
-            DeviceModule.FrameBuilder.SetAlarm(False)
+            DeviceModule.FrameBuilder.SetFlag(False)
 
         End If
 
@@ -190,7 +190,7 @@ Partial Class SignalMonitorForm
 
         GetButton11().Enabled = True
 
-        If e.Result = False Then DeviceModule.FrameBuilder.SetAlarm(True) : Threading.Thread.Sleep(200) : DeviceModule.FrameBuilder.SetAlarm(False)
+        If e.Result = False Then DeviceModule.FrameBuilder.SetFlag(True) : Threading.Thread.Sleep(200) : DeviceModule.FrameBuilder.SetFlag(False)
 
         GetButton1().Enabled = True
 
@@ -202,7 +202,7 @@ Partial Class SignalMonitorForm
 
         GetButton1().Enabled = False
 
-        DeviceModule.FrameBuilder.SetAlarm(False)
+        DeviceModule.FrameBuilder.SetFlag(False)
 
         Me.Validate()
 

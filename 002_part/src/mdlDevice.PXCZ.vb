@@ -3,6 +3,12 @@ Imports System.Threading
 
 Partial Module DeviceModule
 
+    ''' <summary>
+    ''' The one central link; the proxies and PortSettings forward to it.
+    ''' </summary>
+    Friend SystemFlags As New DeviceLink
+    Friend FrameBuilder As ControllerBase = New RmxProxy
+
     Partial Friend NotInheritable Class Commands
         Private Shared _reloaded As ItemAddedHandler
         Private Shared _session As SessionHandler
@@ -303,29 +309,96 @@ Partial Module DeviceModule
         ''' Each override in RmxProxy passes its arguments unchanged to SystemFlags and returns its
         ''' result.
         ''' </summary>
-        Public Overrides Function TryHandleCommand(ByVal Addr As Integer, ByVal Ch As Byte, ByVal Adr As Byte, ByVal Txt As String, Optional ByVal SingleBit As Boolean = False) As Boolean
+        Public Overrides Function TryHandleCommand(ByVal Addr As Integer, ByVal Ch As Byte, ByVal Adr As Byte, ByVal Txt As String, ByVal SingleBit As Boolean) As Boolean
             Return SystemFlags.SendChannelName(Addr, Ch, Adr, Txt, SingleBit)
         End Function
 
         Public Overrides Sub OnIdle()
-            SystemFlags.ProcessIdle()
+            SystemFlags.ClearAllChannels()
         End Sub
 
         Public Overrides Function ReadChannels(ByRef ADInfoAvail() As Commands.CommandInfo) As Integer
             Return SystemFlags.ReadModuleList(ADInfoAvail)
         End Function
 
-        Public Overrides Function TryReadData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, Optional ByVal SetLow0 As Boolean = False, Optional ByVal SetLow1 As Boolean = False, Optional ByVal SourceLine As Integer = 0) As Boolean
+        Public Overrides Function TryReadData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal SetLow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
             Return SystemFlags.ReadChannelValue(RMXNo, SourceRMXNo, SetLow0, SetLow1, SourceLine)
         End Function
 
-        Public Overrides Function TryWriteData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, Optional ByVal Setlow0 As Boolean = False, Optional ByVal SetLow1 As Boolean = False, Optional ByVal SourceLine As Integer = 0) As Boolean
+        Public Overrides Function TryWriteData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal Setlow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
             Return SystemFlags.WriteChannelValue(RMXNo, SourceRMXNo, Setlow0, SetLow1, SourceLine)
         End Function
 
         Public Overrides Function TryHandleFrame(ByRef config As ConfigTypes.ChannelConfig, ByVal force As Boolean) As Boolean
-            Return SystemFlags.HandleFrame(config, force)
+            Return SystemFlags.SyncChannelConfig(config, force)
         End Function
+    End Class
+
+    Friend MustInherit Class DeviceBase
+        Public MustOverride Function OpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public MustOverride Sub ClosePort()
+        Public MustOverride Property IsOpening() As Boolean
+        Public MustOverride Function ReadModuleList(ByRef modules() As Commands.CommandInfo) As Integer
+        Public MustOverride Sub ClearAllChannels()
+        Public MustOverride Function SendChannelName(ByVal channel As Integer, ByVal group As Byte, ByVal kind As Byte, ByVal name As String, Optional ByVal skipRelay As Boolean = False) As Boolean
+        Friend MustOverride Function GetChannelExtra(ByVal channel As Integer) As Byte
+        Public MustOverride Property OutputEnabled() As Boolean
+        Public MustOverride Function ReadChannelValue(ByVal target As Integer, ByRef data As Byte, Optional ByVal ur As Boolean = False, Optional ByVal autoAck As Boolean = False, Optional ByVal ackuring As Integer = 0) As Boolean
+        Public MustOverride Function WriteChannelValue(ByVal target As Integer, ByRef data As Byte, ByVal ur As Boolean, Optional ByVal autoAck As Boolean = False, Optional ByVal ackuring As Integer = 0) As Boolean
+        Public MustOverride Function SyncChannelConfig(ByRef config As ConfigTypes.ChannelConfig, ByVal apply As Boolean) As Boolean
+    End Class
+
+    ''' <summary>
+    ''' What the windows call to connect: the central link on the RMXPort and RMXBaudRate
+    ''' settings, its output power, and the SX interface.
+    ''' </summary>
+    Friend NotInheritable Class PortSettings
+
+        ''' <summary>
+        ''' The connected flag is set only when OpenPort succeeds, licence check included.
+        ''' </summary>
+        Public Sub Connect(ByVal mode As Integer)
+            If SystemFlags.OpenPort(AppSettings.GetSettings().RMXPort, AppSettings.GetSettings().RMXBaudRate) Then
+                AppState.GetRmxStore().SetConnectedFlag(True)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' ClosePort clears the connected flag last.
+        ''' </summary>
+        Public Sub Disconnect()
+            SystemFlags.ClosePort()
+        End Sub
+
+        Public Function IsActive() As Boolean
+            Return SystemFlags.OutputEnabled
+        End Function
+
+        Public Sub SetActive(ByVal value As Boolean)
+            SystemFlags.OutputEnabled = value
+        End Sub
+
+        Public Property CU_SolMarchaRMX() As Boolean
+            Get
+                Return SystemFlags.OutputEnabled
+            End Get
+            Set(ByVal value As Boolean)
+                SystemFlags.OutputEnabled = value
+            End Set
+        End Property
+
+        Public Sub SetAutomatic(ByVal value As Boolean)
+            SystemFlags.OutputEnabled = value
+        End Sub
+
+        Public Sub Process(ByVal mode As Integer)
+            ErrorWatcher.ConnectDriver()
+        End Sub
+
+        Public Sub ProcessError(ByVal mode As Integer)
+            ErrorWatcher.Disconnect()
+        End Sub
+
     End Class
 
     Partial Friend NotInheritable Class DeviceLink
@@ -392,11 +465,11 @@ Partial Module DeviceModule
                     StartPolling()
                     Return True
                 End If
-                ' Every result other than Valid closes the port and shows the message box. Polling
+                ' Every result other than Succes closes the port and shows the message box. Polling
                 ' is never started in that case.
                 result = _statusBlock.ValidateLicense(RequestSixteenBytes())
                 Select Case result
-                    Case LicenseModule.ValidationResult.Valid
+                    Case LicenseModule.ValidationResult.Succes
                         StartPolling()
                         Return True
                 End Select
@@ -553,3 +626,13 @@ Partial Module DeviceModule
     End Class
 
 End Module
+
+Namespace ConfigTypes
+    Friend Structure ChannelConfig
+        Public DeviceId As Integer
+        Public Segment As Integer
+        Public Port As Integer
+        Public Group As Integer
+        Public Zone As Integer
+    End Structure
+End Namespace
