@@ -3,9 +3,10 @@
 # display.
 set -euo pipefail
 cd "$(dirname "$0")"
-for s in stubs/*/build.sh; do [ -f "$s" ] && bash "$s"; done
+bash stubs/mscoree/build.sh
+bash stubs/build-shim.sh
 export LD_LIBRARY_PATH="$PWD/stubs/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 dotnet build RMX.slnx -nologo -v q
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
-xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/Tests.dll -parallel none
+LD_PRELOAD="$PWD/stubs/modemshim/modemshim.so" xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/Tests.dll -parallel none

@@ -17,7 +17,6 @@ Partial Module DeviceModule
                 GetSerialPort().RtsEnable = True
                 GetSerialPort().DtrEnable = True
                 GetSerialPort().DiscardNull = False
-                GetSerialPort().ReceivedBytesThreshold = 1
                 ' _channels needs at least 10000 entries and _coilMatrix at least 128 rows with a
                 ' column 1, or the setup fails and returns False.
                 For index = 0 To 9999

@@ -80,7 +80,6 @@ Partial Module DeviceModule
                     _serialPort.RtsEnable = True
                     _serialPort.DtrEnable = True
                     _serialPort.DiscardNull = False
-                    _serialPort.ReceivedBytesThreshold = 1
                     _eventDriven = AppSettings.GetSettings().VSXEventHandling
                     _dualChannel = AppSettings.GetSettings().VSXSecondBus
                     ' Timeout in ms is 40000 divided by bytes per second, rounded up. For example,

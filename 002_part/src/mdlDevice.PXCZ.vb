@@ -370,8 +370,6 @@ Partial Module DeviceModule
                 ' RTS raised.
                 _comPort.StopBits = StopBits.Two
                 _comPort.RtsEnable = True
-                ' A threshold of 1 makes DataReceived fire as soon as a single byte arrives.
-                _comPort.ReceivedBytesThreshold = 1
                 _busyFlag = AppSettings.GetSettings().RMXWatchDog
                 _logger.LogText(StringDecoder.DecodeString(2001847261) & _comPort.PortName & StringDecoder.DecodeString(2001847288) & CStr(_comPort.BaudRate) & StringDecoder.DecodeString(2001847271))
                 _comPort.Open()
