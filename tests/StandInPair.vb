@@ -55,6 +55,14 @@ Friend NotInheritable Class StandInPair
         Return False
     End Function
 
+    ''' <summary>
+    ''' Stops (True) or continues (False) the stand-in process by its id: a stopped device keeps its
+    ''' port open and answers nothing.
+    ''' </summary>
+    Public Sub Freeze(ByVal frozen As Boolean)
+        Process.Start("kill", If(frozen, "-STOP ", "-CONT ") & _standIn.Id).WaitForExit()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each running As Process In {_standIn, _socat}
             If Not running.HasExited Then running.Kill()
