@@ -1,5 +1,5 @@
 ' Stand-in for the outside Windows Forms renderer library AC.ExtendedRenderer (assembly
-' AC.ExtendedRenderer.Toolkit), namespace AC.ExtendedRenderer.Navigator: the outlook bar with
+' AC.ExtendedRenderer.Toolkit), namespace AC.ExtendedRenderer.Navigator: the OutlookBar with
 ' its buttons, and the tab control that shows its pages without tab headers.
 
 Imports System.Collections.ObjectModel
@@ -7,12 +7,10 @@ Imports System.Collections.ObjectModel
 Namespace AC.ExtendedRenderer.Navigator
 
     Public Enum Renderer
-        Outlook2003
-        Outlook2007
         Custom
     End Enum
 
-    ''' <summary>One button of an outlook bar, naming the pages it belongs with.</summary>
+    ''' <summary>One button of an OutlookBar, naming the pages it belongs with.</summary>
     Public Class OutlookBarButton
         Private _selected As Boolean
         Friend Owner As OutlookBar
@@ -48,7 +46,7 @@ Namespace AC.ExtendedRenderer.Navigator
         End Function
     End Class
 
-    ''' <summary>The buttons of an outlook bar.</summary>
+    ''' <summary>The buttons of an OutlookBar.</summary>
     Public Class OutlookBarButtonCollection
         Inherits Collection(Of OutlookBarButton)
 

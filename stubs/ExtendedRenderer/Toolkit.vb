@@ -19,6 +19,9 @@ Namespace AC.ExtendedRenderer.Toolkit
             Dim bounds As New Rectangle(0, 0, Width - 1, Height - 1)
             Dim span As Integer = Math.Max(1, Maximum - Minimum)
             Dim done As Integer = CInt(CLng(bounds.Width) * (Value - Minimum) \ span)
+            Using back As New SolidBrush(If(BackColor.A < 255 AndAlso Parent IsNot Nothing, Parent.BackColor, BackColor))
+                g.FillRectangle(back, ClientRectangle)
+            End Using
             If done > 0 Then
                 Using fill As New Drawing2D.LinearGradientBrush(bounds, StartColor, EndColor, 90.0F)
                     g.FillRectangle(fill, 0, 0, done, Height - 1)

@@ -80,6 +80,7 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public ReadOnly Property Panel() As KryptonPanel
         Public ReadOnly Property Values() As HeaderValues
+        Public ReadOnly Property StateCommon() As New PaletteTriple(Sub() Return)
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -258,6 +259,11 @@ Namespace ComponentFactory.Krypton.Toolkit
             Return If(Vertical, New Size(thickness, Height), New Size(Width, thickness))
         End Function
 
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            PerformLayout()
+        End Sub
+
         ''' <summary>Puts near specs at the start and the others at the end of the strip.</summary>
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
             MyBase.OnLayout(e)
@@ -265,7 +271,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim nearPos As Integer = 3
             Dim farPos As Integer = If(Vertical, Height, Width) - 3
             For Each view As SpecButton In Controls.OfType(Of SpecButton)()
-                If Not view.Visible Then Continue For
+                If Not view.Spec.Visible Then Continue For
                 Dim pos As Integer
                 If view.Spec.Edge = PaletteRelativeEdgeAlign.Near Then
                     pos = nearPos

@@ -29,7 +29,10 @@ Namespace ComponentFactory.Krypton.Toolkit
             Values = New ButtonValues(Me)
             StateCommon = New PaletteTriple(AddressOf ApplyState)
             TextImageRelation = TextImageRelation.ImageBeforeText
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
+
+        Private _textColor As Color
 
         Public ReadOnly Property Values() As ButtonValues
         Public ReadOnly Property StateCommon() As PaletteTriple
@@ -51,16 +54,31 @@ Namespace ComponentFactory.Krypton.Toolkit
             TextAlign = ContentAlignment.MiddleCenter
             Values = New ButtonValues(Me)
             StateCommon = New PaletteTriple(AddressOf ApplyState)
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
+
+        Private _textColor As Color
 
         Public ReadOnly Property Values() As ButtonValues
         Public ReadOnly Property StateCommon() As PaletteTriple
+
+        Public Property AutoSizeMode() As AutoSizeMode
+            Get
+                Return GetAutoSizeMode()
+            End Get
+            Set(ByVal value As AutoSizeMode)
+                SetAutoSizeMode(value)
+            End Set
+        End Property
 
         Private Sub ApplyState()
             If StateCommon.Content.AnyFont IsNot Nothing Then Font = StateCommon.Content.AnyFont
         End Sub
 
+        ''' <summary>A checked button shows the palette's selection colour.</summary>
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
+            BackColor = If(Checked, KryptonManager.Colors.ButtonSelectedGradientEnd, Color.Empty)
+            ForeColor = If(Checked, Color.Black, _textColor)
             Values.Refresh()
             MyBase.OnCheckedChanged(e)
         End Sub
@@ -142,9 +160,18 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Sub New()
             AutoSize = True
             Values = New LabelValues(Me)
+            StateCommon = New PaletteContent(AddressOf ApplyState)
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
 
+        Private _textColor As Color
+
         Public ReadOnly Property Values() As LabelValues
+        Public ReadOnly Property StateCommon() As PaletteContent
+
+        Private Sub ApplyState()
+            If StateCommon.AnyFont IsNot Nothing Then Font = StateCommon.AnyFont
+        End Sub
         Public Property LabelStyle() As LabelStyle
         Public Property PaletteMode() As PaletteMode
     End Class
@@ -155,7 +182,10 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Sub New()
             AutoSize = True
             Values = New LabelValues(Me)
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
+
+        Private _textColor As Color
 
         Public ReadOnly Property Values() As LabelValues
         Public Property LabelStyle() As LabelStyle
@@ -169,24 +199,38 @@ Namespace ComponentFactory.Krypton.Toolkit
             AutoSize = True
             Values = New LabelValues(Me)
             StateCommon = New PaletteContent(AddressOf ApplyState)
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
+
+        Private _textColor As Color
 
         Public ReadOnly Property Values() As LabelValues
         Public ReadOnly Property StateCommon() As PaletteContent
         Public Property LabelStyle() As LabelStyle
         Public Property PaletteMode() As PaletteMode
 
+        ''' <summary>The control that a click on the label gives the focus to.</summary>
+        Public Property Target() As Control
+
         Private Sub ApplyState()
             If StateCommon.AnyFont IsNot Nothing Then Font = StateCommon.AnyFont
             TextAlign = StateCommon.ShortText.ToAlignment(TextAlign)
+        End Sub
+
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            MyBase.OnClick(e)
+            If Target IsNot Nothing AndAlso Target IsNot Me Then Target.Focus()
         End Sub
     End Class
 
     Public Class KryptonWrapLabel
         Inherits Label
 
+        Private _textColor As Color
+
         Public Sub New()
             AutoSize = True
+            Dim hook As New PaletteHook(Me, Sub() KryptonManager.ApplyText(Me, _textColor))
         End Sub
     End Class
 
@@ -224,8 +268,29 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
     End Class
 
+    ''' <summary>States of a list box: its border and its items.</summary>
+    Public Class ListStates
+        Friend Sub New(ByVal changed As Action)
+            Border = New PaletteBorder(changed)
+            Item = New PaletteTriple(changed)
+        End Sub
+
+        Public ReadOnly Property Border() As PaletteBorder
+        Public ReadOnly Property Item() As PaletteTriple
+    End Class
+
     Public Class KryptonListBox
         Inherits ListBox
+
+        Public Sub New()
+            StateCommon = New ListStates(AddressOf ApplyState)
+        End Sub
+
+        Public ReadOnly Property StateCommon() As ListStates
+
+        Private Sub ApplyState()
+            If StateCommon.Item.Content.AnyFont IsNot Nothing Then Font = StateCommon.Item.Content.AnyFont
+        End Sub
     End Class
 
     ''' <summary>States of a combo box: its edit box and its list items.</summary>
@@ -330,6 +395,16 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public ReadOnly Property GridStyles() As New DataGridViewStyles
         Public ReadOnly Property StateCommon() As DataGridViewStates
+
+        ''' <summary>Leaves out the border around the grid.</summary>
+        Public Property HideOuterBorders() As Boolean
+            Get
+                Return BorderStyle = BorderStyle.None
+            End Get
+            Set(ByVal value As Boolean)
+                BorderStyle = If(value, BorderStyle.None, BorderStyle.FixedSingle)
+            End Set
+        End Property
 
         Private Sub ApplyState()
             If Not StateCommon.Background.Color1.IsEmpty Then BackgroundColor = StateCommon.Background.Color1

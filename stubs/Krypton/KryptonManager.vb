@@ -168,6 +168,18 @@ Namespace ComponentFactory.Krypton.Toolkit
                 Return _palette.ColorTable
             End Get
         End Property
+
+        ''' <summary>
+        ''' Gives the control the palette's text colour, unless its colour was set apart from the
+        ''' palette; applied keeps the colour given last.
+        ''' </summary>
+        Friend Shared Sub ApplyText(ByVal c As Control, ByRef applied As Color)
+            Dim ambient As Color = If(c.Parent IsNot Nothing, c.Parent.ForeColor, Control.DefaultForeColor)
+            If c.ForeColor = applied OrElse (applied.IsEmpty AndAlso c.ForeColor = ambient) Then
+                applied = Colors.StatusStripText
+                c.ForeColor = applied
+            End If
+        End Sub
     End Class
 
     ''' <summary>Runs apply when the owner's handle is made and whenever the global palette changes.</summary>

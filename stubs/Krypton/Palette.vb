@@ -108,7 +108,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private _drawBorders As PaletteDrawBorders = PaletteDrawBorders.All
         Private _draw As InheritBool = InheritBool.Inherit
         Private _width As Integer = 1
-        Private _rounding As Integer
 
         Friend Sub New(ByVal changed As Action)
             _changed = changed
@@ -145,14 +144,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         Public Property Rounding() As Integer
-            Get
-                Return _rounding
-            End Get
-            Set(ByVal value As Integer)
-                _rounding = value
-                _changed()
-            End Set
-        End Property
 
         ''' <summary>The width taken on each edge that is drawn.</summary>
         Friend ReadOnly Property Edge(ByVal side As PaletteDrawBorders) As Integer
@@ -327,7 +318,7 @@ Namespace ComponentFactory.Krypton.Toolkit
     ''' <summary>The images a check button shows while checked.</summary>
     Public Class CheckedImages
         Private ReadOnly _changed As Action
-        Private _normal, _pressed, _tracking As Image
+        Private _normal As Image
 
         Friend Sub New(ByVal changed As Action)
             _changed = changed
@@ -344,24 +335,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         Public Property ImageCheckedPressed() As Image
-            Get
-                Return _pressed
-            End Get
-            Set(ByVal value As Image)
-                _pressed = value
-                _changed()
-            End Set
-        End Property
-
         Public Property ImageCheckedTracking() As Image
-            Get
-                Return _tracking
-            End Get
-            Set(ByVal value As Image)
-                _tracking = value
-                _changed()
-            End Set
-        End Property
     End Class
 
     ''' <summary>Text and images of a button; a checked check button shows its checked image.</summary>
