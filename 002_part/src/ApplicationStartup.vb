@@ -37,6 +37,27 @@ Friend NotInheritable Class ApplicationStartup
         e.ExitApplication = True
     End Sub
 
+    Private _solvers() As Object
+    Private ReadOnly _locoNumbers As New AppState.LocoNumberPersister
+
+    ''' <summary>
+    ''' Runs once before the main window is made: the code page of loco names, the deferred store
+    ''' events, the licence, the saved theme, the solvers, the loco list and the remembered locos.
+    ''' </summary>
+    Private Sub HandleStartup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
+        AppState._dataCache.Start()
+        LicenseModule.LoadLicense()
+        AppState.GetManager().GlobalPaletteMode = CType(My.Settings.KGlobalPalette, ComponentFactory.Krypton.Toolkit.PaletteModeManager)
+        _solvers = New Object() {New Solvers.BasicSolver(), New Solvers.RowSolver(), New Solvers.ExtendedSolver()}
+        AppState.GetRmxStore().LoadRecords()
+        _locoNumbers.LoadLocoNumbers()
+    End Sub
+
+    Private Sub HandleShutdown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shutdown
+        _locoNumbers.SaveLocoNumbers()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Protected Overrides Sub OnCreateMainForm()
         Me.MainForm = AppInfoProvider.ana().aoe()

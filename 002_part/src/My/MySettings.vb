@@ -62,7 +62,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("2")> _
         Public Property KGlobalPalette() As Integer
             Get
                 Return CType(Me("KGlobalPalette"), Integer)
