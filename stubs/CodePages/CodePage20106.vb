@@ -19,8 +19,8 @@ Namespace CodePages
     Public NotInheritable Class CodePage20106
         Inherits Text.Encoding
 
-        Private Const Ascii As String = "@[\]{|}~"
-        Private Const German As String = "§ÄÖÜäöüß"
+        Private Const AsciiPlaces As String = "@[\]{|}~"
+        Private Const GermanLetters As String = "§ÄÖÜäöüß"
 
         Public Overrides ReadOnly Property CodePage() As Integer
             Get
@@ -35,10 +35,10 @@ Namespace CodePages
         Public Overrides Function GetBytes(ByVal chars() As Char, ByVal charIndex As Integer, ByVal charCount As Integer, ByVal bytes() As Byte, ByVal byteIndex As Integer) As Integer
             For i As Integer = 0 To charCount - 1
                 Dim c As Char = chars(charIndex + i)
-                Dim german As Integer = CodePage20106.German.IndexOf(c)
+                Dim german As Integer = GermanLetters.IndexOf(c)
                 If german >= 0 Then
-                    bytes(byteIndex + i) = CByte(AscW(Ascii(german)))
-                ElseIf AscW(c) < 128 AndAlso Ascii.IndexOf(c) < 0 Then
+                    bytes(byteIndex + i) = CByte(AscW(AsciiPlaces(german)))
+                ElseIf AscW(c) < 128 AndAlso AsciiPlaces.IndexOf(c) < 0 Then
                     bytes(byteIndex + i) = CByte(AscW(c))
                 Else
                     bytes(byteIndex + i) = CByte(AscW("?"c))
@@ -54,8 +54,8 @@ Namespace CodePages
         Public Overrides Function GetChars(ByVal bytes() As Byte, ByVal byteIndex As Integer, ByVal byteCount As Integer, ByVal chars() As Char, ByVal charIndex As Integer) As Integer
             For i As Integer = 0 To byteCount - 1
                 Dim b As Integer = bytes(byteIndex + i) And 127
-                Dim ascii As Integer = CodePage20106.Ascii.IndexOf(ChrW(b))
-                chars(charIndex + i) = If(ascii >= 0, German(ascii), ChrW(b))
+                Dim ascii As Integer = AsciiPlaces.IndexOf(ChrW(b))
+                chars(charIndex + i) = If(ascii >= 0, GermanLetters(ascii), ChrW(b))
             Next
             Return byteCount
         End Function
