@@ -157,6 +157,10 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonCheckBox
         Inherits CheckBox
 
+        Shared Sub New()
+            ValuePropertyProvider.Register(GetType(KryptonCheckBox), "Checked")
+        End Sub
+
         Public Sub New()
             AutoSize = True
             Values = New LabelValues(Me)
@@ -237,6 +241,10 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonTextBox
         Inherits TextBox
 
+        Shared Sub New()
+            ValuePropertyProvider.Register(GetType(KryptonTextBox), "Text")
+        End Sub
+
         Public Sub New()
             StateCommon = New PaletteTriple(AddressOf ApplyState)
         End Sub
@@ -255,6 +263,10 @@ Namespace ComponentFactory.Krypton.Toolkit
 
     Public Class KryptonNumericUpDown
         Inherits NumericUpDown
+
+        Shared Sub New()
+            ValuePropertyProvider.Register(GetType(KryptonNumericUpDown), "Value")
+        End Sub
 
         Public Sub New()
             StateCommon = New PaletteTriple(AddressOf ApplyState)
@@ -307,6 +319,10 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonComboBox
         Inherits ComboBox
         Implements ISupportInitialize
+
+        Shared Sub New()
+            ValuePropertyProvider.Register(GetType(KryptonComboBox), "SelectedValue")
+        End Sub
 
         Public Sub New()
             StateCommon = New ComboBoxStates(AddressOf ApplyState)
