@@ -224,10 +224,10 @@ Namespace DataServices
             Dim count As Integer = DeviceModule.SystemFlags.ReadModuleList(modules)
             For i As Integer = 0 To count - 1
                 Dim row As DataRow = list.NewRow()
-                row(0) = modules(i).Index
-                row(1) = modules(i).Code
-                row(3) = modules(i).Name
-                row(17) = modules(i).Value
+                row(0) = modules(i).Address
+                row(1) = modules(i).Channel
+                row(3) = modules(i).Text
+                row(17) = modules(i).Bit
                 list.Rows.Add(row)
             Next
             Return list
