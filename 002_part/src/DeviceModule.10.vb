@@ -30,13 +30,13 @@ Partial Module DeviceModule
             cmd(1) = 0
             Try
                 _codec.LogBytes(cmd)
-                GetComPort().Write(cmd, 0, 2)
+                ComPort.Write(cmd, 0, 2)
 
                 ' Wait for response until timeout.
                 ' assume that Com Port is setup correctly
                 timeout = Now.AddMilliseconds(TO_Val)
                 ' Checks BytesToRead in a tight loop without sleeping until the deadline passes.
-                While GetComPort().BytesToRead < 1
+                While ComPort.BytesToRead < 1
                     ' Test for op timeout
                     If Date.Compare(Now, timeout) > 0 Then
                         ' Timeout with no command received from interface. This means a total failure
@@ -48,7 +48,7 @@ Partial Module DeviceModule
                 End While
 
                 ' Read Response byte here
-                GetComPort().Read(rsp, 0, 1)
+                ComPort.Read(rsp, 0, 1)
                 _codec.LogRawBytes(rsp)
 
                 ' return response byte
@@ -96,7 +96,7 @@ Partial Module DeviceModule
             ' Write failures are swallowed, and the frame is not retried.
             Try
                 _codec.LogBytes(SB_Comm_byte)
-                GetComPort().Write(SB_Comm_byte, 0, 2)
+                ComPort.Write(SB_Comm_byte, 0, 2)
 
             Catch ex As Exception
                 ex1 = ex
@@ -198,7 +198,7 @@ Partial Module DeviceModule
         ''' Acts only while running. Join blocks until PollLoop exits, which can take up to one read
         ''' timeout of about 1000 ms if the device stops answering.
         ''' </summary>
-        Public Overrides Sub __n9dcec7755c0b521a156e5543()
+        Public Overrides Sub Close2()
             Dim ex1 As Exception
 
             If System.Threading.Interlocked.Read(IsRunning) = -1 Then

@@ -23,9 +23,9 @@ Partial Module DeviceModule
                 ' The lock covers only the port check and read. The level update and the event
                 ' below run without holding it.
                 SyncLock _syncRoot
-                    If GetComPort().BytesToRead >= 2 Then
+                    If ComPort.BytesToRead >= 2 Then
                         Try
-                            GetComPort().Read(b2, 0, 2)
+                            ComPort.Read(b2, 0, 2)
                             _codec.LogRawBytes(b2)
                             result = True
                         Catch ex As Exception

@@ -544,8 +544,24 @@ Partial Friend Module DeviceModule
         Public Sub New()
             ' The watchdog fires every 5 s.
             WatchdogTimer.Interval = 5000
-            AddHandler WatchdogTimer.Elapsed, AddressOf OnPollTimerElapsed
+            AddHandler WatchdogTimer.Elapsed, AddressOf CheckTimeout
         End Sub
+
+        ''' <summary>
+        ''' One record as Connect takes it from the store: Counter1 and Counter3 are the low and high
+        ''' bytes of code 24, Counter2 the address (link), Flags1-3 the bytes of code 28, Status1 the
+        ''' mode (tag) and Status2 its limit (code).
+        ''' </summary>
+        Friend Structure ChannelState
+            Public Counter1 As Integer
+            Public Counter2 As Integer
+            Public Counter3 As Integer
+            Public Flags1 As Integer
+            Public Flags2 As Integer
+            Public Flags3 As Integer
+            Public Status1 As Integer
+            Public Status2 As Integer
+        End Structure
 
     End Class
 

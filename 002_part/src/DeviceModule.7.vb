@@ -1,60 +1,61 @@
 Partial Module DeviceModule
     Partial Class DeviceChannel
         Function Connect() As Boolean
-            If Not GetCommands().GetConnectedFlag Then Return False
+            If Not Transport.GetConnectedFlag Then Return False
             ' An active connection returns True without reapplying the port settings or reloading
             ' the channels.
             If _isActive Then Return True
             Dim index As Integer
             Threading.Interlocked.Exchange(_dataReceiving, AppSettings.GetSettings.VRMXEventHandling)
             Try
-                GetSerialPort().PortName = AppSettings.GetSettings.VRMXPort
-                GetSerialPort().BaudRate = AppSettings.GetSettings.VRMXBaudRate
-                GetSerialPort().Handshake = IO.Ports.Handshake.None
-                GetSerialPort().Parity = IO.Ports.Parity.None
-                GetSerialPort().DataBits = 8
-                GetSerialPort().StopBits = IO.Ports.StopBits.Two
-                GetSerialPort().RtsEnable = True
-                GetSerialPort().DtrEnable = True
-                GetSerialPort().DiscardNull = False
-                GetSerialPort().ReceivedBytesThreshold = 1
+                SerialPort.PortName = AppSettings.GetSettings.VRMXPort
+                SerialPort.BaudRate = AppSettings.GetSettings.VRMXBaudRate
+                SerialPort.Handshake = IO.Ports.Handshake.None
+                SerialPort.Parity = IO.Ports.Parity.None
+                SerialPort.DataBits = 8
+                SerialPort.StopBits = IO.Ports.StopBits.Two
+                SerialPort.RtsEnable = True
+                SerialPort.DtrEnable = True
+                SerialPort.DiscardNull = False
+                SerialPort.ReceivedBytesThreshold = 1
                 ' _channels needs at least 10000 entries and _coilMatrix at least 128 rows with a
                 ' column 1, or the setup fails and returns False.
                 For index = 0 To 9999
-                    Threading.Interlocked.Exchange(_channels(index).Counter1, GetCommands().GetWeight(index))
-                    Threading.Interlocked.Exchange(_channels(index).Counter3, GetCommands().ReadCounter(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags1, GetCommands().GetPriority(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags2, GetCommands().GetCount(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags3, GetCommands().GetOffset(index))
-                    Threading.Interlocked.Exchange(_channels(index).Counter2, GetCommands().GetLink(index))
-                    Threading.Interlocked.Exchange(_channels(index).Status1, GetCommands().GetTag(index))
-                    Threading.Interlocked.Exchange(_channels(index).Status2, GetCommands().GetCode(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter1, Transport.GetWeight(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter3, Transport.ReadCounter(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags1, Transport.GetPriority(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags2, Transport.GetCount(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags3, Transport.GetOffset(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter2, Transport.GetLink(index))
+                    Threading.Interlocked.Exchange(_channels(index).Status1, Transport.GetTag(index))
+                    Threading.Interlocked.Exchange(_channels(index).Status2, Transport.GetCode(index))
                 Next
                 For index = 0 To 127
-                    Threading.Interlocked.Exchange(_coilMatrix(index, 1), GetProtocol().ReadStateSnapshot(index, 1))
+                    Threading.Interlocked.Exchange(_coilMatrix(index, 1), Protocol.ReadStateSnapshot(index, 1))
                 Next
-                _logger.LogText(StringDecoder.DecodeString(2001847261) + GetSerialPort().PortName + StringDecoder.DecodeString(2001847288) + CStr(GetSerialPort().BaudRate) + StringDecoder.DecodeString(2001847271))
-                GetSerialPort().Open()
-                _logger.LogText(GetSerialPort().PortName + StringDecoder.DecodeString(2001847186))
+                _logger.LogText(StringDecoder.DecodeString(2001847261) + SerialPort.PortName + StringDecoder.DecodeString(2001847288) + CStr(SerialPort.BaudRate) + StringDecoder.DecodeString(2001847271))
+                SerialPort.Open()
+                _logger.LogText(SerialPort.PortName + StringDecoder.DecodeString(2001847186))
                 ' This must be set before the reader thread starts, because ReadLoop exits as soon
                 ' as _isActive is False.
                 Threading.Interlocked.Exchange(_isActive, True)
                 SetRunning(True)
+                Transport.SetBusyFlag(True)
                 Threading.Interlocked.Exchange(_isPolling, False)
 
-                GetWatchdogTimer().Start()
+                WatchdogTimer.Start()
                 _dispatcher.Start()
                 ' The read mode is fixed at connect time from the flag captured above. Disconnect
                 ' uses the same flag to undo it.
                 If Threading.Interlocked.Read(_dataReceiving) = True Then
-                    AddHandler GetSerialPort().DataReceived, AddressOf OnSerialDataReceived
+                    AddHandler SerialPort.DataReceived, AddressOf DrainInput
                 Else
                     _readerThread = New Threading.Thread(AddressOf ReadLoop)
                     _readerThread.Start()
                 End If
             Catch ex As Exception
                 _logger.LogText(ex.ToString)
-                _logger.LogText(GetSerialPort().PortName + StringDecoder.DecodeString(2001860688))
+                _logger.LogText(SerialPort.PortName + StringDecoder.DecodeString(2001860688))
                 Call SetRunning(False)
                 Return False
             End Try
@@ -67,23 +68,23 @@ Partial Module DeviceModule
             ' Disconnect can also run on the reader thread, through ProcessFrame.
             Call SetRunning(False)
             Threading.Interlocked.Exchange(_isPolling, False)
-            GetWatchdogTimer().Stop()
+            WatchdogTimer.Stop()
 
             If Threading.Interlocked.Read(_dataReceiving) = True Then
-                RemoveHandler GetSerialPort().DataReceived, AddressOf OnSerialDataReceivedAlt
+                RemoveHandler SerialPort.DataReceived, AddressOf DrainInput
             End If
 
             _channelEnabled(0) = False
             _channelEnabled(1) = False
             ' Close errors are only logged, so the busy flag below is still cleared.
             Try
-                GetSerialPort().Close()
+                SerialPort.Close()
             Catch ex As Exception
                 _logger.LogText(ex.ToString)
             End Try
 
-            _logger.LogText(GetSerialPort().PortName + StringDecoder.DecodeString(2001847488))
-            GetCommands().SetBusyFlag(False)
+            _logger.LogText(SerialPort.PortName + StringDecoder.DecodeString(2001847488))
+            Transport.SetBusyFlag(False)
         End Sub
         Function IsConnected() As Boolean
             Return Threading.Interlocked.Read(_isActive)
@@ -113,11 +114,11 @@ Partial Module DeviceModule
         Private Sub ReadLoop()
             Dim buffer(20) As Byte, available As Integer
             While Threading.Interlocked.Read(_isActive)
-                If GetSerialPort().IsOpen Then
+                If SerialPort.IsOpen Then
                     ' The same lock as DrainInput, so two readers never consume bytes of one frame
                     ' in turn.
                     SyncLock _syncLock
-                        available = GetSerialPort().BytesToRead
+                        available = SerialPort.BytesToRead
                         If available > 0 Then
                             ProcessFrame()
                         Else
@@ -140,11 +141,11 @@ Partial Module DeviceModule
                 End Select
             End While
         End Sub
-        Private Sub DrainInput()
+        Private Sub DrainInput(ByVal sender As Object, ByVal e As IO.Ports.SerialDataReceivedEventArgs)
             If Threading.Interlocked.Read(_dataReceiving) <> True Then Exit Sub
             SyncLock _syncLock
                 ' A complete 5-byte header must be waiting before a frame is read.
-                While GetSerialPort().BytesToRead > 5
+                While SerialPort.BytesToRead >= 5
                     ProcessFrame()
                 End While
             End SyncLock
@@ -171,7 +172,7 @@ Partial Module DeviceModule
                 _isBusy = False
                 _channelEnabled(0) = False
                 _channelEnabled(1) = False
-                GetSettings().SetAutomatic(False)
+                Settings.SetAutomatic(False)
                 _dispatcher.Enqueue(AddressOf ForwardPollRefresh, Nothing)
             End If
         End Sub
@@ -185,14 +186,14 @@ Partial Module DeviceModule
             Dim buffer(20) As Byte, result As Byte, deadline As DateTime
             Try
                 deadline = Now.AddMilliseconds(timeout)
-                While GetSerialPort().BytesToRead < 5
+                While SerialPort.BytesToRead < 5
                     Threading.Thread.Sleep(0)
                     If deadline < Now Then
                         _logger.LogText(StringDecoder.DecodeString(2001860676))
                         Return 255
                     End If
                 End While
-                GetSerialPort().Read(buffer, 0, 5)
+                SerialPort.Read(buffer, 0, 5)
                 length = 5
                 ' Byte 1 holds the total frame length. Values of 5 or less are treated as a bare
                 ' 5-byte frame.
@@ -201,7 +202,7 @@ Partial Module DeviceModule
                         ' The deadline is restarted, so the body gets its own full timeout after
                         ' the header.
                         deadline = Now.AddMilliseconds(timeout)
-                        While GetSerialPort().BytesToRead < buffer(1) - 5
+                        While SerialPort.BytesToRead < buffer(1) - 5
                             Threading.Thread.Sleep(0)
                             If deadline < Now Then
                                 ReDim Preserve buffer(4)
@@ -210,10 +211,10 @@ Partial Module DeviceModule
                                 Return 255
                             End If
                         End While
-                        GetSerialPort().Read(buffer, 5, buffer(1) - 5)
+                        SerialPort.Read(buffer, 5, buffer(1) - 5)
                         length = buffer(1)
                     Else
-                        pending = GetSerialPort().BytesToRead
+                        pending = SerialPort.BytesToRead
                         ReDim Preserve buffer(pending + 4)
                         _logger.LogBytesUnconditional(buffer)
                         Return 255
@@ -243,5 +244,171 @@ Partial Module DeviceModule
             End Try
             Return result
         End Function
+        ''' <summary>
+        ''' Answers one request the way the central answers the central link (frame(0) is the code,
+        ''' then its payload). Reads come from the snapshot Connect took and from the store; writes go
+        ''' into the snapshot and on into the store and BitStore as DeviceLink.DispatchFrame passes
+        ''' the central's data, and are echoed. Programming goes on to the central through
+        ''' FrameBuilder. An unknown or short request gets code 1 with 255.
+        ''' </summary>
+        Private Sub HandleCommand(ByVal frame() As Byte)
+            Dim slot As Integer, value As Byte, done As Boolean, name() As Byte, config As New ConfigTypes.ChannelConfig
+            Try
+                Select Case frame(0)
+                    Case 0
+                        SendFrame(New Byte() {0, 0})
+                    Case 3
+                        ' 80 and 40 switch the output on and off, 04 and 02 the watchdog; 20 asks
+                        ' for part frame(1). Each is answered with the status.
+                        Select Case frame(2)
+                            Case &H80 : Settings.SetAutomatic(True)
+                            Case &H40 : Settings.SetAutomatic(False)
+                            Case 4 : _isPolling = True
+                            Case 2 : _isPolling = False
+                            Case &H20 : SendPart(frame(1))
+                        End Select
+                        ForwardPollRefresh(Nothing)
+                    Case 4
+                        ForwardPollRefresh(Nothing)
+                    Case 5
+                        Threading.Interlocked.Exchange(_coilMatrix(frame(2), frame(1)), frame(3))
+                        If frame(1) = 1 Then Protocol.SetState(frame(2), 1, frame(3))
+                        SendFrame(New Byte() {0, 0})
+                    Case 6
+                        value = _coilMatrix(frame(2), frame(1))
+                        ' Bit 0 of bus 0 channel 6D tells the protocol level DeviceLink checks on
+                        ' opening.
+                        If frame(1) = 0 AndAlso frame(2) = &H6D Then value = value Or 1
+                        SendFrame(New Byte() {6, frame(1), frame(2), value})
+                    Case 8
+                        If UBound(frame) = 1 Then
+                            ' The module list: a code 8 record for each linked slot, ended by code 0.
+                            For slot = 1 To 9999
+                                If _channels(slot).Counter2 <> 0 Then
+                                    name = Text.Encoding.GetEncoding(20106).GetBytes(Transport.GetTagName(slot))
+                                    ReDim Preserve name(Math.Min(UBound(name), 11))
+                                    SendFrame(New Byte() {8, CByte(slot \ 256), CByte(slot Mod 256), CByte(Transport.GetSlotFlags(slot)), CByte(_channels(slot).Status1)}.Concat(name).ToArray())
+                                End If
+                            Next
+                            SendFrame(New Byte() {0, 0})
+                        Else
+                            slot = ToWordValue(frame(1), frame(2))
+                            If slot > 0 Then
+                                Threading.Interlocked.Exchange(_channels(slot).Status1, frame(4))
+                                Transport.SetSlotFlags(slot, frame(3))
+                                Transport.SetTagName(slot, Text.Encoding.GetEncoding(20106).GetString(frame, 5, UBound(frame) - 4))
+                                Transport.SetTag(slot, frame(4))
+                            End If
+                            SendFrame(frame)
+                        End If
+                    Case &H20
+                        slot = ToWordValue(frame(1), frame(2))
+                        If UBound(frame) >= 5 AndAlso slot > 0 Then
+                            Threading.Interlocked.Exchange(_channels(slot).Counter2, frame(3))
+                            Threading.Interlocked.Exchange(_channels(slot).Status1, frame(4))
+                            Threading.Interlocked.Exchange(_channels(slot).Status2, frame(5))
+                            Transport.SetTag(slot, frame(4))
+                            Transport.SetLink(slot, frame(3))
+                        End If
+                        SendFrame(New Byte() {&H20, frame(1), frame(2), CByte(_channels(slot).Counter2), CByte(_channels(slot).Status1), CByte(_channels(slot).Status2)})
+                    Case &H24
+                        slot = Transport.GetParentLink(frame(1))
+                        If slot > 0 Then
+                            Threading.Interlocked.Exchange(_channels(slot).Counter1, frame(2))
+                            Threading.Interlocked.Exchange(_channels(slot).Counter3, frame(3))
+                            Transport.WriteCounter(slot, frame(3))
+                            Transport.SetWeight(slot, frame(2))
+                        End If
+                        SendFrame(frame)
+                    Case &H28
+                        slot = Transport.GetParentLink(frame(1))
+                        If slot > 0 Then
+                            Threading.Interlocked.Exchange(_channels(slot).Flags1, frame(2))
+                            Threading.Interlocked.Exchange(_channels(slot).Flags2, frame(3))
+                            Threading.Interlocked.Exchange(_channels(slot).Flags3, frame(4))
+                            Transport.SetPriority(slot, frame(2))
+                            Transport.SetCount(slot, frame(3))
+                            Transport.SetOffset(slot, frame(4))
+                        End If
+                        SendFrame(frame)
+                    Case &HC0
+                        ' Bit 7 of byte 4 in the answer tells a failure.
+                        value = frame(5)
+                        Select Case frame(4)
+                            Case 8, &HA, &HB
+                                done = FrameBuilder.TryReadData(ToWordValue(frame(2), frame(3)), value, frame(4) = &HA, False, 0)
+                            Case 4 To 7
+                                done = FrameBuilder.TryWriteData(ToWordValue(frame(2), frame(3)), value, (frame(4) And 2) <> 0, False, 0)
+                            Case Else
+                                config.DeviceId = frame(2) And 127 : config.Segment = frame(2) \ 128 + 1
+                                config.Port = frame(3) And 7 : config.Group = (frame(3) \ 8) And 7 : config.Zone = frame(3) \ 64 + 1
+                                done = FrameBuilder.TryHandleFrame(config, frame(4) = 2)
+                        End Select
+                        SendFrame(New Byte() {&HC0, frame(1), frame(2), frame(3), If(done, frame(4), frame(4) Or &H80), value})
+                    Case Else
+                        ForwardByteEventA(255)
+                End Select
+            Catch ex As Exception
+                _logger.LogText(ex.ToString)
+                ForwardByteEventA(255)
+            End Try
+        End Sub
+        ''' <summary>
+        ''' What code 3 with 20 asks for: part 0 the linked records as codes 20, 24 and 28, part 1
+        ''' SX bus 1 as code 6. The caller ends it with the status.
+        ''' </summary>
+        Private Sub SendPart(ByVal part As Byte)
+            Dim slot As Integer
+            If part = 0 Then
+                For slot = 1 To 9999
+                    If _channels(slot).Counter2 <> 0 Then
+                        SendFrame(New Byte() {&H20, CByte(slot \ 256), CByte(slot Mod 256), CByte(_channels(slot).Counter2), CByte(_channels(slot).Status1), CByte(_channels(slot).Status2)})
+                        SendFrame(New Byte() {&H24, CByte(_channels(slot).Counter2), CByte(_channels(slot).Counter1), CByte(_channels(slot).Counter3)})
+                        SendFrame(New Byte() {&H28, CByte(_channels(slot).Counter2), CByte(_channels(slot).Flags1), CByte(_channels(slot).Flags2), CByte(_channels(slot).Flags3)})
+                    End If
+                Next
+            Else
+                For slot = 0 To 111
+                    SendFrame(New Byte() {6, 1, CByte(slot), _coilMatrix(slot, 1)})
+                Next
+            End If
+        End Sub
+        ''' <summary>
+        ''' The status answer: the central's status byte, with bit 10 telling this interface's
+        ''' watchdog.
+        ''' </summary>
+        Private Sub ForwardPollRefresh(ByVal state As Object)
+            SendFrame(New Byte() {4, CByte((Transport.ReadGlobalCounter() And &HEF) Or If(_isPolling, &H10, 0))})
+        End Sub
+        ''' <summary>
+        ''' Refuses a request with code 1 and the reason: 15 for a bad checksum, 255 otherwise.
+        ''' </summary>
+        Private Sub ForwardByteEventA(ByVal reason As Byte)
+            SendFrame(New Byte() {1, reason})
+        End Sub
+        ''' <summary>
+        ''' Frames code and payload as 7D, total length, the bytes, checksum.
+        ''' </summary>
+        Private Sub SendFrame(ByVal data() As Byte)
+            Dim packet(data.Length + 2) As Byte
+            packet(0) = &H7D
+            packet(1) = CByte(packet.Length)
+            data.CopyTo(packet, 2)
+            packet(UBound(packet)) = ComputeChecksum(packet)
+            SyncLock _syncLock
+                Try
+                    SerialPort.Write(packet, 0, packet.Length)
+                    _logger.LogBytes(packet)
+                Catch ex As Exception
+                    _logger.LogText(ex.ToString)
+                End Try
+            End SyncLock
+        End Sub
+        ''' <summary>
+        ''' When the central connects, this interface follows if VRMXAutoConnect is set.
+        ''' </summary>
+        Private Sub AutoConnect(ByRef connected As Boolean) Handles Transport.[Error]
+            If connected AndAlso AppSettings.GetSettings.VRMXAutoConnect Then Connect()
+        End Sub
     End Class
 End Module

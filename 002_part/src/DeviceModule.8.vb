@@ -141,7 +141,7 @@ Partial Module DeviceModule
                     ' Event-driven reception is used only in expert mode. Otherwise a dedicated
                     ' thread polls the port.
                     If _expertMode And _eventDriven Then
-                        AddHandler _serialPort.DataReceived, AddressOf HandleDataReceived
+                        AddHandler _serialPort.DataReceived, AddressOf ReadPending
                     Else
                         _pollThread = New Thread(AddressOf PollLoop)
                         _pollThread.Start()
@@ -160,7 +160,7 @@ Partial Module DeviceModule
                 _dispatcher.Stop()
                 Interlocked.Exchange(_isRunning, False)
                 If _expertMode And _eventDriven Then
-                    RemoveHandler _serialPort.DataReceived, AddressOf HandleDataReceivedNotify
+                    RemoveHandler _serialPort.DataReceived, AddressOf ReadPending
                 Else
                     _pollThread.Abort()
                     _pollThread.Join()
@@ -205,7 +205,7 @@ Partial Module DeviceModule
             End While
         End Sub
 
-        Private Sub ReadPending()
+        Private Sub ReadPending(ByVal sender As Object, ByVal e As IO.Ports.SerialDataReceivedEventArgs)
             SyncLock _syncLock
                 If _serialPort.BytesToRead >= 1 Then
                     ProcessIncoming()
@@ -276,7 +276,7 @@ Partial Module DeviceModule
                         packet(2) = _busIds(_currentBus)
                         ' The queued packet layout is address, value, bus id, with the bus id
                         ' taken from the current column.
-                        _dispatcher.Enqueue(AddressOf HandlePacketReceived, packet)
+                        _dispatcher.Enqueue(AddressOf ApplyStateUpdate, packet)
                     Case &HFE
                         Do Until _serialPort.BytesToRead >= 1
                             If Now > deadline Then
@@ -391,7 +391,7 @@ Partial Module DeviceModule
                         notice(1) = globalBit
                         ' Global-bit notices always name bus 0's id.
                         notice(2) = _busIds(0)
-                        _dispatcher.Enqueue(AddressOf HandlePacketNotify, notice)
+                        _dispatcher.Enqueue(AddressOf ApplyStateUpdate, notice)
                     Case 0 To 111, 127
                         ' Outside block mode a read is address plus a second byte, and the reply
                         ' is the bare value byte.

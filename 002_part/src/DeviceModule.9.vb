@@ -15,7 +15,7 @@ Partial Module DeviceModule
                     SyncLock _syncLock
                         _logger.LogBytes(frame)
                         Try
-                            GetSerialPort().Write(frame, 0, 2)
+                            _serialPort.Write(frame, 0, 2)
                         Catch ex As Exception
                             _logger.LogText(ex.ToString())
                         End Try
@@ -27,7 +27,7 @@ Partial Module DeviceModule
                         SyncLock _syncLock
                             _logger.LogBytes(frame)
                             Try
-                                GetSerialPort().Write(frame, 0, 2)
+                                _serialPort.Write(frame, 0, 2)
                             Catch ex As Exception
                                 _logger.LogText(ex.ToString())
                             End Try
@@ -39,19 +39,19 @@ Partial Module DeviceModule
                     SyncLock _syncLock
                         _logger.LogBytes(frame)
                         Try
-                            GetSerialPort().Write(frame, 0, 2)
+                            _serialPort.Write(frame, 0, 2)
                         Catch ex As Exception
                             _logger.LogText(ex.ToString())
                         End Try
                     End SyncLock
             End Select
         End Sub
-        Private Sub HandleSerialError(sender As Object, e As IO.Ports.SerialErrorReceivedEventArgs)
+        Private Sub HandleSerialError(sender As Object, e As IO.Ports.SerialErrorReceivedEventArgs) Handles _serialPort.ErrorReceived
             _logger.LogText(StringDecoder.DecodeString(2001861096) & e.ToString())
-            GetSerialPort().DiscardInBuffer()
-            GetSerialPort().DiscardOutBuffer()
+            _serialPort.DiscardInBuffer()
+            _serialPort.DiscardOutBuffer()
         End Sub
-        Private Sub UpdateRelayState(ByRef state As Byte)
+        Private Sub UpdateRelayState(ByRef state As Byte) Handles _transceiver.ModeChanged
             Dim frame(1) As Byte
             Interlocked.Exchange(_relayStates(127, 0), state And 128)
             If _dualChannel Then
@@ -63,15 +63,15 @@ Partial Module DeviceModule
                 _logger.LogBytes(frame)
                 SyncLock _syncLock
                     Try
-                        GetSerialPort().Write(frame, 0, 2)
+                        _serialPort.Write(frame, 0, 2)
                     Catch ex As Exception
                         _logger.LogText(ex.ToString())
                     End Try
                 End SyncLock
             End If
         End Sub
-        Private Sub ResumeIfIdle(ByRef busy As Boolean)
-            If GetTransceiver().GetReadyFlag() AndAlso Not busy Then
+        Private Sub ResumeIfIdle(ByRef busy As Boolean) Handles _transceiver.[Error]
+            If _transceiver.GetReadyFlag() AndAlso Not busy Then
                 ClosePort()
             End If
         End Sub
@@ -162,6 +162,7 @@ Partial Module DeviceModule
                         cmd.Flag = 1
                         SendCommand(cmd)
                         Interlocked.Exchange(IsRunning, True)
+                        _scheduler.Start()
                         RaiseStateChanged(True)
                         For Deviceindex As Byte = 0 To 1
                             If Enabled(Deviceindex) Then
@@ -181,7 +182,6 @@ Partial Module DeviceModule
                         cmd.Param2 = 0
                         cmd.Length = 1
                         SendCommand(cmd)
-                        _scheduler.Start()
                         _readerThread = New Thread(AddressOf ReadLoop)
                         _readerThread.Start()
                     Else

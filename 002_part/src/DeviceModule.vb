@@ -389,6 +389,14 @@ Partial Friend Module DeviceModule
         End Function
     End Class
 
+    ''' <summary>
+    ''' The virtual central interface, the virtual SX interface and the SX interface the program
+    ''' drives; each pairs with the busy, ready and error flag in that order.
+    ''' </summary>
+    Friend BusyWatcher As New DeviceChannel
+    Friend ReadyWatcher As New RelayChannel
+    Friend ErrorWatcher As New HsxController
+
     Friend NotInheritable Class HsxController
         Private WithEvents RMX As Commands
         Private WithEvents SX As BitStore
@@ -444,42 +452,42 @@ Partial Friend Module DeviceModule
                 SXDriver = Nothing
                 _interfaceType = value
                 Select Case value
-                    Case ProtocolTypes.InterfaceType.HotSpot
+                    Case ProtocolTypes.InterfaceType.Serial115k
                         SXDriver = New GeneralDriver()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
-                    Case ProtocolTypes.InterfaceType.HotSpot6
+                    Case ProtocolTypes.InterfaceType.HsxControllerBox
                         SXDriver = New DualBusDriver()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
                         SXDriver.Enabled(2) = False
-                    Case ProtocolTypes.InterfaceType.JokerHSX
+                    Case ProtocolTypes.InterfaceType.DmpNano
                         SXDriver = New SerialLink()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
-                    Case ProtocolTypes.InterfaceType.HotSpot5
+                    Case ProtocolTypes.InterfaceType.Serial57600
                         SXDriver = New BasicDriver()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
-                    Case ProtocolTypes.InterfaceType.HSXPlus
+                    Case ProtocolTypes.InterfaceType.AutoHsxController
                         SXDriver = New GeneralDriver()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
                         SXDriver.Enabled(2) = AppSettings.GetSettings().HSXBus2Enabled
-                    Case ProtocolTypes.InterfaceType.HotSpotClassic
+                    Case ProtocolTypes.InterfaceType.MidiTimingFix
                         SXDriver = New GeneralDriver()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
                         SXDriver.Enabled(2) = AppSettings.GetSettings().HSXBus2Enabled
-                    Case ProtocolTypes.InterfaceType.HypperSuperX
+                    Case ProtocolTypes.InterfaceType.SerialUsb
                         SXDriver = New FramedPortDevice()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
                         SXDriver.Enabled(2) = False
-                    Case ProtocolTypes.InterfaceType.T5
+                    Case ProtocolTypes.InterfaceType.ParallelPort
                         SXDriver = New ContextPortDevice()
                         SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
                         SXDriver.Enabled(1) = False
@@ -511,7 +519,7 @@ Partial Friend Module DeviceModule
                     If SXDriver.Enabled(bus) Then
                         Dim channel As Integer = 0
                         Do
-                            SXDriver.SetLevel(CByte(channel), SX.ReadState(CByte(channel), SXDriver.Scratch(bus)), 0)
+                            SXDriver.SetLevel(CByte(channel), SX.ReadState(CByte(channel), SXDriver.Scratch(bus)), CByte(bus))
                             channel = channel + 1
                         Loop While channel <= 111
                     End If
@@ -554,6 +562,13 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
+        ''' When the central connects, the SX interface follows if HSXAutoConnect is set.
+        ''' </summary>
+        Private Sub AutoConnect(ByRef connected As Boolean) Handles RMX.[Error]
+            If connected AndAlso AppSettings.GetSettings().HSXAutoConnect Then ConnectDriver()
+        End Sub
+
+        ''' <summary>
         ''' Here bus is the driver's bus index and is mapped through Scratch to the store's bus;
         ''' RelayBusValue receives a store bus and maps the other way.
         ''' </summary>
@@ -564,9 +579,9 @@ Partial Friend Module DeviceModule
                     SX.SetState(channel, SXDriver.Scratch(bus), value)
                 Case 109
                     SX.SetState(channel, SXDriver.Scratch(bus), value)
-                    ' Only a HotSpot6 interface also takes the flag from channel 109; for every
+                    ' Only an HsxControllerBox interface also takes the flag from channel 109; for every
                     ' type, channel 127 on bus 0 sets it from bit 7.
-                    If _interfaceType = ProtocolTypes.InterfaceType.HotSpot6 Then
+                    If _interfaceType = ProtocolTypes.InterfaceType.HsxControllerBox Then
                         If bus = 0 Then
                             FrameBuilder.SetFlag((value And 128) <> 0)
                         End If
@@ -660,10 +675,10 @@ Partial Friend Module DeviceModule
                         ' IsRunning is set before StateChanged is raised, and the receive thread
                         ' is started last.
                         Interlocked.Exchange(IsRunning, True)
-                        RaiseStateChanged(True)
                         update.Value = 144
                         SendUpdate(update)
                         _diagnosticSession.Start()
+                        RaiseStateChanged(True)
                         _pollThread = New Thread(AddressOf ReceiveLoop)
                         _pollThread.Start()
                     Else

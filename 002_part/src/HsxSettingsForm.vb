@@ -28,14 +28,14 @@ Partial Class HsxSettingsForm
 
     ''' <summary>
     ''' CheckedChanged fires on the button being cleared as well as on the one being set, so only
-    ''' the newly checked button acts. Items(0) requires DmpController.Bauds to be non-empty. This
+    ''' the newly checked button acts. Items(0) requires GetDriverBaudRates to be non-empty. This
     ''' interface turns buses 1 and 2 off and locks them.
     ''' </summary>
     Private Sub InterfaceType7RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType7RadioButton.CheckedChanged
         If InterfaceType7RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.DmpNano)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.DmpNano)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -44,9 +44,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType5RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType5RadioButton.CheckedChanged
         If InterfaceType5RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.Serial115k)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial115k)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -58,9 +58,9 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub InterfaceType6RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType6RadioButton.CheckedChanged
         If InterfaceType6RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.HsxControllerBox)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.HsxControllerBox)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -69,9 +69,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType0RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType0RadioButton.CheckedChanged
         If InterfaceType0RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.SerialUsb)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.SerialUsb)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -79,13 +79,13 @@ Partial Class HsxSettingsForm
     End Sub
 
     ''' <summary>
-    ''' Checking a radio button below fires its CheckedChanged handler, which calls Setoutput and
+    ''' Checking a radio button below fires its CheckedChanged handler, which calls SetInterfaceType and
     ''' resets the baud list and bus boxes. That is why the baud and bus values are loaded from
     ''' settings only after this Select. Moving them above it would let the handler overwrite them.
     ''' An interface type not listed here checks no button, so no handler runs.
     ''' </summary>
     Private Sub Refreshsettings()
-        Select Case DmpController.GetInterfaceType
+        Select Case DeviceModule.ErrorWatcher.GetInterfaceType()
             Case ProtocolTypes.InterfaceType.DmpNano
                 InterfaceType7RadioButton.Checked = True
             Case ProtocolTypes.InterfaceType.Serial115k
@@ -105,13 +105,13 @@ Partial Class HsxSettingsForm
         End Select
 
         PortComboBox.Items.Clear()
-        PortComboBox.Items.AddRange((DmpController.AvailableComPorts))
+        PortComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverNames()))
         PortComboBox.Text = AppSettings.GetSettings().HSXPort
 
         BaudRateComboBox.Items.Clear()
         ' Each handler has already filled this list. It is refilled here so the saved rate can be
         ' put back after the handler chose item 0.
-        BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+        BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
         BaudRateComboBox.Text = AppSettings.GetSettings().HSXBaudRate
 
         AutoConnectCheckBox.Checked = AppSettings.GetSettings().HSXAutoConnect
@@ -129,9 +129,9 @@ Partial Class HsxSettingsForm
     End Sub
 
     Private Sub SaveSettings()
-        ' The interface is read back from DmpController, not from the radio buttons, because each
-        ' handler has already passed the choice to Setoutput.
-        AppSettings.GetSettings().HSXIType = DmpController.GetInterfaceType
+        ' The interface is read back from ErrorWatcher, not from the radio buttons, because each
+        ' handler has already passed the choice to SetInterfaceType.
+        AppSettings.GetSettings().HSXIType = DeviceModule.ErrorWatcher.GetInterfaceType()
         AppSettings.GetSettings().HSXPort = PortComboBox.Text
         AppSettings.GetSettings().HSXBaudRate = BaudRateComboBox.Text
         AppSettings.GetSettings().HSXAutoConnect = AutoConnectCheckBox.Checked
@@ -150,9 +150,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType1RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType1RadioButton.CheckedChanged
         If InterfaceType1RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.ParallelPort)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.ParallelPort)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -161,9 +161,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType4RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType4RadioButton.CheckedChanged
         If InterfaceType4RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.Serial57600)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial57600)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -175,9 +175,9 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub InterfaceType2RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType2RadioButton.CheckedChanged
         If InterfaceType2RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.AutoHsxController)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.AutoHsxController)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If
@@ -185,9 +185,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType3RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType3RadioButton.CheckedChanged
         If InterfaceType3RadioButton.Checked Then
-            DmpController.Setoutput(ProtocolTypes.InterfaceType.MidiTimingFix)
+            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.MidiTimingFix)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DmpController.Bauds))
+            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If

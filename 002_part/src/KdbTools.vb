@@ -38,10 +38,10 @@ Partial Public NotInheritable Class KdbTools
         Me.DBCloseButton.Enabled = False
         DeviceModule.FrameBuilder.SetActive(False)
 
-        ' Each watcher is paused only when its matching flag is set.
-        If (RMX.GetBusyFlag()) Then DeviceModule.BusyWatcher.Pause()
-        If (RMX.GetReadyFlag()) Then DeviceModule.ReadyWatcher.Pause()
-        If (RMX.GetErrorFlag()) Then DeviceModule.ErrorWatcher.Pause()
+        ' Each watcher is disconnected only when its matching flag is set.
+        If (RMX.GetBusyFlag()) Then DeviceModule.BusyWatcher.Disconnect()
+        If (RMX.GetReadyFlag()) Then DeviceModule.ReadyWatcher.ClosePort()
+        If (RMX.GetErrorFlag()) Then DeviceModule.ErrorWatcher.Disconnect()
 
         Me.Refresh()
     End Sub

@@ -29,7 +29,7 @@ Partial Friend NotInheritable Class VrmxSettingsForm
         PortComboBox.Items.Clear()
         BaudRateComboBox.Items.Clear()
 
-        For Each s As String In DeviceModule.DeviceChannel.GetPortNames()
+        For Each s As String In DeviceModule.RelayChannel.GetPortNames()
             PortComboBox.Items.Add(s)
         Next
 
@@ -38,7 +38,7 @@ Partial Friend NotInheritable Class VrmxSettingsForm
         PortComboBox.Text = AppSettings.GetSettings().VRMXPort
         ' Items must be added before Text is set, because a drop-down list can only show a value
         ' that is one of its items.
-        BaudRateComboBox.Items.AddRange(DeviceModule.DeviceChannel.GetBaudRates())
+        BaudRateComboBox.Items.AddRange(DeviceModule.RelayChannel.GetBaudRates())
         BaudRateComboBox.Text = CStr(AppSettings.GetSettings().VRMXBaudRate)
 
 

@@ -1,0 +1,23 @@
+''' <summary>
+''' The virtual central interface's tile (DeviceChannel); its flag is the busy flag.
+''' </summary>
+Friend NotInheritable Class VrmxControl
+    Inherits InterfaceTile
+
+    Public Sub New()
+        MyBase.New("Virtual central")
+    End Sub
+
+    Protected Overrides Function IsConnected() As Boolean
+        Return RMX.GetBusyFlag()
+    End Function
+
+    Protected Overrides Sub SetConnected(ByVal value As Boolean)
+        If value Then
+            DeviceModule.BusyWatcher.Connect()
+        Else
+            DeviceModule.BusyWatcher.Disconnect()
+        End If
+    End Sub
+
+End Class

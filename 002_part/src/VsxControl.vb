@@ -1,0 +1,23 @@
+''' <summary>
+''' The virtual SX interface's tile (RelayChannel); its flag is the ready flag.
+''' </summary>
+Friend NotInheritable Class VsxControl
+    Inherits InterfaceTile
+
+    Public Sub New()
+        MyBase.New("Virtual SX")
+    End Sub
+
+    Protected Overrides Function IsConnected() As Boolean
+        Return RMX.GetReadyFlag()
+    End Function
+
+    Protected Overrides Sub SetConnected(ByVal value As Boolean)
+        If value Then
+            DeviceModule.ReadyWatcher.OpenPort()
+        Else
+            DeviceModule.ReadyWatcher.ClosePort()
+        End If
+    End Sub
+
+End Class
