@@ -406,11 +406,11 @@ Partial Module DeviceModule
                         ' when the read loop starts.
                         ComPort.DiscardInBuffer()
                         Interlocked.Exchange(IsRunning, True)
-                        update._value = 144
-                        SendFrame(update)
-                        Interlocked.Exchange(IsRunning, True)
                         _contextDispatcher.Start()
                         RaiseStateChanged(True)
+                        update._value = 144
+                        _contextDispatcher.Enqueue(AddressOf SendFrame, update)
+                        Interlocked.Exchange(IsRunning, True)
                         _readerThread = New Thread(AddressOf ReadLoop)
                         _readerThread.Start()
                     Else

@@ -172,7 +172,7 @@ Partial Module DeviceModule
                                 cmd.Param1 = 0
                                 cmd.Param2 = 111
                                 cmd.Length = 3
-                                SendCommand(cmd)
+                                _scheduler.Enqueue(AddressOf SendCommand, cmd)
                             End If
                         Next
                         cmd.Opcode = 126
@@ -181,7 +181,7 @@ Partial Module DeviceModule
                         cmd.Param1 = 0
                         cmd.Param2 = 0
                         cmd.Length = 1
-                        SendCommand(cmd)
+                        _scheduler.Enqueue(AddressOf SendCommand, cmd)
                         _readerThread = New Thread(AddressOf ReadLoop)
                         _readerThread.Start()
                     Else

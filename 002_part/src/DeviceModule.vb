@@ -675,10 +675,10 @@ Partial Friend Module DeviceModule
                         ' IsRunning is set before StateChanged is raised, and the receive thread
                         ' is started last.
                         Interlocked.Exchange(IsRunning, True)
-                        update.Value = 144
-                        SendUpdate(update)
                         _diagnosticSession.Start()
                         RaiseStateChanged(True)
+                        update.Value = 144
+                        _diagnosticSession.Enqueue(AddressOf SendUpdate, update)
                         _pollThread = New Thread(AddressOf ReceiveLoop)
                         _pollThread.Start()
                     Else

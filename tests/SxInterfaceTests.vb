@@ -1,0 +1,83 @@
+''' <summary>
+''' The SX interface (ErrorWatcher, the program's HsxController) against the device stand-in's SX
+''' interface modes, one test per protocol family. Each begins behind the licence check: the
+''' connected flag is set as a central connection sets it. Driver bus b maps to store bus 3 + b.
+''' </summary>
+Public Class SxInterfaceTests
+    Implements IDisposable
+
+    Private ReadOnly _store As DeviceModule.Commands = AppState.GetRmxStore()
+    Private ReadOnly _bits As New DeviceModule.BitStore
+    Private _pair As StandInPair
+
+    Private Sub Connect(ByVal mode As String, ByVal kind As ProtocolTypes.InterfaceType)
+        _pair = New StandInPair(mode)
+        AppSettings.GetSettings().HSXPort = _pair.PortName
+        AppSettings.GetSettings().HSXBaudRate = 9600
+        AppSettings.GetSettings().HSXBus0 = 3
+        AppSettings.GetSettings().HSXBus1 = 4
+        AppSettings.GetSettings().HSXBus0Enabled = True
+        AppSettings.GetSettings().HSXBus1Enabled = True
+        _store.SetConnectedFlag(True)
+        DeviceModule.ErrorWatcher.SetInterfaceType(kind)
+        DeviceModule.ErrorWatcher.ConnectDriver()
+        Assert.True(_store.GetErrorFlag())
+    End Sub
+
+    Private Shared Function WaitUntil(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim deadline As Date = Now.AddSeconds(5)
+        Do Until condition()
+            If Now > deadline Then Return False
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub PolledInterfaceReadsIntoTheStoreAndWritesItsChanges()
+        Connect("polled", ProtocolTypes.InterfaceType.AutoHsxController)
+        _pair.Type("1 5 42")
+        Assert.True(WaitUntil(Function() _bits.ReadState(5, 4) = 42))
+        _bits.SetState(6, 3, 17)
+        Assert.True(_pair.WaitFor("< 86 11"))
+        DeviceModule.ErrorWatcher.Disconnect()
+        Assert.False(_store.GetErrorFlag())
+    End Sub
+
+    ' The store's value on a driver's second bus goes out before the interface's own report of its
+    ' channels, so both sides keep it.
+    <Fact>
+    Public Sub PushedTwoByteInterfaceGetsTheStoreFirstThenPushes()
+        _bits.SetState(9, 4, 33)
+        Connect("pushed2", ProtocolTypes.InterfaceType.SerialUsb)
+        Assert.True(_pair.WaitFor("< 89 21"))
+        _pair.Type("0 5 42")
+        Assert.True(WaitUntil(Function() _bits.ReadState(5, 3) = 42))
+        Assert.Equal(33, _bits.ReadState(9, 4))
+        _bits.SetState(6, 4, 17)
+        Assert.True(_pair.WaitFor("< 86 11"))
+        DeviceModule.ErrorWatcher.Disconnect()
+        Assert.False(_store.GetErrorFlag())
+    End Sub
+
+    <Fact>
+    Public Sub DualBusInterfaceGetsTheStoreFirstThenPushesThreeByteFrames()
+        _bits.SetState(9, 4, 42)
+        Connect("dualbus", ProtocolTypes.InterfaceType.HsxControllerBox)
+        Assert.True(_pair.WaitFor("< 89 2A"))
+        _pair.Type("1 7 99")
+        Assert.True(WaitUntil(Function() _bits.ReadState(7, 4) = 99))
+        Assert.Equal(42, _bits.ReadState(9, 4))
+        _bits.SetState(10, 3, 55)
+        Assert.True(_pair.WaitFor("< 8A 37"))
+        DeviceModule.ErrorWatcher.Disconnect()
+        Assert.False(_store.GetErrorFlag())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DeviceModule.ErrorWatcher.Disconnect()
+        _store.SetConnectedFlag(False)
+        If _pair IsNot Nothing Then _pair.Dispose()
+    End Sub
+
+End Class

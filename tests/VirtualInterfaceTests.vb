@@ -1,0 +1,87 @@
+''' <summary>
+''' The program's virtual interfaces (BusyWatcher, the virtual central, and ReadyWatcher, the
+''' virtual SX interface) against the device stand-in's client modes. Each begins behind the
+''' licence check with the connected flag set as a central connection sets it.
+''' </summary>
+Public Class VirtualInterfaceTests
+    Implements IDisposable
+
+    Private ReadOnly _store As DeviceModule.Commands = AppState.GetRmxStore()
+    Private ReadOnly _bits As New DeviceModule.BitStore
+    Private _pair As StandInPair
+
+    Public Sub New()
+        Text.Encoding.RegisterProvider(Text.CodePagesEncodingProvider.Instance)
+        _store.SetConnectedFlag(True)
+    End Sub
+
+    Private Shared Function WaitUntil(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim deadline As Date = Now.AddSeconds(5)
+        Do Until condition()
+            If Now > deadline Then Return False
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    ' Record 4321 (10 E1) on address 9, named Test; SX bus 1 channel 5 holds 42.
+    <Fact>
+    Public Sub CentralClientGetsTheStoreAndWritesIntoIt()
+        _store.WriteGlobalCounter(&HE0)
+        _store.SetLink(4321, 9)
+        _store.SetTagName(4321, "Test")
+        _bits.SetState(5, 1, 42)
+        _pair = New StandInPair("central-client")
+        AppSettings.GetSettings().VRMXPort = _pair.PortName
+        Assert.True(DeviceModule.BusyWatcher.Connect())
+        Assert.True(_store.GetBusyFlag())
+        _pair.Type("04 00")
+        Assert.True(_pair.WaitFor("< 7D 05 04 E0 9C"))
+        _pair.Type("06 01 05")
+        Assert.True(_pair.WaitFor("< 7D 07 06 01 05 2A 52"))
+        _pair.Type("20 10 E1")
+        Assert.True(_pair.WaitFor("< 7D 09 20 10 E1 09 00 00 AC"))
+        _pair.Type("08 02")
+        Assert.True(_pair.WaitFor("< 7D 0C 08 10 E1 00 00 54 65 73 74 BE"))
+        Assert.True(_pair.WaitFor("< 7D 05 00 00 78"))
+        _pair.Type("24 09 0C 01")
+        Assert.True(_pair.WaitFor("< 7D 07 24 09 0C 01 5A"))
+        Assert.Equal(12, _store.GetWeight(4321))
+        Assert.Equal(1, _store.ReadCounter(4321))
+        DeviceModule.BusyWatcher.Disconnect()
+        Assert.False(_store.GetBusyFlag())
+    End Sub
+
+    ' Byte mode: a read is two bytes and gets the bare value. Block mode (FE 90: on, output off):
+    ' a read is one byte and gets address and value; a write is not echoed with output off.
+    <Fact>
+    Public Sub SxClientReadsAndWritesInBothBlockModes()
+        _bits.SetState(5, 0, 42)
+        _pair = New StandInPair("sx-client")
+        AppSettings.GetSettings().VSXPort = _pair.PortName
+        AppSettings.GetSettings().VSXSecondBus = False
+        AppSettings.GetSettings().VSXExpertMode = False
+        Assert.True(DeviceModule.ReadyWatcher.OpenPort())
+        Assert.True(_store.GetReadyFlag())
+        _pair.Type("05 00")
+        Assert.True(_pair.WaitFor("< 2A"))
+        _pair.Type("86 11")
+        Assert.True(WaitUntil(Function() _bits.ReadState(6, 0) = 17))
+        _pair.Type("FE 90")
+        Threading.Thread.Sleep(300)
+        _pair.Type("87 2B")
+        Assert.True(WaitUntil(Function() _bits.ReadState(7, 0) = 43))
+        _pair.Type("07")
+        Assert.True(_pair.WaitFor("< 07 2B"))
+        DeviceModule.ReadyWatcher.ClosePort()
+        Assert.False(_store.GetReadyFlag())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DeviceModule.BusyWatcher.Disconnect()
+        DeviceModule.ReadyWatcher.ClosePort()
+        _store.SetConnectedFlag(False)
+        If _pair IsNot Nothing Then _pair.Dispose()
+    End Sub
+
+End Class
