@@ -16,7 +16,6 @@ Partial Module DeviceModule
                 SerialPort.StopBits = IO.Ports.StopBits.Two
                 SerialPort.RtsEnable = True
                 SerialPort.DtrEnable = True
-                SerialPort.DiscardNull = False
                 ' _channels needs at least 10000 entries and _coilMatrix at least 128 rows with a
                 ' column 1, or the setup fails and returns False.
                 For index = 0 To 9999

@@ -79,7 +79,6 @@ Partial Module DeviceModule
                     _serialPort.Handshake = IO.Ports.Handshake.None
                     _serialPort.RtsEnable = True
                     _serialPort.DtrEnable = True
-                    _serialPort.DiscardNull = False
                     _eventDriven = AppSettings.GetSettings().VSXEventHandling
                     _dualChannel = AppSettings.GetSettings().VSXSecondBus
                     ' Timeout in ms is 40000 divided by bytes per second, rounded up. For example,
