@@ -49,6 +49,7 @@ Friend NotInheritable Class CentralHeaderView
         Switcher.IsTheme = True
         Switcher.LocoID = LocoID
         Switcher.LocoTheme = LocoTheme
+        AddHandler Switcher.Number_Delete, AddressOf Number_Delete
         FlowLayoutPanel1.Controls.Add(Switcher)
     End Sub
 

@@ -97,9 +97,9 @@ Partial Module DeviceModule
                 If timeout = 0 Then
                     Return False
                 End If
-                Return FrameBuilder.TryWriteData(index, value, True, True, timeout)
+                Return FrameBuilder.TryReadData(index, value, True, True, timeout)
             End If
-            Return FrameBuilder.TryWriteData(index, value, True, False, 0)
+            Return FrameBuilder.TryReadData(index, value, True, False, 0)
         End Function
     End Class
 

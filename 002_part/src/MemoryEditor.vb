@@ -1,4 +1,4 @@
-Public NotInheritable Class MemoryEditor
+Public NotInheritable Class DecoderProgrammer
 
     Private DispositivoG As DeviceModule.ReadAdapter = New DeviceModule.ReadAdapter
 

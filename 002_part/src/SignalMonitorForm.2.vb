@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-Partial Class SignalMonitorForm
+Partial Class PreferencesDialog
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
 #Region " logické proměné "
@@ -16,7 +16,7 @@ Partial Class SignalMonitorForm
 
 #End Region
 
-    Private Sub HandleStepProgress(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+    Private Sub HandleStepProgress(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles Worker1.ProgressChanged
 
         Dim percent As Integer = e.ProgressPercentage
 
@@ -68,7 +68,7 @@ Partial Class SignalMonitorForm
 
     End Sub
 
-    Private Sub HandleRunCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+    Private Sub HandleRunCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles Worker1.RunWorkerCompleted
 
         GetPictureBox1().Visible = False
 
@@ -141,17 +141,17 @@ Partial Class SignalMonitorForm
 
     End Sub
 
-    Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+    Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles Worker1.DoWork
         Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
 
         ' Do the time-consuming work on this thread.
-        e.Result = RunProgramming(worker)
+        e.Result = RunSequence(worker)
     End Sub
 
 #End Region
 #Region "Worker 2"
 
-    Private Sub HandleLegacyProgress(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+    Private Sub HandleLegacyProgress(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles Worker2.ProgressChanged
 
         Dim percent As Integer = e.ProgressPercentage
 
@@ -176,7 +176,7 @@ Partial Class SignalMonitorForm
 
     End Sub
 
-    Private Sub HandleVerifyCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+    Private Sub HandleVerifyCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles Worker2.RunWorkerCompleted
 
         GetButton3().Visible = False
 
@@ -198,7 +198,7 @@ Partial Class SignalMonitorForm
 
 #End Region
 
-    Private Sub HandleStartClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleStartClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
         GetButton1().Enabled = False
 
@@ -272,7 +272,7 @@ Partial Class SignalMonitorForm
 
         pinState = 0
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex) ' reset stav pin
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex) ' reset stav pin
 
         worker.ReportProgress(stepIndex)
 
@@ -317,7 +317,7 @@ Partial Class SignalMonitorForm
 
                 Threading.Thread.Sleep(250)
 
-                GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex)
+                GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex)
 
                 Threading.Thread.Sleep(250)
 
@@ -327,13 +327,13 @@ Partial Class SignalMonitorForm
 
                 ' Cancellation is not checked while polling. Only the 3 s deadline ends the wait,
                 ' and then the pins are written back to 0.
-                Do Until GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex) <> pinState ' obsluha cyku
+                Do Until GetDeviceLink().ReadState(_deviceAddress2, _bankIndex) <> pinState ' obsluha cyku
 
                     If Now > deadline Then ' obsluha pri chybe
 
                         worker.ReportProgress(100, String.Format(StringDecoder.DecodeString(2001806952), stepIndex))
 
-                        GetDeviceLink().SaveDataDF(_deviceAddress2, 0, _bankIndex) : Return False
+                        GetDeviceLink().SetStateSwapped(_deviceAddress2, 0, _bankIndex) : Return False
 
                     Else
 
@@ -344,7 +344,7 @@ Partial Class SignalMonitorForm
                 Loop
 
 
-                readValue = GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex) ' prepisanie zo stavu na promennu
+                readValue = GetDeviceLink().ReadState(_deviceAddress2, _bankIndex) ' prepisanie zo stavu na promennu
 
                 ' A zero reading sets isExtended for the rest of the run, because nothing resets
                 ' it. Every later step then skips lookup, checks and recording. Recorded steps are
@@ -510,7 +510,7 @@ Partial Class SignalMonitorForm
 
         Threading.Thread.Sleep(250)
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex)
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex)
 
         Threading.Thread.Sleep(250)
 
@@ -519,7 +519,7 @@ Partial Class SignalMonitorForm
 
         deadline = Now.AddMilliseconds(3000)
 
-        Do Until GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex) <> pinState
+        Do Until GetDeviceLink().ReadState(_deviceAddress2, _bankIndex) <> pinState
 
             If worker.CancellationPending = False Then
 
@@ -527,7 +527,7 @@ Partial Class SignalMonitorForm
 
                     worker.ReportProgress(100, StringDecoder.DecodeString(2001808344))
 
-                    GetDeviceLink().SaveDataDF(_deviceAddress2, 0, _bankIndex) : Return False
+                    GetDeviceLink().SetStateSwapped(_deviceAddress2, 0, _bankIndex) : Return False
 
                 Else
 
@@ -548,7 +548,7 @@ Partial Class SignalMonitorForm
 
         ' The first extra answer is the address. HandleRunCompleted shows it, and the next start
         ' copies it into _deviceAddress2.
-        System.Threading.Interlocked.Exchange(_deviceAddress, GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex))
+        System.Threading.Interlocked.Exchange(_deviceAddress, GetDeviceLink().ReadState(_deviceAddress2, _bankIndex))
 
         worker.ReportProgress(85, String.Format(StringDecoder.DecodeString(2001852542), System.Threading.Interlocked.Read(_deviceAddress)))
 
@@ -556,7 +556,7 @@ Partial Class SignalMonitorForm
 
         Threading.Thread.Sleep(250)
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex)
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex)
 
         Threading.Thread.Sleep(250)
 
@@ -564,7 +564,7 @@ Partial Class SignalMonitorForm
 
         deadline = Now.AddMilliseconds(3000)
 
-        Do Until GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex) <> pinState
+        Do Until GetDeviceLink().ReadState(_deviceAddress2, _bankIndex) <> pinState
 
             If worker.CancellationPending = False Then
 
@@ -572,7 +572,7 @@ Partial Class SignalMonitorForm
 
                     worker.ReportProgress(100, StringDecoder.DecodeString(2001808344))
 
-                    GetDeviceLink().SaveDataDF(_deviceAddress2, 0, _bankIndex) : Return False
+                    GetDeviceLink().SetStateSwapped(_deviceAddress2, 0, _bankIndex) : Return False
 
                 Else
 
@@ -590,7 +590,7 @@ Partial Class SignalMonitorForm
             End If
         Loop
 
-        System.Threading.Interlocked.Exchange(_lastValue, GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex))
+        System.Threading.Interlocked.Exchange(_lastValue, GetDeviceLink().ReadState(_deviceAddress2, _bankIndex))
 
         worker.ReportProgress(90, String.Format(StringDecoder.DecodeString(2001852468), System.Threading.Interlocked.Read(_lastValue)))
 
@@ -598,7 +598,7 @@ Partial Class SignalMonitorForm
 
         Threading.Thread.Sleep(250)
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex)
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex)
 
         Threading.Thread.Sleep(250)
 
@@ -606,7 +606,7 @@ Partial Class SignalMonitorForm
 
         deadline = Now.AddMilliseconds(3000)
 
-        Do Until GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex) <> pinState ' citanie hodont hraniska 
+        Do Until GetDeviceLink().ReadState(_deviceAddress2, _bankIndex) <> pinState ' citanie hodont hraniska 
 
             If worker.CancellationPending = False Then
 
@@ -614,7 +614,7 @@ Partial Class SignalMonitorForm
 
                     worker.ReportProgress(100, StringDecoder.DecodeString(2001808344))
 
-                    GetDeviceLink().SaveDataDF(_deviceAddress2, 0, _bankIndex) : Return False
+                    GetDeviceLink().SetStateSwapped(_deviceAddress2, 0, _bankIndex) : Return False
                 Else
 
                     Threading.Thread.Sleep(1)
@@ -633,7 +633,7 @@ Partial Class SignalMonitorForm
         Loop
 
 
-        System.Threading.Interlocked.Exchange(_currentSignalIndex, GetDeviceLink().ReadDataDF(_deviceAddress2, _bankIndex))
+        System.Threading.Interlocked.Exchange(_currentSignalIndex, GetDeviceLink().ReadState(_deviceAddress2, _bankIndex))
 
         worker.ReportProgress(99, String.Format(StringDecoder.DecodeString(2001852878), System.Threading.Interlocked.Read(_currentSignalIndex)))
 
@@ -641,13 +641,13 @@ Partial Class SignalMonitorForm
 
         Threading.Thread.Sleep(250)
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex)
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex)
 
         Threading.Thread.Sleep(250)
 
         pinState = 0
 
-        GetDeviceLink().SaveDataDF(_deviceAddress2, pinState, _bankIndex) ' reset stav pin
+        GetDeviceLink().SetStateSwapped(_deviceAddress2, pinState, _bankIndex) ' reset stav pin
 
         Threading.Thread.Sleep(250)
 

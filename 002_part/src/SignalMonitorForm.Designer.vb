@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class SignalMonitorForm
+Partial Friend NotInheritable Class PreferencesDialog
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -7,7 +7,7 @@ Partial Friend NotInheritable Class SignalMonitorForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SignalMonitorForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PreferencesDialog))
         Me.Panel1 = New ComponentFactory.Krypton.Toolkit.KryptonPanel
         Me.GroupBox1 = New ComponentFactory.Krypton.Toolkit.KryptonGroupBox
         Me.lblneutr = New ComponentFactory.Krypton.Toolkit.KryptonLabel

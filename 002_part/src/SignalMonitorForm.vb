@@ -1,7 +1,7 @@
 Imports SlimDX
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Friend NotInheritable Class SignalMonitorForm
+Partial Friend NotInheritable Class PreferencesDialog
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     'Required by the Windows Form Designer
@@ -150,7 +150,7 @@ Partial Friend NotInheritable Class SignalMonitorForm
     ''' <summary>
     ''' Nothing until assigned. Check it or create it before indexing.
     ''' </summary>
-    Private _channelSettings As SignalMonitorForm.ChannelSetting()
+    Private _channelSettings As PreferencesDialog.ChannelSetting()
     ''' <summary>
     ''' (7) declares eight bytes, indices 0 to 7.
     ''' </summary>

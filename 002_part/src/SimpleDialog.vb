@@ -1,0 +1,7 @@
+''' <summary>
+''' The dialog MainForm's ShowConfirmDialog opens and closes again; its caller uses only Form
+''' members.
+''' </summary>
+Friend NotInheritable Class SimpleDialog
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+End Class
