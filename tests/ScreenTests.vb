@@ -1,0 +1,94 @@
+''' <summary>
+''' The screens: the switcher page's add and delete path, the database manager's close path, the
+''' Signalbox page rules, and a decoder line read and written through ReadAdapter against the
+''' central stand-in (the test sets the licence state itself, as tests begin behind the check).
+''' </summary>
+Public Class ScreenTests
+
+    ' Raises a control's protected On... method, as the user's click would.
+    Private Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, New Object() {e})
+    End Sub
+
+    Private Shared Function Shown(ByVal view As Control) As Form
+        Dim form As New Form With {.Width = 1200, .Height = 700}
+        form.Controls.Add(view)
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub PickedNumberAddsOneSwitcherAndRowThatItsDeleteRemoves()
+        AppState._fullPath = "Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), "screens-" & Guid.NewGuid().ToString("N") & ".dbm")
+        Dim view As New CentralHeaderView
+        Dim grid As DataGridView = CType(view.BusMonitor1.Controls(0), DataGridView)
+        Using Shown(view)
+            Call New DeviceModule.BitStore().SetState(5, 0, 42)
+            Application.DoEvents()
+            Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(0, 5))
+            Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(0, 5))
+            Dim switcher As BigSwitcher = view.FlowLayoutPanel1.Controls.OfType(Of BigSwitcher)().Single()
+            Assert.Equal(5, switcher.LocoID)
+            Assert.Equal(42, switcher.LocoTheme)
+        End Using
+        ' A new view, as after a restart, loads the row; its switcher's delete removes both.
+        Dim again As New CentralHeaderView
+        Using Shown(again)
+            Raise(again.FlowLayoutPanel1.Controls.OfType(Of BigSwitcher)().Single(), "OnClick", EventArgs.Empty)
+            Assert.Empty(again.FlowLayoutPanel1.Controls.OfType(Of BigSwitcher)())
+        End Using
+        Assert.Equal(0, New SwitchBoardTableAdapter().GetData().Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CloseButtonClosesTheDatabaseManager()
+        Dim dialog As New MainDialog
+        dialog.Show()
+        dialog.KdbTools1.DBCloseButton.PerformClick()
+        Assert.True(dialog.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SignalboxButtonsCombosAndWidthPickPagesAndSwitchers()
+        Dim view As New ModeSwitchView
+        Using Shown(view)
+            view.RHComboBox.SelectedIndex = 3
+            Assert.Equal(3, view.RHEmptyTabControl.SelectedIndex)
+            Raise(view.UMCheckButton, "OnClick", EventArgs.Empty)
+            Assert.True(view.UMEmptyTabControl.Visible)
+            Assert.False(view.RHEmptyTabControl.Visible)
+            view.UMComboBox.SelectedIndex = 1
+            Assert.Equal(1, view.UMEmptyTabControl.SelectedIndex)
+            Assert.True(view.KSwitcherBig1.Visible)
+            view.Width = 600
+            Assert.False(view.KSwitcherBig1.Visible)
+            Assert.True(view.KSwitcherBig4.Visible)
+            Call New DisplayController().SetValue(7)
+            Assert.Equal(7, view.KSwitcherBig4.ArrowOffset)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DecoderLineIsReadFromAndWrittenToTheCentral()
+        Using pair As New StandInPair("central")
+            LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
+            AppSettings.GetSettings().RMXPort = pair.PortName
+            Dim link As New DeviceModule.PortSettings
+            link.Connect(0)
+            Try
+                Dim adapter As New DeviceModule.ReadAdapter
+                Dim value As Byte = 99
+                ' A read brings the central's byte (none stored yet: 0) and sends nothing to keep.
+                Assert.True(adapter.ReadDigital(7, value, 0, False, 0))
+                Assert.Equal(0, value)
+                value = 42
+                Assert.True(adapter.ReadAnalog(7, value, 0, False, 0))
+                Assert.True(pair.WaitFor("< 7D 09 C0 00 00 07 04 2A"))
+            Finally
+                link.Disconnect()
+            End Try
+        End Using
+    End Sub
+
+End Class
