@@ -1084,13 +1084,11 @@ Partial Public NotInheritable Class OptionsPanel
         '
         Me.GroupBindingSource.DataMember = StringDecoder.DecodeString(2001811222)
         Me.GroupBindingSource.DataSource = Me.MasterBindingSource
-        Me.GroupBindingSource.Sort = StringDecoder.DecodeString(2001805556)
         '
         'MasterBindingSource
         '
         Me.MasterBindingSource.DataMember = StringDecoder.DecodeString(2001810711)
         Me.MasterBindingSource.DataSource = Me.SignalData
-        Me.MasterBindingSource.Sort = StringDecoder.DecodeString(2001805556)
         '
         'WorkerOne
         '
@@ -1141,6 +1139,8 @@ Partial Public NotInheritable Class OptionsPanel
         CType(Me.ItemBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GroupBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MasterBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBindingSource.Sort = StringDecoder.DecodeString(2001805556)
+        Me.MasterBindingSource.Sort = StringDecoder.DecodeString(2001805556)
         Me.ResumeLayout(False)
 
     End Sub

@@ -1107,13 +1107,11 @@ Partial Friend NotInheritable Class PreferencesDialog
         '
         Me.Source3.DataMember = StringDecoder.DecodeString(2001811222)
         Me.Source3.DataSource = Me.Source1
-        Me.Source3.Sort = StringDecoder.DecodeString(2001805556)
         '
         'Source1
         '
         Me.Source1.DataMember = StringDecoder.DecodeString(2001810711)
         Me.Source1.DataSource = Me.SignalData
-        Me.Source1.Sort = StringDecoder.DecodeString(2001805556)
         '
         'SignalData
         '
@@ -1274,6 +1272,8 @@ Partial Friend NotInheritable Class PreferencesDialog
         CType(Me.Source3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Source1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SignalData, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Source3.Sort = StringDecoder.DecodeString(2001805556)
+        Me.Source1.Sort = StringDecoder.DecodeString(2001805556)
         CType(Me.ComboBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ComboBox2, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
