@@ -81,7 +81,7 @@ Public Class ScreenTests
                 Dim value As Byte = 99
                 ' A read brings the central's byte (none stored yet: 0) and sends nothing to keep.
                 Assert.True(adapter.ReadDigital(7, value, 0, False, 0))
-                Assert.Equal(0, value)
+                Assert.Equal(CByte(0), value)
                 value = 42
                 Assert.True(adapter.ReadAnalog(7, value, 0, False, 0))
                 Assert.True(pair.WaitFor("< 7D 09 C0 00 00 07 04 2A"))
