@@ -1,8 +1,12 @@
 ''' <summary>
-''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb.
+''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb; the
+''' shared constructor registers the property names its bindings use (BindingNames).
 ''' </summary>
 Partial Friend NotInheritable Class LocoEditor
 
+    Shared Sub New()
+        BindingNames.Register()
+    End Sub
     Private Sub SetRepository(ByVal value As DeviceModule.Commands)
         _repository = value
     End Sub

@@ -5,6 +5,10 @@
 ''' </summary>
 Partial Friend NotInheritable Class PreferencesDialog
 
+    Shared Sub New()
+        BindingNames.Register()
+    End Sub
+
     ''' <summary>
     ''' One signal's settings; _channelSettings holds one per signal code.
     ''' </summary>
