@@ -97,9 +97,9 @@ Partial Module DeviceModule
                 If timeout = 0 Then
                     Return False
                 End If
-                Return FrameBuilder.TryWriteData(index, value, True, True, timeout)
+                Return FrameBuilder.TryReadData(index, value, True, True, timeout)
             End If
-            Return FrameBuilder.TryWriteData(index, value, True, False, 0)
+            Return FrameBuilder.TryReadData(index, value, True, False, 0)
         End Function
     End Class
 
@@ -406,11 +406,11 @@ Partial Module DeviceModule
                         ' when the read loop starts.
                         ComPort.DiscardInBuffer()
                         Interlocked.Exchange(IsRunning, True)
+                        _contextDispatcher.Start()
                         RaiseStateChanged(True)
                         update._value = 144
-                        SendFrame(update)
+                        _contextDispatcher.Enqueue(AddressOf SendFrame, update)
                         Interlocked.Exchange(IsRunning, True)
-                        _contextDispatcher.Start()
                         _readerThread = New Thread(AddressOf ReadLoop)
                         _readerThread.Start()
                     Else
