@@ -23,6 +23,7 @@ Public Class DialogTests
             Assert.Equal({True, False, True, True}, {dialog.WatchDogCheckBox.Checked, dialog.SaveRMX0CheckBox.Checked, dialog.SaveRMX1CheckBox.Checked, dialog.StopOnDisconnectCheckBox.Checked})
         Finally
             dialog.Close()
+            AppSettings.GetSettings().Reset()
         End Try
     End Sub
 

@@ -17,6 +17,7 @@ Public Class MainFormTests
             Assert.Equal(ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue, AppState.GetManager().GlobalPaletteMode)
         Finally
             form.Close()
+            AppSettings.GetSettings().Reset()
         End Try
     End Sub
 
@@ -39,6 +40,7 @@ Public Class MainFormTests
             Assert.True(form.ListHeaderGroup.Visible)
         Finally
             form.Close()
+            AppSettings.GetSettings().Reset()
         End Try
     End Sub
 

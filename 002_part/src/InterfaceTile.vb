@@ -71,7 +71,7 @@ Friend MustInherit Class InterfaceTile
         ShowState()
     End Sub
 
-    Private Sub Tile_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tile_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         RemoveHandler Application.ThreadExit, AddressOf Tile_Unload
         DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf FlagChanged))
         DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf FlagChanged))

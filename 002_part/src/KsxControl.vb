@@ -11,7 +11,7 @@ Public Class KsxControl
 		DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
 		AddHandler Application.ThreadExit, AddressOf ds_Unload
 	End Sub
-	Private Sub ds_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ds_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
 		RemoveHandler Application.ThreadExit, AddressOf ds_Unload
 		DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
 		DeviceModule.Commands.RemoveStarted(New DeviceModule.Commands.ResumeHandler(AddressOf ErrorAvailable))

@@ -50,8 +50,9 @@ Friend NotInheritable Class MonthlyScheduleControl
     End Sub
 
     Private Sub ShowRecord()
-        ' Deferred store events come from the store's worker thread.
-        If InvokeRequired Then
+        ' Deferred store events come from the store's worker thread; a panel without a window (not
+        ' shown yet, or disposed) is updated in place.
+        If InvokeRequired AndAlso IsHandleCreated Then
             BeginInvoke(New MethodInvoker(AddressOf ShowRecord))
         ElseIf _loco > 0 Then
             _recordLabel.Text = CStr(_loco) & vbCrLf & RMX.GetTagName(_loco) & vbCrLf & CStr(RMX.GetWeight(_loco))

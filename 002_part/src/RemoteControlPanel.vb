@@ -24,7 +24,7 @@ Friend NotInheritable Class RemoteControlPanel
     End Sub
 
     Private Sub ActualizarModoOperacionRMX()
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             ' Events may come from another thread, so controls are only changed on the UI thread.
             Invoke(New MethodInvoker(AddressOf CambioModoOperacionRMX))
         Else
@@ -50,7 +50,7 @@ Friend NotInheritable Class RemoteControlPanel
     ''' RMX.
     ''' </summary>
     Private Sub MupanHandlerModoMantenimientoRMX(ByRef value As Boolean)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Invoke(New MethodInvoker(AddressOf MupanHandlerModoMantenimientoRMX))
         Else
             MupanHandlerModoMantenimientoRMX()

@@ -67,8 +67,9 @@ Friend NotInheritable Class StatusTile
     End Sub
 
     Private Sub ShowValue()
-        ' Store events come from the link's threads; the label is only changed on the UI thread.
-        If InvokeRequired Then
+        ' Store events come from the link's threads; once the tile has a window, the label is only
+        ' changed on the UI thread.
+        If InvokeRequired AndAlso IsHandleCreated Then
             BeginInvoke(New MethodInvoker(AddressOf ShowValue))
             Return
         End If
