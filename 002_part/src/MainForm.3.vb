@@ -58,7 +58,7 @@ Partial Friend NotInheritable Class MainForm
         GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
         If My.Settings.SystemPanelCollapsed Then
             ' Restore the collapsed state before the click handler is attached, so this simulated
-            ' click does not run OnPanelToggleEvent.
+            ' click does not run ToggleSystemPanelCollapsed.
             GetActionButtonSpec.PerformClick()
         End If
         AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
