@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A switch symbol. Normally it draws ArrowCount arrows, each with its number counted from
-''' ArrowOffset; as a theme (IsTheme) it draws an arrow for each set bit of LocoTheme and, with
-''' ShowText, LocoID above them. A click on a clickable switcher raises Number_Delete with its loco
+''' ArrowOffset; as a theme (IsTheme) it draws eight arrows, filled for the set bits of LocoTheme,
+''' and, with ShowText, LocoID above them. A click on a clickable switcher raises Number_Delete with its loco
 ''' and theme and takes the switcher off its parent.
 ''' </summary>
 Friend Class BigSwitcher
@@ -35,8 +35,11 @@ Friend Class BigSwitcher
         Dim middle As Single = ClientSize.Height / 2.0F
         Dim tip As Single = Math.Min(slot, ClientSize.Height) / 4
         For i As Integer = 0 To count - 1
+            Dim arrow() As PointF = {New PointF(i * slot + tip, middle - tip), New PointF(i * slot + tip, middle + tip), New PointF((i + 1) * slot - tip, middle)}
             If Not IsTheme OrElse (LocoTheme And (1 << i)) <> 0 Then
-                e.Graphics.FillPolygon(SystemBrushes.ControlText, New PointF() {New PointF(i * slot + tip, middle - tip), New PointF(i * slot + tip, middle + tip), New PointF((i + 1) * slot - tip, middle)})
+                e.Graphics.FillPolygon(SystemBrushes.ControlText, arrow)
+            Else
+                e.Graphics.DrawPolygon(SystemPens.ControlText, arrow)
             End If
             If Not IsTheme Then e.Graphics.DrawString(CStr(_arrowOffset + i), Font, SystemBrushes.ControlText, i * slot, 0)
         Next
