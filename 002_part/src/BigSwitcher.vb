@@ -1,8 +1,8 @@
 ''' <summary>
 ''' A switch symbol. Normally it draws ArrowCount arrows, each with its number counted from
 ''' ArrowOffset; as a theme (IsTheme) it draws eight arrows, filled for the set bits of LocoTheme,
-''' and, with ShowText, LocoID above them. A click on a clickable switcher raises Number_Delete with its loco
-''' and theme and takes the switcher off its parent.
+''' and, with ShowText, LocoID above them. A click on a clickable switcher raises Number_Delete
+''' with its loco and theme and takes the switcher off its parent.
 ''' </summary>
 Friend Class BigSwitcher
     Inherits UserControl
