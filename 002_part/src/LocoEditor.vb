@@ -1,12 +1,8 @@
 ''' <summary>
-''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb; the
-''' shared constructor registers the property names its bindings use (BindingNames).
+''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb.
 ''' </summary>
 Partial Friend NotInheritable Class LocoEditor
 
-    Shared Sub New()
-        BindingNames.Register()
-    End Sub
     Private Sub SetRepository(ByVal value As DeviceModule.Commands)
         _repository = value
     End Sub

@@ -5,10 +5,6 @@
 ''' </summary>
 Partial Friend NotInheritable Class PreferencesDialog
 
-    Shared Sub New()
-        BindingNames.Register()
-    End Sub
-
     ''' <summary>
     ''' One signal's settings; _channelSettings holds one per signal code.
     ''' </summary>
