@@ -67,6 +67,9 @@ Public Class ScreenTests
             Call New DisplayController().SetValue(7)
             Assert.Equal(7, view.KSwitcherBig4.ArrowOffset)
         End Using
+        ' In the program the view lives as long as the main window; here its handler of the store's
+        ' connection event, which the link raises on its own thread, is taken off again.
+        GetType(ModeSwitchView).GetProperty("RMX", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(view, Nothing)
     End Sub
 
     <Fact>
