@@ -6,7 +6,7 @@
 Partial Friend NotInheritable Class PreferencesDialog
 
     ''' <summary>
-    ''' One signal's settings; _channelSettings holds one per signal code.
+    ''' One signal's settings; _channelSettings holds one per signal index.
     ''' </summary>
     Friend Structure ChannelSetting
         Public _title As String
