@@ -227,13 +227,12 @@ Friend NotInheritable Class CentralUnit
     End Sub
 
     ''' <summary>
-    ''' C0 ack hi lo op data. Ops 08/0A/0B read and 04-07 write the memory cell hi lo of space
-    ''' (op bit 1); op 02 stores the configuration bytes hi lo, op 00 reads it. The answer echoes
+    ''' C0 ack hi lo op data. Ops 08/0A/0B read and 04-07 write the memory cell hi lo; op 02 stores the configuration bytes hi lo, op 00 reads it. The answer echoes
     ''' ack, address and op with the data; an unknown op comes back with bit 7 set (error).
     ''' </summary>
     Private Sub Program(ByVal p As Byte())
         Dim reply As Byte() = p.Take(6).ToArray()
-        Dim key As Integer = ((p(4) \ 2) And 1) * 65536 + p(2) * 256 + p(3)
+        Dim key As Integer = p(2) * 256 + p(3)
         Select Case p(4)
             Case &H8, &HA, &HB
                 reply(5) = If(_memory.ContainsKey(key), _memory(key), CByte(0))
