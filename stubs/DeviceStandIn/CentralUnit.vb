@@ -227,8 +227,9 @@ Friend NotInheritable Class CentralUnit
     End Sub
 
     ''' <summary>
-    ''' C0 ack hi lo op data. Ops 08/0A/0B read and 04-07 write the memory cell hi lo; op 02 stores the configuration bytes hi lo, op 00 reads it. The answer echoes
-    ''' ack, address and op with the data; an unknown op comes back with bit 7 set (error).
+    ''' C0 ack hi lo op data. Ops 08/0A/0B read and 04-07 write the memory cell hi lo; op 02
+    ''' stores the configuration bytes hi lo, op 00 reads it. The answer echoes ack, address and
+    ''' op with the data; an unknown op comes back with bit 7 set (error).
     ''' </summary>
     Private Sub Program(ByVal p As Byte())
         Dim reply As Byte() = p.Take(6).ToArray()
