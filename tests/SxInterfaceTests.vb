@@ -44,12 +44,13 @@ Public Class SxInterfaceTests
         Assert.False(_store.GetErrorFlag())
     End Sub
 
-    ' The store's value on a driver's second bus goes out before the interface's own report of its
-    ' channels, so both sides keep it.
+    ' The store's value for the driver's second bus goes out on that bus (FE 01 selects it) before
+    ' the interface's own report of its channels, so both sides keep it.
     <Fact>
     Public Sub PushedTwoByteInterfaceGetsTheStoreFirstThenPushes()
         _bits.SetState(9, 4, 33)
         Connect("pushed2", ProtocolTypes.InterfaceType.SerialUsb)
+        Assert.True(_pair.WaitFor("< FE 01"))
         Assert.True(_pair.WaitFor("< 89 21"))
         _pair.Type("0 5 42")
         Assert.True(WaitUntil(Function() _bits.ReadState(5, 3) = 42))
