@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class SignalMonitorForm
+Partial Friend NotInheritable Class PreferencesDialog
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -7,7 +7,7 @@ Partial Friend NotInheritable Class SignalMonitorForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SignalMonitorForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PreferencesDialog))
         Me.Panel1 = New ComponentFactory.Krypton.Toolkit.KryptonPanel
         Me.GroupBox1 = New ComponentFactory.Krypton.Toolkit.KryptonGroupBox
         Me.lblneutr = New ComponentFactory.Krypton.Toolkit.KryptonLabel
@@ -1107,13 +1107,11 @@ Partial Friend NotInheritable Class SignalMonitorForm
         '
         Me.Source3.DataMember = StringDecoder.DecodeString(2001811222)
         Me.Source3.DataSource = Me.Source1
-        Me.Source3.Sort = StringDecoder.DecodeString(2001805556)
         '
         'Source1
         '
         Me.Source1.DataMember = StringDecoder.DecodeString(2001810711)
         Me.Source1.DataSource = Me.SignalData
-        Me.Source1.Sort = StringDecoder.DecodeString(2001805556)
         '
         'SignalData
         '
@@ -1274,6 +1272,8 @@ Partial Friend NotInheritable Class SignalMonitorForm
         CType(Me.Source3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Source1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SignalData, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Source3.Sort = StringDecoder.DecodeString(2001805556)
+        Me.Source1.Sort = StringDecoder.DecodeString(2001805556)
         CType(Me.ComboBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ComboBox2, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
