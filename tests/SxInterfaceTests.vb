@@ -75,10 +75,26 @@ Public Class SxInterfaceTests
         Assert.False(_store.GetErrorFlag())
     End Sub
 
+    <Fact>
+    Public Sub PortThatDoesNotOpenLeavesTheInterfaceOffAndReportsIt()
+        Dim reported As Boolean = False
+        Dim handler As New DeviceModule.Commands.ResumeHandler(Sub() reported = True)
+        AppSettings.GetSettings().HSXPort = "/dev/ttyUSB-missing"
+        _store.SetConnectedFlag(True)
+        DeviceModule.Commands.AddStarted(handler)
+        DeviceModule.ErrorWatcher.ConnectDriver()
+        DeviceModule.Commands.RemoveStarted(handler)
+        Assert.False(_store.GetErrorFlag())
+        Assert.True(reported)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        DeviceModule.ErrorWatcher.Disconnect()
-        _store.SetConnectedFlag(False)
-        If _pair IsNot Nothing Then _pair.Dispose()
+        Try
+            DeviceModule.ErrorWatcher.Disconnect()
+            _store.SetConnectedFlag(False)
+        Finally
+            If _pair IsNot Nothing Then _pair.Dispose()
+        End Try
     End Sub
 
 End Class

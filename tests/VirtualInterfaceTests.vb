@@ -78,10 +78,13 @@ Public Class VirtualInterfaceTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        DeviceModule.BusyWatcher.Disconnect()
-        DeviceModule.ReadyWatcher.ClosePort()
-        _store.SetConnectedFlag(False)
-        If _pair IsNot Nothing Then _pair.Dispose()
+        Try
+            DeviceModule.BusyWatcher.Disconnect()
+            DeviceModule.ReadyWatcher.ClosePort()
+            _store.SetConnectedFlag(False)
+        Finally
+            If _pair IsNot Nothing Then _pair.Dispose()
+        End Try
     End Sub
 
 End Class

@@ -443,6 +443,8 @@ Partial Friend Module DeviceModule
                     SXDriver.Scratch(1) = CByte(AppSettings.GetSettings().HSXBus1)
                     SXDriver.Scratch(2) = CByte(AppSettings.GetSettings().HSXBus2)
                     RMX.SetErrorFlag(SXDriver.Open2(AppSettings.GetSettings().HSXPort, AppSettings.GetSettings().HSXBaudRate))
+                    ' A failed open is reported through Started (the SX tile shows its error state).
+                    If Not RMX.GetErrorFlag() Then RMX.RaiseStarted()
                 End If
             End If
         End Sub
