@@ -11,7 +11,7 @@ Public Class VirtualInterfaceTests
     Private _pair As StandInPair
 
     Public Sub New()
-        Text.Encoding.RegisterProvider(Text.CodePagesEncodingProvider.Instance)
+        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         _store.SetConnectedFlag(True)
     End Sub
 
