@@ -5,12 +5,8 @@
 ''' </summary>
 Partial Friend NotInheritable Class PreferencesDialog
 
-    Shared Sub New()
-        BindingNames.Register()
-    End Sub
-
     ''' <summary>
-    ''' One signal's settings; _channelSettings holds one per signal code.
+    ''' One signal's settings; _channelSettings holds one per signal index.
     ''' </summary>
     Friend Structure ChannelSetting
         Public _title As String
