@@ -15,7 +15,7 @@ Friend NotInheritable Class StandInPair
     Public ReadOnly PortName As String
 
     Public Sub New(ByVal mode As String)
-        Dim number As Integer = 100 + 2 * Threading.Interlocked.Increment(_pairs)
+        Dim number As Integer = 1000 + 40 * (Process.GetCurrentProcess().Id Mod 200) + 2 * Threading.Interlocked.Increment(_pairs)
         Dim standInEnd As String = "/dev/ttyUSB" & (number + 1)
         PortName = "/dev/ttyUSB" & number
         _socat = Start("socat", "pty,raw,echo=0,link=" & PortName & " pty,raw,echo=0,link=" & standInEnd)
@@ -64,9 +64,10 @@ Friend NotInheritable Class StandInPair
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each running As Process In {_standIn, _socat}
-            If Not running.HasExited Then running.Kill()
-            running.WaitForExit()
-        Next
+        If Not _standIn.HasExited Then _standIn.Kill()
+        ' socat removes its links when it ends on a plain kill, not on Process.Kill.
+        If Not _socat.HasExited Then Process.Start("kill", CStr(_socat.Id)).WaitForExit()
+        _standIn.WaitForExit()
+        _socat.WaitForExit()
     End Sub
 End Class
