@@ -11,7 +11,7 @@ Public Class VirtualInterfaceTests
     Private _pair As StandInPair
 
     Public Sub New()
-        Text.Encoding.RegisterProvider(Text.CodePagesEncodingProvider.Instance)
+        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         _store.SetConnectedFlag(True)
     End Sub
 
@@ -78,10 +78,13 @@ Public Class VirtualInterfaceTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        DeviceModule.BusyWatcher.Disconnect()
-        DeviceModule.ReadyWatcher.ClosePort()
-        _store.SetConnectedFlag(False)
-        If _pair IsNot Nothing Then _pair.Dispose()
+        Try
+            DeviceModule.BusyWatcher.Disconnect()
+            DeviceModule.ReadyWatcher.ClosePort()
+            _store.SetConnectedFlag(False)
+        Finally
+            If _pair IsNot Nothing Then _pair.Dispose()
+        End Try
     End Sub
 
 End Class
