@@ -38,24 +38,17 @@ Friend NotInheritable Class ApplicationStartup
     End Sub
 
     Private _solvers() As Object
-    Private ReadOnly _locoNumbers As New AppState.LocoNumberPersister
 
     ''' <summary>
     ''' Runs once before the main window is made: the code page of loco names, the deferred store
-    ''' events, the licence, the saved theme, the solvers, the loco list and the remembered locos.
+    ''' events, the licence, the solvers and the loco list.
     ''' </summary>
     Private Sub HandleStartup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
         Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         AppState._dataCache.Start()
         LicenseModule.LoadLicense()
-        AppState.GetManager().GlobalPaletteMode = CType(My.Settings.KGlobalPalette, ComponentFactory.Krypton.Toolkit.PaletteModeManager)
         _solvers = New Object() {New Solvers.BasicSolver(), New Solvers.RowSolver(), New Solvers.ExtendedSolver()}
-        AppState.GetRmxStore().LoadRecords()
-        _locoNumbers.LoadLocoNumbers()
-    End Sub
-
-    Private Sub HandleShutdown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shutdown
-        _locoNumbers.SaveLocoNumbers()
+        AppState.GetRmxStore().QueueRefreshNotify()
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
