@@ -3,12 +3,14 @@ Public Class DataTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly _fullPath As String = AppState._fullPath
 
     Public Sub New()
         AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        AppState._fullPath = _fullPath
         IO.Directory.Delete(_folder, True)
     End Sub
 
@@ -105,6 +107,39 @@ Public Class DataTests
         service.StartDbSave(IO.Path.Combine(_folder, "missing", "list.msd"))
         Assert.True(finished.WaitOne(10000))
         Assert.Contains("missing", reason)
+    End Sub
+
+    ' Behind the licence check (kind Unlimited set here) against the central stand-in: a loco only
+    ' in the central comes into the database, the database's locos go to the central.
+    <Fact>
+    Public Sub SyncMovesTheLocoListBothWays()
+        AddLocos()
+        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
+        Dim link As New DeviceModule.PortSettings
+        Using pair As New StandInPair("central")
+            LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
+            AppSettings.GetSettings().RMXPort = pair.PortName
+            AppSettings.GetSettings().RMXWatchDog = False
+            link.Connect(0)
+            Try
+                Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(1234, 1, 28, "Railcar", False))
+                Dim service As New DataServices.CentralSyncService()
+                Dim finished As New Threading.ManualResetEvent(False)
+                Dim reason As String = Nothing
+                AddHandler service.SyncProgress, Sub(percent, text) reason = text
+                AddHandler service.SyncCompleted, Sub() finished.Set()
+                service.StartSync()
+                Assert.True(finished.WaitOne(30000), reason)
+                Dim central() As DeviceModule.Commands.CommandInfo = Nothing
+                DeviceModule.SystemFlags.ReadModuleList(central)
+                Assert.Equal(New Integer() {3, 5, 7, 1234}, central.Select(Function(entry) entry.Address))
+                Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
+                Assert.Equal(New Object() {1234, 1, 0, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
+                Assert.Equal(28, database.Rows.Find(1234)(17))
+            Finally
+                link.Disconnect()
+            End Try
+        End Using
     End Sub
 
 End Class
