@@ -187,7 +187,7 @@ Namespace DataServices
             Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.__n8eea5b487790a16a5d883652()
             Dim total As Integer = database.Rows.Count + central.Rows.Count
             Dim done As Integer = 0
-            For Each row As DataRow In database.ToArray()
+            For Each row As DataRow In database
                 If _worker.CancellationPending Then
                     e.Cancel = True
                     Return
