@@ -2,8 +2,6 @@
 ' AC.ExtendedRenderer.Toolkit), namespace AC.ExtendedRenderer.Navigator: the OutlookBar with
 ' its buttons, and the tab control that shows its pages without tab headers.
 
-Imports System.Collections.ObjectModel
-
 Namespace AC.ExtendedRenderer.Navigator
 
     Public Enum Renderer

@@ -1,10 +1,6 @@
 ' Stand-in for the framework's InstallUtil.exe, the host that runs an assembly's installers with
 ' its /Name=value arguments as context parameters (Mono's installutil passes none, sets no
 ' Context and never calls Uninstall). Usage: installutil [/u] [/Name=value ...] <assembly>
-Imports System.ComponentModel
-Imports System.Configuration.Install
-Imports System.Reflection
-
 Module InstallUtil
 
     Function Main(ByVal args() As String) As Integer

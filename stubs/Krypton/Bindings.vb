@@ -2,8 +2,6 @@
 ' keeps hidden (numbers). The stand-in's input controls answer such a name with their value
 ' property (Checked, Value, SelectedValue, Text), so that the binding finds it.
 
-Imports System.ComponentModel
-
 Namespace ComponentFactory.Krypton.Toolkit
 
     Friend NotInheritable Class ValuePropertyProvider

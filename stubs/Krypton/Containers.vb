@@ -4,8 +4,6 @@
 ' hosts its button specs; a header group holds its children in .Panel under a header strip and
 ' folds up to its header when its arrow button spec is clicked.
 
-Imports System.Collections.ObjectModel
-
 Namespace ComponentFactory.Krypton.Toolkit
 
     Public Class KryptonPanel

@@ -3,8 +3,6 @@
 ' Each derives from the Windows Forms control it stands for; its Values and StateCommon objects
 ' put their text, images, fonts and alignment on that control.
 
-Imports System.Collections.ObjectModel
-
 Namespace ComponentFactory.Krypton.Toolkit
 
     ''' <summary>States of a form: the font of its caption header.</summary>
