@@ -1,14 +1,16 @@
-' Each test works on its own database in a new temporary folder (AppState._fullPath).
+' Each test works on its own database in a new temporary folder (AppState._fullPath, put back after).
 Public Class DataTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly _savedPath As String = AppState._fullPath
 
     Public Sub New()
         AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        AppState._fullPath = _savedPath
         IO.Directory.Delete(_folder, True)
     End Sub
 
