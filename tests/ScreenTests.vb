@@ -80,14 +80,15 @@ Public Class ScreenTests
             Dim link As New DeviceModule.PortSettings
             link.Connect(0)
             Try
-                Dim adapter As New DeviceModule.ReadAdapter
-                Dim value As Byte = 99
-                ' A read brings the central's byte (none stored yet: 0) and sends nothing to keep.
-                Assert.True(adapter.ReadDigital(7, value, 0, False, 0))
-                Assert.Equal(CByte(0), value)
-                value = 42
-                Assert.True(adapter.ReadAnalog(7, value, 0, False, 0))
+                ' The "Weichen" page writes the byte set for a line and reads it back.
+                Dim editor As New DecoderProgrammer
+                editor.IndexNumeric.Value = 7
+                editor.ByteNumeric.Value = 42
+                Raise(editor.WriteButton, "OnClick", EventArgs.Empty)
                 Assert.True(pair.WaitFor("< 7D 09 C0 00 00 07 04 2A"))
+                editor.ByteNumeric.Value = 0
+                Raise(editor.ReadButton, "OnClick", EventArgs.Empty)
+                Assert.Equal(42D, editor.ByteNumeric.Value)
             Finally
                 link.Disconnect()
             End Try

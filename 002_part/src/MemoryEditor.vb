@@ -186,7 +186,6 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub GravarLinh()
         StatusTextBox.Text = "Gravando a linha: " & ListaPababras_C & "..."
         Me.Refresh()
-        Dados_T(ListaPababras_C) = 0
         If DispositivoG.ReadAnalog(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) Then
             'Mostrar na tela
             IndexNumeric.Value = ListaPababras_C
@@ -218,9 +217,6 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub GravarSet()
         StatusTextBox.Text = "Gravando parâmetros..."
         Me.Refresh()
-        Dados_T(1) = 0
-        Dados_T(2) = 0
-
         If DispositivoG.ReadAnalog(1, Dados_T(1), 0, False, 0) = True Then
             If DispositivoG.ReadAnalog(2, Dados_T(2), 0, False, 0) Then
                 ' The bytes are only joined back into a preset when both are valid base-100
