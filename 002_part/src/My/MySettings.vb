@@ -92,7 +92,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("1")> _
         Public Property MonitorSXBus() As Integer
             Get
                 Return CType(Me("MonitorSXBus"), Integer)
