@@ -1,14 +1,16 @@
 Public Class MainFormTests
 
     ' the start as the program makes it: MainForm from AppInfoProvider, its load restores the
-    ' tiles' bus and address, the loco slots and the theme from the settings
+    ' tiles' bus and address, the loco slots, the theme and the folded side panel from the settings
     <Fact>
     Public Sub StartRestoresTheSavedState()
         AppSettings.GetSettings().WDActiveBus3 = 1
         AppSettings.GetSettings().WDAddr3 = 5
         AppSettings.GetSettings().LocoNo2 = 17
         AppSettings.GetSettings().KGlobalPalette = ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue
+        AppSettings.GetSettings().SystemPanelCollapsed = True
         Dim form As MainForm = AppInfoProvider.ana().aoe()
+        Dim collapsed As Boolean
         Try
             form.Show()
             Assert.Equal(CByte(1), form.ThirdPage.GetActiveBus())
@@ -17,31 +19,81 @@ Public Class MainFormTests
             Assert.Equal(ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue, AppState.GetManager().GlobalPaletteMode)
         Finally
             form.Close()
+            collapsed = AppSettings.GetSettings().SystemPanelCollapsed
             AppSettings.GetSettings().Reset()
         End Try
+        ' the folded side panel is saved folded again at close
+        Assert.True(collapsed)
     End Sub
 
     ' a View item hides its panel, and after a restart the item and the panel are as left
     <Fact>
     Public Sub ViewItemKeepsItsPanelHiddenAcrossRestart()
-        AppSettings.GetSettings().MonitorVisible = True
+        AppSettings.GetSettings().SwitchboardVisible = True
         Dim form As MainForm = AppInfoProvider.ana().aoe()
         form.Show()
-        form.ShowStatusMenuItem.PerformClick()
-        Assert.False(form.ListHeaderGroup.Visible)
+        form.ShowToolbarMenuItem.PerformClick()
+        Assert.False(form.BottomHeaderGroup.Visible)
         form.Close()
         AppSettings.GetSettings().Reload()
         form = AppInfoProvider.ana().aoe()
         Try
             form.Show()
-            Assert.False(form.ShowStatusMenuItem.Checked)
-            Assert.False(form.ListHeaderGroup.Visible)
-            form.ShowStatusMenuItem.PerformClick()
-            Assert.True(form.ListHeaderGroup.Visible)
+            Assert.False(form.ShowToolbarMenuItem.Checked)
+            Assert.False(form.BottomHeaderGroup.Visible)
+            form.ShowToolbarMenuItem.PerformClick()
+            Assert.True(form.BottomHeaderGroup.Visible)
         Finally
             form.Close()
             AppSettings.GetSettings().Reset()
         End Try
     End Sub
+
+    ' behind the licence check (the test sets it): the connect button connects to the central
+    ' stand-in, STOP!/Start and AUTO/INCORE switch its power with text and lamps following, a tile
+    ' on bus 1 address 5 shows the value the stand-in sends, and the button disconnects again
+    <Fact>
+    Public Sub ConnectPowerAndTileBehindTheLicenceCheck()
+        Using pair As New StandInPair("central")
+            LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
+            AppSettings.GetSettings().RMXPort = pair.PortName
+            AppState._dataCache.Start()
+            Dim form As MainForm = AppInfoProvider.ana().aoe()
+            Try
+                form.Show()
+                form.FirstPage.SetActiveBus(1)
+                form.FirstPage.SetAddress(5)
+                form.MachineStop.PerformClick()
+                Assert.True(Pump(Function() form.tsmiStop.Enabled))
+                Assert.Equal(StringDecoder.DecodeString(2001826586), form.MachineStop.Text)
+                form.tsmiStop.PerformClick()
+                Assert.True(pair.WaitFor("< 7D 06 03 00 80 F8"))
+                Assert.True(Pump(Function() form.tsmiStop.Text = StringDecoder.DecodeString(2001820367) AndAlso form.ProgressView.KryptonButton2.Text = "AUTO"))
+                form.ProgressView.KryptonButton2.PerformClick()
+                Assert.True(pair.WaitFor("< 7D 06 03 00 40 38"))
+                Assert.True(Pump(Function() form.tsmiStop.Text = StringDecoder.DecodeString(2001819690) AndAlso form.ProgressView.LbLed2.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.On))
+                pair.Type("sx 1 5 42")
+                Assert.True(Pump(Function() form.FirstPage.Controls(0).Text = "42 = 00101010"))
+                form.MachineStop.PerformClick()
+                Assert.True(Pump(Function() Not form.tsmiStop.Enabled))
+            Finally
+                form.CU.Disconnect()
+                form.Close()
+                AppState._dataCache.Stop()
+                AppSettings.GetSettings().Reset()
+            End Try
+        End Using
+    End Sub
+
+    ' waits while the window handles the link's events
+    Private Shared Function Pump(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim deadline As Date = Now.AddSeconds(5)
+        Do Until condition()
+            If Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
 
 End Class

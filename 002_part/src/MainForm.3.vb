@@ -56,12 +56,12 @@ Partial Friend NotInheritable Class MainForm
         LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001855237))
         GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
         GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
         If My.Settings.SystemPanelCollapsed Then
-            ' Restore the collapsed state before the click handler is attached, so this simulated
-            ' click does not run ToggleSystemPanelCollapsed.
+            ' Restores the collapsed state: the simulated click folds the panel and turns the
+            ' arrow, whose direction is what the close saves.
             GetActionButtonSpec.PerformClick()
         End If
-        AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
         ' These subscriptions are made on the shared Commands type rather than on an instance, so
         ' each one needs a matching removal when the form closes.
         DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))

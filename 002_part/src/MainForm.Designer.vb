@@ -1292,7 +1292,6 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.ShowToolbarMenuItem.Checked = My.MySettings.Default.SwitchboardVisible
         Me.ShowToolbarMenuItem.CheckOnClick = True
-        Me.ShowToolbarMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
         Me.ShowToolbarMenuItem.Name = "ShowToolbarMenuItem"
         Me.ShowToolbarMenuItem.Size = New System.Drawing.Size(177, 22)
         Me.ShowToolbarMenuItem.Text = "Switchboard anzeigen"
@@ -1301,7 +1300,6 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.LastMenuItem.Checked = My.MySettings.Default.LocoboardVisible
         Me.LastMenuItem.CheckOnClick = True
-        Me.LastMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
         Me.LastMenuItem.Name = "LastMenuItem"
         Me.LastMenuItem.Size = New System.Drawing.Size(177, 22)
         Me.LastMenuItem.Text = "Lokfunktionen anzeigen"
@@ -1310,7 +1308,6 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.Locoboard2MenuItem.Checked = My.MySettings.Default.Locoboard2Visible
         Me.Locoboard2MenuItem.CheckOnClick = True
-        Me.Locoboard2MenuItem.CheckState = System.Windows.Forms.CheckState.Checked
         Me.Locoboard2MenuItem.Name = "Locoboard2MenuItem"
         Me.Locoboard2MenuItem.Size = New System.Drawing.Size(177, 22)
         Me.Locoboard2MenuItem.Text = "Lokomotive steuern anzeigen"
