@@ -30,7 +30,6 @@ Friend Class BigSwitcher
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
         Dim count As Integer = If(IsTheme, 8, ArrowCount)
-        If count < 1 Then Exit Sub
         Dim slot As Single = CSng(ClientSize.Width / count)
         Dim middle As Single = ClientSize.Height / 2.0F
         Dim tip As Single = Math.Min(slot, ClientSize.Height) / 4

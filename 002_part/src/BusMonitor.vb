@@ -90,7 +90,7 @@ Friend Class BusMonitor
     End Sub
 
     Private Sub Grid_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellClick
-        If _monitorMode OrElse e.RowIndex < 0 Then Exit Sub
+        If _monitorMode Then Exit Sub
         RaiseEvent LocoRenumbered(CInt(Grid.Rows(e.RowIndex).Cells(0).Value))
         RaiseEvent Number_Click(CInt(Grid.Rows(e.RowIndex).Cells(0).Value), CByte(CInt(Grid.Rows(e.RowIndex).Cells(2).Value) And 255))
     End Sub
