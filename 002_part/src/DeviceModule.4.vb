@@ -234,7 +234,7 @@ Partial Friend Module DeviceModule
 
         End Function
         ''' <summary>
-        ''' Applies one reply to the cached state and to CommandTarget, chosen by frame(0); unknown
+        ''' Applies one reply to the cached state and to _rmxStore, chosen by frame(0); unknown
         ''' commands are ignored. Cases index past frame(1) only after checking UBound.
         ''' </summary>
         Private Sub DispatchFrame(ByVal frame() As Byte)
