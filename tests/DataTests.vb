@@ -109,6 +109,32 @@ Public Class DataTests
         Assert.Contains("missing", reason)
     End Sub
 
+    ' the monitor in RMX mode lists the locos anew when the sort item reloads the store's list
+    <Fact>
+    Public Sub SortItemReordersTheMonitorInRmxMode()
+        AddLocos()
+        AppSettings.GetSettings().LocoAlphaSorting = False
+        AppSettings.GetSettings().MonitorRMXMode = True
+        AppState.GetRmxStore().LoadRecords()
+        AppState._dataCache.Start()
+        Dim form As MainForm = AppInfoProvider.ana().aoe()
+        Dim grid As DataGridView = CType(form.GroupItems.Controls(0), DataGridView)
+        Dim names As Func(Of String()) = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.Cells(1).Value)).ToArray()
+        Try
+            form.Show()
+            Assert.Equal(New String() {"Shunter", "Express", "Cargo"}, names())
+            form.mmiLocoAlpha.PerformClick()
+            Dim deadline As Date = Now.AddSeconds(5)
+            Do Until names()(0) = "Cargo" OrElse Now > deadline
+                Application.DoEvents()
+            Loop
+            Assert.Equal(New String() {"Cargo", "Express", "Shunter"}, names())
+        Finally
+            form.Close()
+            AppSettings.GetSettings().Reset()
+        End Try
+    End Sub
+
     ' Behind the licence check (kind Unlimited set here) against the central stand-in: a loco only
     ' in the central comes into the database, the database's locos go to the central.
     <Fact>

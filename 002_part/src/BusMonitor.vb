@@ -89,6 +89,14 @@ Friend Class BusMonitor
         If _rmxMode AndAlso IsHandleCreated Then BeginInvoke(New Action(Of Integer, Integer)(AddressOf ShowValue), index, value)
     End Sub
 
+    ''' <summary>
+    ''' A reload of the store's loco list (sort, delete, sync) is shown again; the store raises
+    ''' Initialized on its worker thread, so the rows are refilled on the monitor's own thread.
+    ''' </summary>
+    Private Sub RMX_Initialized() Handles RMX.Initialized
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf FillRows))
+    End Sub
+
     Private Sub Grid_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellClick
         If _monitorMode Then Exit Sub
         RaiseEvent LocoRenumbered(CInt(Grid.Rows(e.RowIndex).Cells(0).Value))
