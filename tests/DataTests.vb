@@ -135,6 +135,18 @@ Public Class DataTests
         End Try
     End Sub
 
+    ' the Routen page's grid shows the database's loco list once the page is loaded
+    <Fact>
+    Public Sub LocoEditorGridShowsTheLocoList()
+        AddLocos()
+        Using form As New Form()
+            Dim editor As New LocoEditor()
+            form.Controls.Add(editor)
+            form.Show()
+            Assert.Equal(New Integer() {3, 5, 7}, editor._locoAllGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CInt(row.Cells(0).Value)).OrderBy(Function(id) id))
+        End Using
+    End Sub
+
     ' Behind the licence check (kind Unlimited set here) against the central stand-in: a loco only
     ' in the central comes into the database, the database's locos go to the central.
     <Fact>

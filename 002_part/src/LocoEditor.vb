@@ -1,7 +1,16 @@
 ''' <summary>
-''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb.
+''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb,
+''' and the load that fills the view's tables.
 ''' </summary>
 Partial Friend NotInheritable Class LocoEditor
+
+    ''' <summary>
+    ''' The grid's loco list and the combo's names come from the two adapters of the designer.
+    ''' </summary>
+    Private Sub LocoEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        GetComponentBundle().Fill(GetDataSet().frk())
+        GetBindingHost().Fill(GetDataSet().Tables(StringDecoder.DecodeString(2001829871)))
+    End Sub
 
     Private Sub SetRepository(ByVal value As DeviceModule.Commands)
         _repository = value
