@@ -40,15 +40,23 @@ Friend NotInheritable Class ApplicationStartup
     Private _solvers() As Object
 
     ''' <summary>
-    ''' Runs once before the main window is made: the code page of loco names, the deferred store
-    ''' events, the licence, the solvers and the loco list.
+    ''' Runs once before the main window is made: the log session, the code page of loco names, the
+    ''' deferred store events, the licence, the solvers and the loco list.
     ''' </summary>
     Private Sub HandleStartup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+        LogModule.LogWriter.StartSession()
         Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         AppState._dataCache.Start()
         LicenseModule.LoadLicense()
         _solvers = New Object() {New Solvers.BasicSolver(), New Solvers.RowSolver(), New Solvers.ExtendedSolver()}
         AppState.GetRmxStore().QueueRefreshNotify()
+    End Sub
+
+    ''' <summary>
+    ''' Runs once after the main window has closed: ends the log session.
+    ''' </summary>
+    Private Sub HandleShutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shutdown
+        LogModule.LogWriter.StopSession()
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
