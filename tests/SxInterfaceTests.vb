@@ -75,6 +75,28 @@ Public Class SxInterfaceTests
         Assert.False(_store.GetErrorFlag())
     End Sub
 
+    ' a bus ticked in the SX settings dialog and confirmed with OK once is polled at the connect
+    <Fact>
+    Public Sub BusTickedAndConfirmedOnceIsPolled()
+        _pair = New StandInPair("polled")
+        AppSettings.GetSettings().HSXBus1Enabled = False
+        Try
+            Using dialog As New HsxSettingsForm
+                dialog.Show()
+                dialog.InterfaceType2RadioButton.Checked = True
+                dialog.Bus1EnabledCheckBox.Checked = True
+                dialog.OkButton.PerformClick()
+            End Using
+            ' the dialog's port list was read before the pair was made
+            AppSettings.GetSettings().HSXPort = _pair.PortName
+            _store.SetConnectedFlag(True)
+            DeviceModule.ErrorWatcher.ConnectDriver()
+            Assert.True(_pair.WaitFor("< FE 01"))
+        Finally
+            AppSettings.GetSettings().Reset()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PortThatDoesNotOpenLeavesTheInterfaceOffAndReportsIt()
         Dim reported As Boolean = False

@@ -19,10 +19,12 @@ Partial Class HsxSettingsForm
     End Sub
 
     ''' <summary>
-    ''' Settings are saved before the form closes.
+    ''' Settings are saved before the form closes, and the interface is set again so that its
+    ''' driver takes the buses just saved (the radio handlers set it from the earlier ones).
     ''' </summary>
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         SaveSettings()
+        DeviceModule.ErrorWatcher.SetInterfaceType(DeviceModule.ErrorWatcher.GetInterfaceType())
         Me.Close()
     End Sub
 
