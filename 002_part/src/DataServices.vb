@@ -152,30 +152,40 @@ Namespace DataServices
 
         Private Sub DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles _worker.DoWork
             Dim gateway As New DataGateway()
-            Select Case _job
-                Case Job.Sync
-                    Sync(gateway, e)
-                Case Job.CentralSave
-                    WriteList(ReadCentral(), _path)
-                Case Job.CentralLoad
-                    Dim list As New RMXPCZ.RMXDataDataSet.RecordCollection()
-                    list.ReadXml(_path)
-                    For Each row As DataRow In list
-                        SendToCentral(row, list.Rows.IndexOf(row), list.Rows.Count)
-                    Next
-                Case Job.CentralDelete
-                    DeviceModule.SystemFlags.ClearAllChannels()
-                    _worker.ReportProgress(100, String.Empty)
-                Case Job.DbSave
-                    WriteList(gateway.__n8eea5b487790a16a5d883652(), _path)
-                Case Job.DbDelete
-                    Dim list As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.__n8eea5b487790a16a5d883652()
-                    For Each row As DataRow In list.ToArray()
-                        Report(list.Rows.IndexOf(row), list.Rows.Count, CStr(row(3)))
-                        row.Delete()
-                    Next
-                    gateway.Update(list)
-            End Select
+            ' The manager runs while the central is disconnected: a central job opens the link on the
+            ' central settings itself, licence exchange included, and closes it when the job ends.
+            Dim central As Boolean = _job <> Job.DbSave AndAlso _job <> Job.DbDelete
+            If central AndAlso Not DeviceModule.SystemFlags.OpenPort(AppSettings.GetSettings().RMXPort, AppSettings.GetSettings().RMXBaudRate) Then
+                Throw New IO.IOException(StringDecoder.DecodeString(2001847075))
+            End If
+            Try
+                Select Case _job
+                    Case Job.Sync
+                        Sync(gateway, e)
+                    Case Job.CentralSave
+                        WriteList(ReadCentral(), _path)
+                    Case Job.CentralLoad
+                        Dim list As New RMXPCZ.RMXDataDataSet.RecordCollection()
+                        list.ReadXml(_path)
+                        For Each row As DataRow In list
+                            SendToCentral(row, list.Rows.IndexOf(row), list.Rows.Count)
+                        Next
+                    Case Job.CentralDelete
+                        DeviceModule.SystemFlags.ClearAllChannels()
+                        _worker.ReportProgress(100, String.Empty)
+                    Case Job.DbSave
+                        WriteList(gateway.__n8eea5b487790a16a5d883652(), _path)
+                    Case Job.DbDelete
+                        Dim list As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.__n8eea5b487790a16a5d883652()
+                        For Each row As DataRow In list.ToArray()
+                            Report(list.Rows.IndexOf(row), list.Rows.Count, CStr(row(3)))
+                            row.Delete()
+                        Next
+                        gateway.Update(list)
+                End Select
+            Finally
+                If central Then DeviceModule.SystemFlags.ClosePort()
+            End Try
         End Sub
 
         ''' <summary>
