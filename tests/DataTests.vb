@@ -7,6 +7,7 @@ Public Class DataTests
 
     Public Sub New()
         AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
+        IO.Directory.CreateDirectory(_folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -78,68 +79,140 @@ Public Class DataTests
         Assert.Null(database.bij("2001828078", "2001828078", "2001829413", "8"))
     End Sub
 
+    ' The database manager as the program opens it; Finish clicks a button, answers the file dialog
+    ' (in the file's folder, on the file) or question that the click opens with its accept button,
+    ' as the user would, and waits until the job has ended.
+    Private Shared Function Manager() As MainDialog
+        Dim dialog As New MainDialog()
+        dialog.Show()
+        Return dialog
+    End Function
+
+    Private Shared Sub Finish(ByVal dialog As MainDialog, ByVal button As Button, Optional ByVal files As FileDialog = Nothing, Optional ByVal file As String = Nothing)
+        If files IsNot Nothing Then
+            files.InitialDirectory = IO.Path.GetDirectoryName(file)
+            files.FileName = file
+        End If
+        Dim accept As New Timer With {.Interval = 100}
+        AddHandler accept.Tick, Sub()
+                                    For Each form As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                        If form.Modal AndAlso form.AcceptButton IsNot Nothing Then form.AcceptButton.PerformClick()
+                                    Next
+                                End Sub
+        accept.Start()
+        button.PerformClick()
+        accept.Dispose()
+        Dim deadline As Date = Now.AddSeconds(60)
+        Do Until dialog.KdbTools1.DBCloseButton.Enabled OrElse Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(dialog.KdbTools1.DBCloseButton.Enabled, dialog.KdbTools1.DBStatusLabel.Text)
+    End Sub
+
     <Fact>
     Public Sub DbSaveWritesTheListThatDbDeleteEmpties()
         Dim adapter As ComponentBundle = AddLocos()
         Dim saved As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
-        Dim service As New DataServices.CentralSyncService()
-        Dim finished As New Threading.AutoResetEvent(False)
-        AddHandler service.SaveCompleted, Sub() finished.Set()
-        AddHandler service.DbDeleteCompleted, Sub() finished.Set()
         Dim file As String = IO.Path.Combine(_folder, "list.msd")
-        service.StartDbSave(file)
-        Assert.True(finished.WaitOne(10000))
-        service.StartDbDelete()
-        Assert.True(finished.WaitOne(10000))
+        Using dialog As MainDialog = Manager()
+            Finish(dialog, dialog.KdbTools1.DBSaveButton, dialog.KdbTools1.DBSaveFileDialog, file)
+            Finish(dialog, dialog.KdbTools1.DBDeleteButton)
+        End Using
         Assert.Empty(adapter.GetData())
         Dim loaded As New RMXPCZ.RMXDataDataSet.RecordCollection()
         loaded.ReadXml(file)
         Assert.Equal(saved.Select(Function(row) row.ItemArray), loaded.Select(Function(row) row.ItemArray))
     End Sub
 
+    ' The manager runs while the central is disconnected: each central job opens the link on the
+    ' central settings itself. Behind the licence check (kind Unlimited set here) against the
+    ' central stand-in: central save writes the central's list to a file, central delete empties
+    ' the central, central load sends the file's locos back; each job closes the link again.
     <Fact>
-    Public Sub AFailedSaveReportsItsErrorAndEnds()
-        Dim service As New DataServices.CentralSyncService()
-        Dim finished As New Threading.AutoResetEvent(False)
-        Dim reason As String = Nothing
-        AddHandler service.DbSaveProgress, Sub(percent, text) reason = text
-        AddHandler service.SaveCompleted, Sub() finished.Set()
-        service.StartDbSave(IO.Path.Combine(_folder, "missing", "list.msd"))
-        Assert.True(finished.WaitOne(10000))
-        Assert.Contains("missing", reason)
-    End Sub
-
-    ' Behind the licence check (kind Unlimited set here) against the central stand-in: a loco only
-    ' in the central comes into the database, the database's locos go to the central.
-    <Fact>
-    Public Sub SyncMovesTheLocoListBothWays()
-        AddLocos()
-        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
-        Dim link As New DeviceModule.PortSettings
+    Public Sub CentralSaveDeleteAndLoadMoveTheCentralsList()
         Using pair As New StandInPair("central")
-            LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-            AppSettings.GetSettings().RMXPort = pair.PortName
-            AppSettings.GetSettings().RMXWatchDog = False
-            link.Connect(0)
+            Dim dialog As MainDialog = Connected(pair, New Object() {1234, 1, 28, "Railcar"}, New Object() {9, 2, 1, "Tender"})
             Try
-                Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(1234, 1, 28, "Railcar", False))
-                Dim service As New DataServices.CentralSyncService()
-                Dim finished As New Threading.ManualResetEvent(False)
-                Dim reason As String = Nothing
-                AddHandler service.SyncProgress, Sub(percent, text) reason = text
-                AddHandler service.SyncCompleted, Sub() finished.Set()
-                service.StartSync()
-                Assert.True(finished.WaitOne(30000), reason)
-                Dim central() As DeviceModule.Commands.CommandInfo = Nothing
-                DeviceModule.SystemFlags.ReadModuleList(central)
-                Assert.Equal(New Integer() {3, 5, 7, 1234}, central.Select(Function(entry) entry.Address))
-                Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
-                Assert.Equal(New Object() {1234, 1, 0, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
-                Assert.Equal(28, database.Rows.Find(1234)(17))
+                Dim file As String = IO.Path.Combine(_folder, "central.msd")
+                Dim again As String = IO.Path.Combine(_folder, "again.msd")
+                Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, file)
+                Dim list As New RMXPCZ.RMXDataDataSet.RecordCollection()
+                list.ReadXml(file)
+                Assert.Equal(New Object() {9, 1234}, list.Select(Function(row) row(0)))
+                Assert.Equal(New Object() {1234, 1, 28, "Railcar"}, {list.Rows(1)(0), list.Rows(1)(1), list.Rows(1)(17), list.Rows(1)(3)})
+                Finish(dialog, dialog.KdbTools1.CentralDeleteButton)
+                Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, again)
+                list = New RMXPCZ.RMXDataDataSet.RecordCollection()
+                list.ReadXml(again)
+                Assert.Empty(list)
+                Finish(dialog, dialog.KdbTools1.CentralLoadButton, dialog.KdbTools1.CentralLoadFileDialog, file)
+                Dim loaded As String = IO.Path.Combine(_folder, "loaded.msd")
+                Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, loaded)
+                Assert.Equal(IO.File.ReadAllText(file), IO.File.ReadAllText(loaded))
+                Assert.False(DeviceModule.SystemFlags.IsOpening)
             Finally
-                link.Disconnect()
+                dialog.Dispose()
+                AppSettings.GetSettings().Reset()
             End Try
         End Using
     End Sub
+
+    ' Sync: a loco only in the central comes into the database, the database's locos go to the
+    ' central.
+    <Fact>
+    Public Sub SyncMovesTheLocoListBothWays()
+        AddLocos()
+        Using pair As New StandInPair("central")
+            Dim dialog As MainDialog = Connected(pair, New Object() {1234, 1, 28, "Railcar"})
+            Try
+                Finish(dialog, dialog.KdbTools1.SyncButton)
+                Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
+                Assert.Equal(New Object() {1234, 1, 0, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
+                Assert.Equal(28, database.Rows.Find(1234)(17))
+                Dim file As String = IO.Path.Combine(_folder, "central.msd")
+                Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, file)
+                Dim central As New RMXPCZ.RMXDataDataSet.RecordCollection()
+                central.ReadXml(file)
+                Assert.Equal(New Object() {3, 5, 7, 1234}, central.Select(Function(row) row(0)))
+            Finally
+                dialog.Dispose()
+                AppSettings.GetSettings().Reset()
+            End Try
+        End Using
+    End Sub
+
+    ' A central that cannot be opened (no port chosen) ends the job with the error in the manager's
+    ' status and writes no file.
+    <Fact>
+    Public Sub ACentralJobWithNoPortShowsItsErrorAndEnds()
+        AppSettings.GetSettings().RMXPort = ""
+        Dim file As String = IO.Path.Combine(_folder, "central.msd")
+        Using dialog As MainDialog = Manager()
+            Try
+                Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, file)
+                Assert.Equal(StringDecoder.DecodeString(2001847075), dialog.KdbTools1.DBStatusLabel.Text)
+                Assert.False(IO.File.Exists(file))
+            Finally
+                AppSettings.GetSettings().Reset()
+            End Try
+        End Using
+    End Sub
+
+    ' The stand-in is given its locos (number, group, kind, name) through the connected link, which
+    ' is then disconnected again; the manager is opened on the link's port.
+    Private Shared Function Connected(ByVal pair As StandInPair, ByVal ParamArray locos()() As Object) As MainDialog
+        Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
+        LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
+        AppSettings.GetSettings().RMXPort = pair.PortName
+        AppSettings.GetSettings().RMXWatchDog = False
+        Dim link As New DeviceModule.PortSettings
+        link.Connect(0)
+        For Each loco As Object() In locos
+            Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(CInt(loco(0)), CByte(loco(1)), CByte(loco(2)), CStr(loco(3)), False))
+        Next
+        link.Disconnect()
+        Return Manager()
+    End Function
 
 End Class
