@@ -132,7 +132,7 @@ Public Class DataTests
     <Fact>
     Public Sub CentralSaveDeleteAndLoadMoveTheCentralsList()
         Using pair As New StandInPair("central")
-            Dim dialog As MainDialog = Connected(pair, New Object() {1234, 1, 28, "Railcar"}, New Object() {9, 2, 1, "Tender"})
+            Dim dialog As MainDialog = ManagerOnStandIn(pair, New Object() {1234, 1, 28, "Railcar"}, New Object() {9, 2, 1, "Tender"})
             Try
                 Dim file As String = IO.Path.Combine(_folder, "central.msd")
                 Dim again As String = IO.Path.Combine(_folder, "again.msd")
@@ -164,7 +164,7 @@ Public Class DataTests
     Public Sub SyncMovesTheLocoListBothWays()
         AddLocos()
         Using pair As New StandInPair("central")
-            Dim dialog As MainDialog = Connected(pair, New Object() {1234, 1, 28, "Railcar"})
+            Dim dialog As MainDialog = ManagerOnStandIn(pair, New Object() {1234, 1, 28, "Railcar"})
             Try
                 Finish(dialog, dialog.KdbTools1.SyncButton)
                 Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
@@ -201,7 +201,7 @@ Public Class DataTests
 
     ' The stand-in is given its locos (number, group, kind, name) through the connected link, which
     ' is then disconnected again; the manager is opened on the link's port.
-    Private Shared Function Connected(ByVal pair As StandInPair, ByVal ParamArray locos()() As Object) As MainDialog
+    Private Shared Function ManagerOnStandIn(ByVal pair As StandInPair, ByVal ParamArray locos()() As Object) As MainDialog
         Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
         AppSettings.GetSettings().RMXPort = pair.PortName
