@@ -19,18 +19,22 @@ Partial Friend Module DeviceModule
         Private _cachedValue As Integer
         Private _isEnabled As Boolean
         Private _isTimerActive As Boolean
-        Private _history As Queue(Of Integer)
+        Private _history As New Queue(Of Integer)
         Private _bitChanged As BitChangedHandler
         Private _modeChanged As ModeChangedHandler
         Private _countChanged As CountChangedHandler
         Private Shared _channelValueChanged As ChannelValueHandler
         Private _runStateChanged As RunStateChangedHandler
-        Private Shared _currentValues As Integer()
-        Private Shared _storedValues As Integer()
-        Private Shared _bitStates As Boolean()
-        Private _fastTimer As New Timers.Timer
-        Private _slowTimer As New Timers.Timer
-        Private _source As Commands = AppState.GetRmxStore()
+        ''' <summary>
+        ''' Indexed by loco number, as the store's records are, so the channels of one loco share
+        ''' them.
+        ''' </summary>
+        Private Shared _currentValues As Integer() = New Integer(9999) {}
+        Private Shared _storedValues As Integer() = New Integer(9999) {}
+        Private Shared _bitStates As Boolean() = New Boolean(9999) {}
+        Private WithEvents _fastTimer As New Timers.Timer
+        Private WithEvents _slowTimer As New Timers.Timer
+        Private WithEvents _source As Commands = AppState.GetRmxStore()
 
         ''' <summary>
         ''' Turning on saves the stored value in _cachedValue and zeroes the current value; turning
@@ -110,7 +114,7 @@ Partial Friend Module DeviceModule
         ''' All eight bits of the group are reported on each update, changed or not; the mid and
         ''' high groups do the same for bits 8 to 15 and 16 to 23.
         ''' </summary>
-        Private Sub UpdateBitGroupLow(ByRef channel As Integer, ByRef value As Integer)
+        Private Sub UpdateBitGroupLow(ByRef channel As Integer, ByRef value As Integer) Handles _source.ValueChanged
             If channel = _channel Then
                 Interlocked.Exchange(_bitGroupLowState, value)
                 For bit As Integer = 0 To 7
@@ -122,7 +126,7 @@ Partial Friend Module DeviceModule
             End If
         End Sub
 
-        Private Sub UpdateBitGroupMid(ByRef channel As Integer, ByRef value As Integer)
+        Private Sub UpdateBitGroupMid(ByRef channel As Integer, ByRef value As Integer) Handles _source.SourceValueChanged
             If channel = _channel Then
                 Interlocked.Exchange(_bitGroupMidState, value)
                 For bit As Integer = 8 To 15
@@ -134,7 +138,7 @@ Partial Friend Module DeviceModule
             End If
         End Sub
 
-        Private Sub UpdateBitGroupHigh(ByRef channel As Integer, ByRef value As Integer)
+        Private Sub UpdateBitGroupHigh(ByRef channel As Integer, ByRef value As Integer) Handles _source.RowValueChanged
             If channel = _channel Then
                 Interlocked.Exchange(_bitGroupHighState, value)
                 For bit As Integer = 16 To 23
@@ -152,7 +156,7 @@ Partial Friend Module DeviceModule
         ''' A differing value while _bitStates is False is adopted as is: timers stop, stored and
         ''' current values take it, and the mode and run state are reset.
         ''' </summary>
-        Private Sub OnCountInput(ByRef channel As Integer, ByRef value As Integer)
+        Private Sub OnCountInput(ByRef channel As Integer, ByRef value As Integer) Handles _source.DisplayValueChanged
             Dim count As Integer
             Dim countHandler As CountChangedHandler
             If channel = _channel Then
@@ -192,7 +196,7 @@ Partial Friend Module DeviceModule
         ''' Interlocked.Exchange returns the previous mode, so timers and run state are reset only
         ''' on a real change; the mode handler fires on every input for this channel.
         ''' </summary>
-        Private Sub OnModeInput(ByRef channel As Integer, ByRef value As Integer)
+        Private Sub OnModeInput(ByRef channel As Integer, ByRef value As Integer) Handles _source.Reloaded
             If channel = _channel Then
                 If value <> Interlocked.Exchange(_currentValue, value) Then
                     _fastTimer.Stop()
@@ -355,6 +359,106 @@ Partial Friend Module DeviceModule
                 _downInterval = 1
             End If
         End Sub
+
+        ''' <summary>
+        ''' Binds the channel to a loco of the store; loco 0 is none, and the members above then do
+        ''' nothing. The limit is the code the store keeps for the loco (its speed steps), and the
+        ''' stored and current values start at the loco's speed. Timers stop, _history is emptied.
+        ''' </summary>
+        Public Sub Bind(ByVal loco As Integer)
+            _fastTimer.Stop()
+            _slowTimer.Stop()
+            _channel = loco
+            _index = loco
+            _maxCount = _source.GetCode(loco)
+            _history.Clear()
+            Interlocked.Exchange(_storedValues(_index), _source.GetWeight(loco))
+            Interlocked.Exchange(_currentValues(_index), _source.GetWeight(loco))
+        End Sub
+
+        ''' <summary>
+        ''' A tick of either timer: one step of the stored value toward the current value, recorded
+        ''' in _history and queued to the source as SetRunning does at rate 0. The timer stops once
+        ''' the two are equal.
+        ''' </summary>
+        Private Sub OnTimerElapsed(ByVal sender As Object, ByVal e As Timers.ElapsedEventArgs) Handles _fastTimer.Elapsed, _slowTimer.Elapsed
+            Dim count As Integer = CInt(Interlocked.Read(_storedValues(_index)))
+            Dim target As Integer = CInt(Interlocked.Read(_currentValues(_index)))
+            If count <> target Then
+                count += Math.Sign(target - count)
+                Interlocked.Exchange(_storedValues(_index), count)
+                _history.Enqueue(count)
+                RaiseEvent CountChanged(count, _index)
+                _source.QueueRowValue(_channel, count)
+            End If
+            If count = target Then
+                DirectCast(sender, Timers.Timer).Stop()
+                Interlocked.Exchange(_isTimerActive, False)
+            End If
+        End Sub
+
+        Public Custom Event CountChanged As CountChangedHandler
+            AddHandler(ByVal value As CountChangedHandler)
+                _countChanged = [Delegate].Combine(_countChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As CountChangedHandler)
+                _countChanged = [Delegate].Remove(_countChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByVal value As Integer, ByVal index As Integer)
+                If _countChanged IsNot Nothing Then _countChanged.Invoke(value, index)
+            End RaiseEvent
+        End Event
+
+        ''' <summary>
+        ''' Shared, as its handler field is: it reports the values every channel sets.
+        ''' </summary>
+        Public Shared Custom Event ChannelValueChanged As ChannelValueHandler
+            AddHandler(ByVal value As ChannelValueHandler)
+                _channelValueChanged = [Delegate].Combine(_channelValueChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ChannelValueHandler)
+                _channelValueChanged = [Delegate].Remove(_channelValueChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByVal channel As Integer, ByVal value As Integer, ByVal index As Integer)
+                If _channelValueChanged IsNot Nothing Then _channelValueChanged.Invoke(channel, value, index)
+            End RaiseEvent
+        End Event
+
+        Public Custom Event BitChanged As BitChangedHandler
+            AddHandler(ByVal value As BitChangedHandler)
+                _bitChanged = [Delegate].Combine(_bitChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As BitChangedHandler)
+                _bitChanged = [Delegate].Remove(_bitChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByVal channel As Integer, ByVal bit As Integer, ByVal state As Boolean)
+                If _bitChanged IsNot Nothing Then _bitChanged.Invoke(channel, bit, state)
+            End RaiseEvent
+        End Event
+
+        Public Custom Event ModeChanged As ModeChangedHandler
+            AddHandler(ByVal value As ModeChangedHandler)
+                _modeChanged = [Delegate].Combine(_modeChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As ModeChangedHandler)
+                _modeChanged = [Delegate].Remove(_modeChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByVal channel As Integer, ByVal mode As Integer)
+                If _modeChanged IsNot Nothing Then _modeChanged.Invoke(channel, mode)
+            End RaiseEvent
+        End Event
+
+        Public Custom Event RunStateChanged As RunStateChangedHandler
+            AddHandler(ByVal value As RunStateChangedHandler)
+                _runStateChanged = [Delegate].Combine(_runStateChanged, value)
+            End AddHandler
+            RemoveHandler(ByVal value As RunStateChangedHandler)
+                _runStateChanged = [Delegate].Remove(_runStateChanged, value)
+            End RemoveHandler
+            RaiseEvent(ByVal channel As Integer, ByVal running As Boolean)
+                If _runStateChanged IsNot Nothing Then _runStateChanged.Invoke(channel, running)
+            End RaiseEvent
+        End Event
 
         Public Delegate Sub CountChangedHandler(ByVal value As Integer, ByVal index As Integer)
         Public Delegate Sub ChannelValueHandler(ByVal channel As Integer, ByVal value As Integer, ByVal index As Integer)
