@@ -25,7 +25,7 @@ Public Class DataTests
         Return adapter
     End Function
 
-    Private Shared Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
+    Friend Shared Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
         Dim command As New System.Data.SqlServerCe.SqlCeCommand()
         command.Connection = New System.Data.SqlServerCe.SqlCeConnection()
         command.Connection.ConnectionString = AppState._fullPath

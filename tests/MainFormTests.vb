@@ -86,7 +86,7 @@ Public Class MainFormTests
     End Sub
 
     ' waits while the window handles the link's events
-    Private Shared Function Pump(ByVal condition As Func(Of Boolean)) As Boolean
+    Friend Shared Function Pump(ByVal condition As Func(Of Boolean)) As Boolean
         Dim deadline As Date = Now.AddSeconds(5)
         Do Until condition()
             If Now > deadline Then Return False
