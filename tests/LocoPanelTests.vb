@@ -23,12 +23,12 @@ Public Class LocoPanelTests
         IO.Directory.Delete(_folder, True)
     End Sub
 
-    ' a channel bound to a loco of kind 28, as the link makes it known
-    Private Function Bound(ByVal loco As Integer) As DeviceModule.CounterChannel
+    ' a channel bound to a loco of kind 28, as the link makes it known, at an index no panel has
+    Private Function Bound(ByVal loco As Integer, ByVal index As Integer) As DeviceModule.CounterChannel
         _store.SetTag(loco, 0)
         _store.SetTag(loco, 28)
         Dim channel As New DeviceModule.CounterChannel
-        channel.Bind(loco)
+        channel.Bind(loco, index)
         Return channel
     End Function
 
@@ -87,9 +87,9 @@ Public Class LocoPanelTests
     Public Sub AddCountAndSubtractCountRefuseToLeaveTheRange()
         Dim values As New List(Of String)
         Dim handler As DeviceModule.CounterChannel.ChannelValueHandler = Sub(channel, value, index) values.Add(channel & ":" & value)
-        Dim channel201 As DeviceModule.CounterChannel = Bound(201)
+        Dim channel201 As DeviceModule.CounterChannel = Bound(201, 13)
         Dim none As New DeviceModule.CounterChannel
-        none.Bind(0)
+        none.Bind(0, 16)
         AddHandler DeviceModule.CounterChannel.ChannelValueChanged, handler
         Try
             channel201.AddCount(25)
@@ -111,7 +111,7 @@ Public Class LocoPanelTests
     Public Sub CountInputIsAdoptedUnlessADriveIsInProgress()
         Dim counts As New List(Of Integer)
         Dim runs As New List(Of Boolean)
-        Dim channel As DeviceModule.CounterChannel = Bound(202)
+        Dim channel As DeviceModule.CounterChannel = Bound(202, 14)
         AddHandler channel.CountChanged, Sub(value, index)
                                              SyncLock counts : counts.Add(value) : End SyncLock
                                          End Sub
@@ -139,7 +139,7 @@ Public Class LocoPanelTests
     ' and back to the speed before the stop, then stop
     <Fact>
     Public Sub TimersRampTheSpeedToItsValue()
-        Dim channel As DeviceModule.CounterChannel = Bound(203)
+        Dim channel As DeviceModule.CounterChannel = Bound(203, 15)
         channel.AddCount(3)
         Assert.True(MainFormTests.Pump(Function() _store.GetWeight(203) = 3))
         AddHandler DeviceModule.Commands.StatusChanged, AddressOf OnWeight

@@ -26,12 +26,11 @@ Partial Friend Module DeviceModule
         Private Shared _channelValueChanged As ChannelValueHandler
         Private _runStateChanged As RunStateChangedHandler
         ''' <summary>
-        ''' Indexed by loco number, as the store's records are, so the channels of one loco share
-        ''' them.
+        ''' Indexed by the index each channel is bound with: the slot of its loco panel, 0 to 22.
         ''' </summary>
-        Private Shared _currentValues As Integer() = New Integer(9999) {}
-        Private Shared _storedValues As Integer() = New Integer(9999) {}
-        Private Shared _bitStates As Boolean() = New Boolean(9999) {}
+        Private Shared _currentValues As Integer() = New Integer(22) {}
+        Private Shared _storedValues As Integer() = New Integer(22) {}
+        Private Shared _bitStates As Boolean() = New Boolean(22) {}
         Private WithEvents _fastTimer As New Timers.Timer
         Private WithEvents _slowTimer As New Timers.Timer
         Private WithEvents _source As Commands = AppState.GetRmxStore()
@@ -361,15 +360,16 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' Binds the channel to a loco of the store; loco 0 is none, and the members above then do
-        ''' nothing. The limit is the code the store keeps for the loco (its speed steps), and the
-        ''' stored and current values start at the loco's speed. Timers stop, _history is emptied.
+        ''' Binds the channel to a loco of the store, at index in the shared values; loco 0 is none,
+        ''' and the members above then do nothing. The limit is the code the store keeps for the
+        ''' loco (its speed steps), and the stored and current values start at the loco's speed.
+        ''' Timers stop, _history is emptied.
         ''' </summary>
-        Public Sub Bind(ByVal loco As Integer)
+        Public Sub Bind(ByVal loco As Integer, ByVal index As Integer)
             _fastTimer.Stop()
             _slowTimer.Stop()
             _channel = loco
-            _index = loco
+            _index = index
             _maxCount = _source.GetCode(loco)
             _history.Clear()
             Interlocked.Exchange(_storedValues(_index), _source.GetWeight(loco))

@@ -52,10 +52,9 @@ Friend NotInheritable Class MonthlyScheduleControl
         _slot = slot
         ' Only slots 1 to 12 have a category value in the store.
         If slot >= 1 AndAlso slot <= 12 Then
-            ShowLoco(RMX.GetCategoryValue(slot))
-        Else
-            ShowRecord()
+            _loco = RMX.GetCategoryValue(slot)
         End If
+        ShowLoco(_loco)
     End Sub
 
     Public Sub SetSelectedDay(ByVal loco As Integer)
@@ -64,11 +63,11 @@ Friend NotInheritable Class MonthlyScheduleControl
     End Sub
 
     ''' <summary>
-    ''' Binds the channel to the loco and takes its state from the store.
+    ''' Binds the channel to the loco, at the panel's slot, and takes the loco's state from the store.
     ''' </summary>
     Private Sub ShowLoco(ByVal loco As Integer)
         _loco = loco
-        _throttle.Bind(loco)
+        _throttle.Bind(loco, _slot)
         _speed = RMX.GetWeight(loco)
         _mode = RMX.ReadCounter(loco)
         _bits = RMX.GetPriority(loco) Or RMX.GetCount(loco) << 8 Or RMX.GetOffset(loco) << 16
@@ -161,6 +160,18 @@ Friend NotInheritable Class MonthlyScheduleControl
     Private Sub OnRunStateChanged(ByVal channel As Integer, ByVal running As Boolean) Handles _throttle.RunStateChanged
         _stopped = running
         ShowRecord()
+    End Sub
+
+    ''' <summary>
+    ''' A disposed panel lets go of its loco and of the store's events.
+    ''' </summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            _throttle.Bind(0, _slot)
+            _throttle = Nothing
+            RMX = Nothing
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Private Sub ShowRecord()
