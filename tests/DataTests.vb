@@ -26,7 +26,7 @@ Public Class DataTests
         Return adapter
     End Function
 
-    Friend Shared Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
+    Private Shared Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
         Dim command As New System.Data.SqlServerCe.SqlCeCommand()
         command.Connection = New System.Data.SqlServerCe.SqlCeConnection()
         command.Connection.ConnectionString = AppState._fullPath
@@ -168,7 +168,7 @@ Public Class DataTests
             Try
                 Finish(dialog, dialog.KdbTools1.SyncButton)
                 Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
-                Assert.Equal(New Object() {1234, 1, 0, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
+                Assert.Equal(New Object() {1234, 1, 28, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
                 Assert.Equal(28, database.Rows.Find(1234)(17))
                 Dim file As String = IO.Path.Combine(_folder, "central.msd")
                 Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, file)

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The loco panels and the CounterChannel each one drives its loco through. Each test works on its
-''' own database (AppState._fullPath), where kind 28 has the code 28: 28 speed steps, the limit of a
-''' loco of that kind.
+''' own database (AppState._fullPath), whose table of codes gives kind 28 the code 28: 28 speed
+''' steps, the limit of a loco of that kind.
 ''' </summary>
 Public Class LocoPanelTests
     Implements IDisposable
@@ -13,7 +13,6 @@ Public Class LocoPanelTests
 
     Public Sub New()
         AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
-        DataTests.Insert("2001828078", 28, 28)
         AppState._dataCache.Start()
     End Sub
 

@@ -190,7 +190,7 @@ Namespace DataServices
 
         ''' <summary>
         ''' Locos only in the database go to the central; every loco of the central is written to
-        ''' the database with its flags, name and tag.
+        ''' the database with its flags, name, tag and the tag's code.
         ''' </summary>
         Private Sub Sync(ByVal gateway As DataGateway, ByVal e As System.ComponentModel.DoWorkEventArgs)
             Dim central As RMXPCZ.RMXDataDataSet.RecordCollection = ReadCentral()
@@ -219,6 +219,11 @@ Namespace DataServices
                 target(1) = row(1)
                 target(3) = row(3)
                 target(17) = row(17)
+                ' The loco's code is the one its tag has, as the store's SetTag looks it up.
+                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(row(17)))
+                If code IsNot Nothing Then
+                    target(2) = CInt(code)
+                End If
                 Report(done, total, CStr(row(3)))
                 done += 1
             Next
