@@ -35,4 +35,33 @@ Public Class ContextQueueTests
         Assert.Equal(0, ran)
     End Sub
 
+    ' A restart while a callback runs ends the old thread after that callback: the work queued
+    ' after the restart runs one callback at a time, in order.
+    <Fact>
+    Public Sub RestartLeavesOneDispatchThread()
+        Dim worker As New ContextQueueHelpers.ContextQueueWorker
+        Dim release As New Threading.ManualResetEvent(False)
+        Dim done As New Threading.ManualResetEvent(False)
+        Dim seen As New List(Of Integer)
+        Dim active, most As Integer
+        worker.Start()
+        worker.Enqueue(Sub(state) release.WaitOne(), Nothing)
+        Threading.Thread.Sleep(100)
+        worker.Start()
+        release.Set()
+        For i As Integer = 1 To 50
+            worker.Enqueue(Sub(state)
+                               most = Math.Max(most, Threading.Interlocked.Increment(active))
+                               Threading.Thread.Sleep(2)
+                               seen.Add(CInt(state))
+                               Threading.Interlocked.Decrement(active)
+                           End Sub, i)
+        Next
+        worker.Enqueue(Sub(state) done.Set(), Nothing)
+        Assert.True(done.WaitOne(5000))
+        worker.Stop()
+        Assert.Equal(1, most)
+        Assert.Equal(Enumerable.Range(1, 50), seen)
+    End Sub
+
 End Class

@@ -13,6 +13,8 @@ Public Class LogTests
         LogModule.LogWriter.StartSession()
         LogModule.LogWriter.WriteLine("direct")
         AppState.GetRmxStore().SetConnectedFlag(True)
+        ' The writer that the connected flag starts keeps no process alive at exit.
+        Assert.True(CType(GetType(LogModule.LogWriter).GetField("_worker", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Threading.Thread).IsBackground)
         For i As Integer = 1 To 20
             logger.LogText("queued " & i)
         Next

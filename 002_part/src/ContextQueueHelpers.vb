@@ -29,6 +29,9 @@ Friend Module ContextQueueHelpers
         Dim _workQueue As System.Collections.Generic.Queue(Of ContextCallbackItem) = New System.Collections.Generic.Queue(Of ContextCallbackItem)()
         Dim _dispatchThread As System.Threading.Thread
         Dim _endThread As [Boolean] = False
+        ' Held while a callback runs, so a thread that a later Start replaced finishes its last
+        ' callback before the new thread runs one.
+        Dim _running As New Object
 
         Public Sub New()
             AddHandler System.Windows.Forms.Application.ThreadExit, New System.EventHandler(AddressOf Application_ThreadExit)
@@ -87,6 +90,8 @@ Friend Module ContextQueueHelpers
                 System.Threading.Monitor.Enter(Me._workQueue)
 
                 Try
+                    ' A thread that a later Start replaced takes no more work and ends.
+                    If Me._dispatchThread IsNot System.Threading.Thread.CurrentThread Then Exit While
                     workLeft = Me._workQueue.Count
 
                     If (workLeft > 0) Then
@@ -108,7 +113,9 @@ Friend Module ContextQueueHelpers
 
                 ' The callback runs outside the lock, so a long callback does not block Enqueue.
                 If (workLeft > 0) Then
-                    currentWork.RunInContext()
+                    SyncLock Me._running
+                        currentWork.RunInContext()
+                    End SyncLock
                 Else
                     System.Threading.Thread.Sleep(1)
                 End If

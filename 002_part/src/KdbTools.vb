@@ -9,6 +9,8 @@ Partial Public NotInheritable Class KdbTools
     Private WithEvents RMX As DeviceModule.Commands
     Private WithEvents DBWorker As DataServices.CentralSyncService
     Private cancelRequested As Boolean
+    ' What BeginWork paused, so that EndWork starts it again.
+    Private wasOutputEnabled, wasBusy, wasReady, wasError As Boolean
 
     ''' <summary>
     ''' The WithEvents fields are assigned before InitializeComponent, so their Handles methods are
@@ -36,6 +38,10 @@ Partial Public NotInheritable Class KdbTools
         ' control from closing, while this one runs.
         Me.DBButtonGroup.Enabled = False
         Me.DBCloseButton.Enabled = False
+        wasOutputEnabled = DeviceModule.FrameBuilder.GetFlag()
+        wasBusy = RMX.GetBusyFlag()
+        wasReady = RMX.GetReadyFlag()
+        wasError = RMX.GetErrorFlag()
         DeviceModule.FrameBuilder.SetFlag(False)
 
         ' Each watcher is disconnected only when its matching flag is set.
@@ -51,6 +57,10 @@ Partial Public NotInheritable Class KdbTools
         Me.ParentForm.Cursor = Cursors.Default
         Me.DBButtonGroup.Enabled = True
         Me.DBCloseButton.Enabled = True
+        If wasOutputEnabled Then DeviceModule.FrameBuilder.SetFlag(True)
+        If wasBusy Then DeviceModule.BusyWatcher.Connect()
+        If wasReady Then DeviceModule.ReadyWatcher.OpenPort()
+        If wasError Then DeviceModule.ErrorWatcher.ConnectDriver()
         Me.Refresh()
     End Sub
 
@@ -219,8 +229,8 @@ Partial Public NotInheritable Class KdbTools
     Private Sub DBCancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DBCancelButton.Click
         ' Set before the worker is told to stop, so any progress events still arriving are ignored
         ' until the flag is cleared again.
-        cancelRequested = True
         UpdateProgress(100, ChrW(21462) & ChrW(28040) & ChrW(25805) & ChrW(20316))
+        cancelRequested = True
         DBWorker.CancelSync()
     End Sub
 

@@ -140,7 +140,9 @@ Module LogModule
         Private Shared _writer As IO.StreamWriter
         Shared _logPath As String = AppState._documentsFolder + StringDecoder.DecodeString(2001850319)
         Private Shared _worker As Threading.Thread
-        Shared _stopped As Boolean
+        ' An Integer, so Interlocked exchanges it atomically (a Boolean would bind to the Object
+        ' overload, which copies the value in and back).
+        Shared _stopped As Integer
         ''' <summary>
         ''' The Refresh and Error events of this instance start and stop the background writer.
         ''' </summary>
@@ -148,15 +150,15 @@ Module LogModule
         Private Shared _fileLock As Object = New Object
         Public Shared Sub StartSession()
 
-            ' Raising the flag first makes any running worker leave its loop before the file is
-            ' replaced.
-            Interlocked.Exchange(_stopped, True)
-
-            If IO.File.Exists(_logPath) Then
-                IO.File.Delete(_logPath)
-            End If
+            ' Raising the flag first makes any running worker leave its loop; it is joined before
+            ' the file is replaced.
+            Interlocked.Exchange(_stopped, CInt(True))
+            If _worker IsNot Nothing Then _worker.Join()
 
             SyncLock _fileLock
+                If IO.File.Exists(_logPath) Then
+                    IO.File.Delete(_logPath)
+                End If
                 _writer = IO.File.CreateText(_logPath)
                 _writer.Close()
             End SyncLock
@@ -173,7 +175,7 @@ Module LogModule
 
             ' Exchange returns the previous value. False means the worker was running, so it is
             ' joined and the queue drained before the stop marker.
-            Dim isTerminate As Object = Interlocked.Exchange(_stopped, True)
+            Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(True))
 
             If isTerminate = False Then
 
@@ -239,7 +241,7 @@ Module LogModule
 
             ' Only a change from stopped to running starts a new thread, so repeated Refresh
             ' events do not start more workers.
-            Dim isTerminate As Object = Interlocked.Exchange(_stopped, False)
+            Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(False))
 
             If isTerminate = True Then
 
@@ -259,7 +261,7 @@ Module LogModule
             ' On disconnect the worker is not joined; it leaves its loop at its next flag check.
             ' The remaining queue is flushed here.
             If STEnum = False Then
-                Dim isTerminate As Object = Interlocked.Exchange(_stopped, True)
+                Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(True))
                 If isTerminate = False Then
                     FlushQueue()
                     WriteToFile(LogModule.FormatTimestamp(Now) + StringDecoder.DecodeString(2001850185))
@@ -267,10 +269,11 @@ Module LogModule
             Else
 
                 If STEnum = stAM Then
-                    Dim isTerminate As Object = Interlocked.Exchange(_stopped, False)
+                    Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(False))
                     If isTerminate = True Then
 
                         _worker = New Threading.Thread(AddressOf WorkerLoop)
+                        _worker.IsBackground = True
                         _worker.Start()
                         WriteLine(StringDecoder.DecodeString(2001850170))
                     End If
