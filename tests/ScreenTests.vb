@@ -89,6 +89,13 @@ Public Class ScreenTests
                 editor.ByteNumeric.Value = 0
                 Raise(editor.ReadButton, "OnClick", EventArgs.Empty)
                 Assert.Equal(42D, editor.ByteNumeric.Value)
+                ' A preset whose high byte is no base-100 digit reads as 0, as after a write.
+                editor.IndexNumeric.Value = 2
+                editor.ByteNumeric.Value = 103
+                Raise(editor.WriteButton, "OnClick", EventArgs.Empty)
+                editor.PresetRadio.Checked = True
+                Raise(editor.ReadButton, "OnClick", EventArgs.Empty)
+                Assert.Equal(0D, editor.SlotNumeric.Value)
             Finally
                 link.Disconnect()
             End Try

@@ -209,7 +209,12 @@ Public NotInheritable Class DecoderProgrammer
         Else
             StatusTextBox.Text = "Falha na leitura"
         End If
-        SlotNumeric.Value = (Dados_T(2) * 100) + Dados_T(1)
+        ' As in GravarSet, only two valid base-100 digits are joined into a preset; otherwise 0.
+        If Dados_T(1) < 100 AndAlso Dados_T(2) < 100 Then
+            SlotNumeric.Value = (Dados_T(2) * 100) + Dados_T(1)
+        Else
+            SlotNumeric.Value = 0
+        End If
 
     End Sub
 
