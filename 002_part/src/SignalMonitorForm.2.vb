@@ -165,8 +165,8 @@ Partial Class PreferencesDialog
 
             Case 10, 20, 30, 40, 50, 60, 70, 80
 
-                ' Here the step number percent \ 10 itself is the index into _channelSettings.
-                GetLabel1().Text = String.Format(StringDecoder.DecodeString(2001807007), CStr(percent \ 10), _channelSettings(percent \ 10)._title) : Exit Sub
+                ' _buffer holds each step's signal index, the index into _channelSettings.
+                GetLabel1().Text = String.Format(StringDecoder.DecodeString(2001807007), CStr(percent \ 10), _channelSettings(_buffer(percent \ 10 - 1))._title) : Exit Sub
 
             Case Else
 
@@ -355,10 +355,12 @@ Partial Class PreferencesDialog
 
                 If Not System.Threading.Interlocked.Read(isExtended) Then
 
+                    signalIndex = 0
+
                     signalRow = GetSignalData().GetSignalTable().FindByCode(CByte(readValue))
 
-                    ' When the code is not in the table, signalIndex keeps its value from the
-                    ' previous step, or 0 on the first step.
+                    ' When the code is not in the table, signalIndex stays 0, so the step is
+                    ' flagged as unknown below.
                     If Not signalRow Is Nothing Then
 
                         ' If several mapping rows exist for one code, the row that also matches
@@ -384,10 +386,11 @@ Partial Class PreferencesDialog
 
                         If _channelSettings(signalIndex)._verifyOnWrite = True Then
 
+                            ' Cleared for each step, so only this step's order sets it.
+                            System.Threading.Interlocked.Exchange(conflict, False)
+
                             If System.Threading.Interlocked.Read(_progressCount) = 0 Then
 
-                                ' conflict is not cleared between steps, so once it is set, every
-                                ' later step with _verifyOnWrite is flagged too.
                                 System.Threading.Interlocked.Exchange(conflict, True)
 
                             ElseIf _channelSettings(_buffer(_progressCount - 1))._enabled = False Then
