@@ -48,8 +48,13 @@ Public Class DataTests
         AppSettings.GetSettings().LocoAlphaSorting = True
         store.LoadRecords()
         Assert.Equal(New String() {"Cargo", "Express", "Shunter"}, store.GetCategoryNames(1))
+        ' a link moved to another address, then a reload, leave no record behind either address
+        store.SetLink(3, 9)
+        store.SetLink(3, 10)
+        Assert.Equal(0, store.GetParentLink(9))
         AppSettings.GetSettings().LocoAlphaSorting = False
         store.LoadRecords()
+        Assert.Equal(0, store.GetParentLink(10))
         Assert.Equal(New Integer() {3, 5, 7}, store.GetCategoryIds(1))
         Assert.Equal(New Integer() {3}, store.GetCategoryIds(2))
     End Sub

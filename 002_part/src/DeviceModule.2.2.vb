@@ -246,6 +246,7 @@ Partial Module DeviceModule
         Public Sub LoadRecords()
             _dataGateway.ddm().ConnectionString = AppState._fullPath
             _records = New Record(9999) {}
+            _parentLinks = New Integer(103) {}
             _categoryIds = New List(Of Integer)(12) {}
             _categoryNames = New List(Of String)(12) {}
 
@@ -536,12 +537,11 @@ Partial Module DeviceModule
             ' replaced.
             oldLink = Interlocked.Read(_records(index).Signal)
             If Interlocked.Exchange(_records(index).Signal, value) <> value Then
-                ' A zero link clears the reverse slot of the old link, and a nonzero link points
-                ' its slot at this record. For example, SetLink(7, 42) makes GetParentLink(42)
-                ' return 7.
-                If value = 0 Then
-                    Interlocked.Exchange(_parentLinks(CInt(oldLink)), 0)
-                Else
+                ' The old link's reverse slot is cleared while it still names this record, and a
+                ' nonzero link points its slot at this record. For example, SetLink(7, 42) makes
+                ' GetParentLink(42) return 7, and a later SetLink(7, 43) makes it return 0.
+                Interlocked.CompareExchange(_parentLinks(CInt(oldLink)), 0, index)
+                If value <> 0 Then
                     Interlocked.Exchange(_parentLinks(value), index)
                 End If
                 change.Index = index
