@@ -68,6 +68,13 @@ Public Class DeviceLinkTests
         Assert.True(pair.WaitFor("> 7D 07 24 01 0C 00 53"))
         pair.Type("send 24 01 05 00")
         Assert.True(WaitUntil(Function() _store.GetWeight(1234) = 5))
+        ' moved to address 2 by the central, the loco takes no speed sent to address 1
+        pair.Type("send 20 04 D2 02 1C 1C")
+        pair.Type("send 24 02 06 00")
+        pair.Type("send 24 01 07 00")
+        pair.Type("send 28 02 01 00 00")
+        Assert.True(WaitUntil(Function() _store.GetPriority(1234) = 1))
+        Assert.Equal(6, _store.GetWeight(1234))
         Assert.True(_store.GetConnectedFlag())
     End Sub
 

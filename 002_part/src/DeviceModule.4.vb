@@ -289,14 +289,16 @@ Partial Friend Module DeviceModule
                         Exit Select
                     End If
                     ' Mode and limit both zero unlinks the channel by clearing its Extra and the
-                    ' address entry frame(3). Otherwise that address is pointed at this channel,
-                    ' so commands 36 and 40, which carry only the address, can find it.
+                    ' address entry frame(3). Otherwise the entry of its old address is cleared
+                    ' while it still names this channel, and that address is pointed at this
+                    ' channel, so commands 36 and 40, which carry only the address, can find it.
                     If frame(4) = 0 AndAlso frame(5) = 0 Then
                         Interlocked.Exchange(Me._channels(channel).Extra, 0)
                         Interlocked.Exchange(Me._channelIndexes(frame(3)), 0)
                         Me._rmxStore.SetLink(channel, 0)
                     Else
 
+                        Interlocked.CompareExchange(Me._channelIndexes(Me._channels(channel).Extra), 0, channel)
                         Interlocked.Exchange(Me._channels(channel).Extra, frame(3))
                         Interlocked.Exchange(Me._channels(channel).Mode, frame(4))
                         Interlocked.Exchange(Me._channels(channel).Flags, frame(5))
