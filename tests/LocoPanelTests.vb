@@ -105,14 +105,15 @@ Public Class LocoPanelTests
     End Sub
 
     ' a speed the central sets is adopted when it differs from what the channel queued, and the
-    ' run state is reset; while a step drive is in progress it is only reported
+    ' run state is reset; while a step drive is in progress it is only reported; both at the
+    ' channel's index
     <Fact>
     Public Sub CountInputIsAdoptedUnlessADriveIsInProgress()
         Dim counts As New List(Of Integer)
         Dim runs As New List(Of Boolean)
         Dim channel As DeviceModule.CounterChannel = Bound(202, 14)
         AddHandler channel.CountChanged, Sub(value, index)
-                                             SyncLock counts : counts.Add(value) : End SyncLock
+                                             If index = 14 Then SyncLock counts : counts.Add(value) : End SyncLock
                                          End Sub
         AddHandler channel.RunStateChanged, Sub(loco, running) runs.Add(running)
         channel.AddCount(4)

@@ -175,7 +175,7 @@ Partial Friend Module DeviceModule
                         Interlocked.Exchange(_isEnabled, False)
                         countHandler = _countChanged
                         If countHandler IsNot Nothing Then
-                            countHandler.Invoke(value, 0)
+                            countHandler.Invoke(value, _index)
                         End If
                         Dim runHandler As RunStateChangedHandler = _runStateChanged
                         If runHandler IsNot Nothing Then
