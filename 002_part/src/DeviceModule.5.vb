@@ -370,7 +370,7 @@ Partial Friend Module DeviceModule
 
                     ReDim buffer(_comPort.BytesToRead - 1)
 
-                    _comPort.Read(buffer, 0, _comPort.BytesToRead)
+                    _comPort.Read(buffer, 0, buffer.Length)
 
                     If buffer IsNot Nothing Then
 
