@@ -85,6 +85,32 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    ' the side panel's buttons follow the link's flags: as set before the panel is first shown,
+    ' and as set on another thread while it is hidden, on the window's thread
+    <Fact>
+    Public Sub SidePanelButtonsFollowTheFlagsWhileHidden()
+        Dim store As DeviceModule.Commands = AppState.GetRmxStore()
+        Dim panel As New ScrollPanel
+        Dim updater As Threading.Thread = Nothing
+        AddHandler panel.KryptonButton4.EnabledChanged, Sub() updater = Threading.Thread.CurrentThread
+        store.SetReadyFlag(True)
+        Using host As New Form
+            Try
+                host.Controls.Add(panel)
+                host.Show()
+                Assert.False(panel.KryptonButton4.Enabled)
+                panel.Hide()
+                Dim link As New Threading.Thread(Sub() store.SetReadyFlag(False))
+                link.Start()
+                Assert.True(Pump(Function() Not link.IsAlive))
+                Assert.True(panel.KryptonButton4.Enabled)
+                Assert.Same(Threading.Thread.CurrentThread, updater)
+            Finally
+                store.SetReadyFlag(False)
+            End Try
+        End Using
+    End Sub
+
     ' waits while the window handles the link's events
     Friend Shared Function Pump(ByVal condition As Func(Of Boolean)) As Boolean
         Dim deadline As Date = Now.AddSeconds(5)

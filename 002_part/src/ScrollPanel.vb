@@ -60,9 +60,9 @@ Public NotInheritable Class ScrollPanel
     Private Sub ThreadingUpdateUIHandleRMX()
         ' Any exception is discarded, so a failed update leaves the buttons as they were.
         Try
-            ' The update is marshalled to the UI thread only while the panel is visible. When
-            ' hidden, it runs on the calling thread.
-            If Visible AndAlso InvokeRequired Then
+            ' The update is marshalled to the UI thread whenever the panel has a window, hidden or
+            ' not; before that it runs on the calling thread.
+            If InvokeRequired Then
                 Invoke(New MethodInvoker(AddressOf UpdateUIHandleRMX))
             Else
                 UpdateUIHandleRMX()
@@ -73,7 +73,7 @@ Public NotInheritable Class ScrollPanel
 
     Private Sub ThreadingUpdateUIHandleLines()
         Try
-            If Visible AndAlso InvokeRequired Then
+            If InvokeRequired Then
                 Invoke(New MethodInvoker(AddressOf UpdateUIHandleLines))
             Else
                 UpdateUIHandleLines()
@@ -84,7 +84,7 @@ Public NotInheritable Class ScrollPanel
 
     Private Sub ThreadingUpdateUIHandleEquipment()
         Try
-            If Visible AndAlso InvokeRequired Then
+            If InvokeRequired Then
                 Invoke(New MethodInvoker(AddressOf UpdateUIHandleEquipment))
             Else
                 UpdateUIHandleEquipment()
@@ -95,7 +95,7 @@ Public NotInheritable Class ScrollPanel
 
     Private Sub ThreadingUpdateUIHandleParts()
         Try
-            If Visible AndAlso InvokeRequired Then
+            If InvokeRequired Then
                 Invoke(New MethodInvoker(AddressOf UpdateUIHandleParts))
             Else
                 UpdateUIHandleParts()
@@ -134,6 +134,12 @@ Public NotInheritable Class ScrollPanel
         DeviceModule.Commands.AddTimedOut(AddressOf ThreadingUpdateUIHandleParts)
         DeviceModule.Commands.AddDisconnected(AddressOf ThreadingUpdateUIHandleLines)
         DeviceModule.Commands.AddConnected(AddressOf ThreadingUpdateUIHandleEquipment)
+        ' The panel loads when first shown, perhaps after a connect: the buttons start from the
+        ' flags as they are now.
+        UpdateUIHandleRMX()
+        UpdateUIHandleLines()
+        UpdateUIHandleEquipment()
+        UpdateUIHandleParts()
     End Sub
 
 End Class
