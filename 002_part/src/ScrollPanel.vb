@@ -20,6 +20,7 @@ Public NotInheritable Class ScrollPanel
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -36,6 +37,7 @@ Public NotInheritable Class ScrollPanel
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -44,6 +46,7 @@ Public NotInheritable Class ScrollPanel
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
     End Sub
 
