@@ -27,6 +27,32 @@ Public Class DialogTests
         End Try
     End Sub
 
+    ' a stored baud rate that is not in its dialog's list shows no item: OK keeps it and closes
+    <Fact>
+    Public Sub OkKeepsAStoredBaudRateThatIsNotListed()
+        AppSettings.GetSettings().VRMXBaudRate = 250000
+        AppSettings.GetSettings().VSXBaudRate = 250000
+        AppSettings.GetSettings().RMXBaudRate = 250000
+        AppSettings.GetSettings().HSXBaudRate = 250000
+        Try
+            Dim vrmx As New VrmxSettingsForm, vsx As New VsxSettingsForm, central As New PositionedSettingsDialog, sx As New HsxSettingsForm
+            ShowAndConfirm(vrmx, vrmx.OkButton)
+            ShowAndConfirm(vsx, vsx.OkButton)
+            ShowAndConfirm(central, central.OkButton)
+            ShowAndConfirm(sx, sx.OkButton)
+            AppSettings.GetSettings().Reload()
+            Assert.Equal({250000, 250000, 250000, 250000}, {AppSettings.GetSettings().VRMXBaudRate, AppSettings.GetSettings().VSXBaudRate, AppSettings.GetSettings().RMXBaudRate, AppSettings.GetSettings().HSXBaudRate})
+        Finally
+            AppSettings.GetSettings().Reset()
+        End Try
+    End Sub
+
+    Private Shared Sub ShowAndConfirm(ByVal dialog As Form, ByVal ok As Button)
+        dialog.Show()
+        ok.PerformClick()
+        Assert.True(dialog.IsDisposed)
+    End Sub
+
     ' the licence dialog keeps its update button off for a made-up serial and for an empty one
     <Fact>
     Public Sub LicenceDialogRefusesMadeUpAndEmptySerial()

@@ -134,8 +134,9 @@ Partial Class HsxSettingsForm
         ' The interface is read back from ErrorWatcher, not from the radio buttons, because each
         ' handler has already passed the choice to SetInterfaceType.
         AppSettings.GetSettings().HSXIType = DeviceModule.ErrorWatcher.GetInterfaceType()
-        AppSettings.GetSettings().HSXPort = PortComboBox.Text
-        AppSettings.GetSettings().HSXBaudRate = BaudRateComboBox.Text
+        ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
+        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().HSXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().HSXBaudRate = BaudRateComboBox.Text
         AppSettings.GetSettings().HSXAutoConnect = AutoConnectCheckBox.Checked
 
         AppSettings.GetSettings().HSXBus0Enabled = Bus0EnabledCheckBox.Checked

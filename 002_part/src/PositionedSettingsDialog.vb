@@ -11,9 +11,9 @@ Partial Friend NotInheritable Class PositionedSettingsDialog
 
     Private Sub SaveRMXSettings()
 
-        AppSettings.GetSettings().RMXPort = PortComboBox.Text
-        ' CInt needs a selected baud rate; an empty Text throws here.
-        AppSettings.GetSettings().RMXBaudRate = CInt(BaudRateComboBox.Text)
+        ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
+        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().RMXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().RMXBaudRate = CInt(BaudRateComboBox.Text)
         AppSettings.GetSettings().RMXWatchDog = WatchDogCheckBox.Checked
         AppSettings.GetSettings().SaveRMX0 = SaveRMX0CheckBox.Checked
         AppSettings.GetSettings().SaveRMX1 = SaveRMX1CheckBox.Checked

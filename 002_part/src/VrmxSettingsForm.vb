@@ -12,9 +12,9 @@ Partial Friend NotInheritable Class VrmxSettingsForm
 
         AppSettings.GetSettings().VRMXAutoConnect = AutoConnectCheckBox.Checked
         AppSettings.GetSettings().VRMXEventHandling = EventHandlingCheckBox.Checked
-        AppSettings.GetSettings().VRMXPort = PortComboBox.Text
-        ' CInt needs a selected baud rate; an empty Text throws here.
-        AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
+        ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
+        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VRMXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
 
         AppSettings.GetSettings().Save()
 

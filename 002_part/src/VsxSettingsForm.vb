@@ -23,9 +23,9 @@ Partial Friend NotInheritable Class VsxSettingsForm
     End Sub
 
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
-        AppSettings.GetSettings().VSXPort = PortComboBox.Text
-        ' CInt needs a selected baud rate; an empty Text throws here.
-        AppSettings.GetSettings().VSXBaudRate = CInt(BaudRateComboBox.Text)
+        ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
+        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VSXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VSXBaudRate = CInt(BaudRateComboBox.Text)
         AppSettings.GetSettings().VSXEventHandling = EventHandlingCheckBox.Checked
         AppSettings.GetSettings().VSXSecondBus = SecondBusCheckBox.Checked
         AppSettings.GetSettings().VSXExpertMode = ExpertModeCheckBox.Checked
