@@ -75,6 +75,20 @@ Public Class SxInterfaceTests
         Assert.False(_store.GetErrorFlag())
     End Sub
 
+    ' A burst of store changes queues writes while the poll thread sends them: none is lost.
+    <Theory>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.DmpNano))>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.Serial57600))>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.AutoHsxController))>
+    Public Sub PolledInterfaceSendsEveryQueuedWrite(ByVal kind As Integer)
+        Connect("polled", CType(kind, ProtocolTypes.InterfaceType))
+        For i As Integer = 1 To 100000
+            _bits.SetState(CByte(i Mod 100), 3, CByte(i Mod 250))
+        Next
+        _bits.SetState(5, 3, 251)
+        Assert.True(_pair.WaitFor("< 85 FB", 10000))
+    End Sub
+
     ' a bus ticked in the SX settings dialog and confirmed with OK once is polled at the connect
     <Fact>
     Public Sub BusTickedAndConfirmedOnceIsPolled()

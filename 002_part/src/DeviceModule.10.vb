@@ -124,7 +124,7 @@ Partial Module DeviceModule
         Private _pollThread As System.Threading.Thread
         Private _stopRequested As Boolean = False
         Private _portLock As Object = New Object
-        Private _pendingWrites As Queue(Of Byte()) = New Queue(Of Byte())
+        Private _pendingWrites As System.Collections.Concurrent.ConcurrentQueue(Of Byte()) = New System.Collections.Concurrent.ConcurrentQueue(Of Byte())
         Private _codec As LogModule.PlainDumpLogger = New LogModule.PlainDumpLogger
 
 #End Region ' Control Variables
@@ -308,10 +308,10 @@ Partial Module DeviceModule
                     If System.Threading.Interlocked.Read(_stopRequested) <> 0 Then GoTo Terminate
 
                     ' Send out queued register writes
-                    While _pendingWrites.Count <> 0
+                    Dim msg As Byte()
+                    While _pendingWrites.TryDequeue(msg)
                         ' Queued writes are sent before every read, so a SetLevel goes out after
                         ' at most one register read.
-                        Dim msg As Byte() = _pendingWrites.Dequeue()
                         SendFrameSafely(msg(0), msg(1))
                     End While
 

@@ -111,7 +111,7 @@ Partial Module DeviceModule
         Private _isStopping As Boolean = False
         Private _syncRoot As Object = New Object()
         Private _currentChannel As Byte = 0
-        Private _pendingWrites As Queue(Of Byte()) = New Queue(Of Byte())()
+        Private _pendingWrites As System.Collections.Concurrent.ConcurrentQueue(Of Byte()) = New System.Collections.Concurrent.ConcurrentQueue(Of Byte())()
         Private _codec As LogModule.PlainDumpLogger = New LogModule.PlainDumpLogger()
 
         Public Overrides Function SupportedBaudRates() As Object()
@@ -226,8 +226,8 @@ Partial Module DeviceModule
                             End If
                             ' Queued writes are flushed before every query, so a level change
                             ' waits at most one query before it is sent.
-                            While _pendingWrites.Count <> 0
-                                Dim pending() As Byte = _pendingWrites.Dequeue()
+                            Dim pending() As Byte
+                            While _pendingWrites.TryDequeue(pending)
                                 SendCommand(pending(0), pending(1), pending(2))
                             End While
                             SyncLock _syncRoot

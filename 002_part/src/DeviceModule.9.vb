@@ -337,7 +337,7 @@ Partial Module DeviceModule
         Private _readerThread As Thread
         Private _stopRequested As Boolean = False
         Private _writeLock As Object = New Object
-        Private _pendingFrames As New Queue(Of Byte())
+        Private _pendingFrames As New System.Collections.Concurrent.ConcurrentQueue(Of Byte())
         Private _codec As New LogModule.PlainDumpLogger
 
         Public Sub New()
@@ -431,8 +431,7 @@ Partial Module DeviceModule
                     If CBool(Interlocked.Read(_stopRequested)) Then
                         Exit Sub
                     End If
-                    While _pendingFrames.Count <> 0
-                        ReadByte = _pendingFrames.Dequeue()
+                    While _pendingFrames.TryDequeue(ReadByte)
                         SendFrame(ReadByte(0), ReadByte(1))
                     End While
                     SyncLock _writeLock
