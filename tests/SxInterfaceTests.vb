@@ -89,6 +89,27 @@ Public Class SxInterfaceTests
         Assert.True(_pair.WaitFor("< 85 FB", 10000))
     End Sub
 
+    ' The interface's cable is pulled while it runs: Disconnect still closes its port, so the
+    ' same interface connects again on a new port.
+    <Theory>
+    <InlineData("pushed2", CInt(ProtocolTypes.InterfaceType.SerialUsb))>
+    <InlineData("pushed", CInt(ProtocolTypes.InterfaceType.ParallelPort))>
+    <InlineData("dualbus", CInt(ProtocolTypes.InterfaceType.HsxControllerBox))>
+    <InlineData("polled", CInt(ProtocolTypes.InterfaceType.AutoHsxController))>
+    Public Sub UnpluggedInterfaceDisconnectsAndConnectsAgain(ByVal mode As String, ByVal kind As Integer)
+        _bits.SetState(8, 3, 0)
+        Connect(mode, CType(kind, ProtocolTypes.InterfaceType))
+        _pair.Dispose()
+        Threading.Thread.Sleep(500)
+        DeviceModule.ErrorWatcher.Disconnect()
+        Assert.False(_store.GetErrorFlag())
+        _pair = New StandInPair(mode)
+        AppSettings.GetSettings().HSXPort = _pair.PortName
+        DeviceModule.ErrorWatcher.ConnectDriver()
+        _pair.Type("0 8 77")
+        Assert.True(WaitUntil(Function() _bits.ReadState(8, 3) = 77))
+    End Sub
+
     ' a bus ticked in the SX settings dialog and confirmed with OK once is polled at the connect
     <Fact>
     Public Sub BusTickedAndConfirmedOnceIsPolled()

@@ -31,19 +31,21 @@ Partial Module DeviceModule
                 SyncLock _syncLock
                     ' Nothing is read until a whole two-byte frame is waiting, so a half-arrived
                     ' frame is picked up on a later pass.
-                    If ComPort.BytesToRead >= 2 Then
-                        Try
+                    Try
+                        If ComPort.BytesToRead >= 2 Then
                             ComPort.Read(buffer, 0, 2)
                             _codec.LogRawBytes(buffer)
                             received = True
-                        Catch ex As Exception
-                            ' A read error ends the loop at once, so the closing log line is not
-                            ' written.
-                            Return
-                        End Try
-                    Else
-                        received = False
-                    End If
+                        Else
+                            received = False
+                        End If
+                    Catch ex As Exception
+                        ' A port error is logged and reported as StateChanged(False), then ends
+                        ' the loop at once, so the closing log line is not written.
+                        _codec.LogText(ex.ToString())
+                        RaiseStateChanged(False)
+                        Return
+                    End Try
                 End SyncLock
                 If received Then
                     ' The low 7 bits of the first byte are the index, e.g. 133 And 127 = 5.
@@ -163,7 +165,10 @@ Partial Module DeviceModule
                 _readerThread.Join()
                 _readerThread = Nothing
                 _codec.LogBytes(New Byte() {126, 0})
-                ComPort.Write(New Byte() {126, 0}, 0, 2)
+                Try
+                    ComPort.Write(New Byte() {126, 0}, 0, 2)
+                Catch ex As Exception
+                End Try
                 ' With this reset, the next session sends no select for bank 0 and sends one for
                 ' any other bank.
                 Interlocked.Exchange(_currentChannel, 0)
@@ -435,7 +440,10 @@ Partial Module DeviceModule
                 update._value = 80
                 update._column = 0
                 SendFrame(update)
-                ComPort.DiscardInBuffer()
+                Try
+                    ComPort.DiscardInBuffer()
+                Catch ex As Exception
+                End Try
                 Interlocked.Exchange(IsRunning, False)
                 RaiseStateChanged(False)
                 _readerThread.Join()

@@ -6,8 +6,8 @@ Partial Module DeviceModule
         Inherits DeviceBase2
 
         ''' <summary>
-        ''' Polls for two-byte status frames until IsRunning reads zero. A read exception ends the
-        ''' loop at once, skipping the closing log entry.
+        ''' Polls for two-byte status frames until IsRunning reads zero. A port exception is logged,
+        ''' raises StateChanged(False) and ends the loop, skipping the closing log entry.
         ''' </summary>
         Private Sub ReadLoop()
 
@@ -23,19 +23,19 @@ Partial Module DeviceModule
                 ' The lock covers only the port check and read. The level update and the event
                 ' below run without holding it.
                 SyncLock _syncRoot
-                    If ComPort.BytesToRead >= 2 Then
-                        Try
+                    Try
+                        If ComPort.BytesToRead >= 2 Then
                             ComPort.Read(b2, 0, 2)
                             _codec.LogRawBytes(b2)
                             result = True
-                        Catch ex As Exception
-
-                            Exit Sub
-
-                        End Try
-                    Else
-                        result = False
-                    End If
+                        Else
+                            result = False
+                        End If
+                    Catch ex As Exception
+                        _codec.LogText(ex.ToString())
+                        RaiseStateChanged(False)
+                        Exit Sub
+                    End Try
 
                 End SyncLock
 

@@ -287,17 +287,19 @@ Partial Module DeviceModule
             _frameCodec.LogText("Serialport reading thread started")
             While CBool(Interlocked.Read(IsRunning))
                 SyncLock _writeLock
-                    If ComPort.BytesToRead >= 3 Then
-                        Try
+                    Try
+                        If ComPort.BytesToRead >= 3 Then
                             ComPort.Read(ReadByte, 0, 3)
                             HasData = True
                             _frameCodec.LogRawBytes(ReadByte)
-                        Catch ex As Exception
-                            Return
-                        End Try
-                    Else
-                        HasData = False
-                    End If
+                        Else
+                            HasData = False
+                        End If
+                    Catch ex As Exception
+                        _frameCodec.LogText(ex.ToString())
+                        RaiseStateChanged(False)
+                        Return
+                    End Try
                 End SyncLock
                 If HasData And ReadByte(0) >= 128 Then
                     If Interlocked.Exchange(Levels(ReadByte(1), ReadByte(0) - 128), ReadByte(2)) <> ReadByte(2) Then

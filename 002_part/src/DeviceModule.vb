@@ -822,7 +822,10 @@ Partial Friend Module DeviceModule
                 update.Value = 80
                 update.Index = 0
                 SendUpdate(update)
-                ComPort.DiscardInBuffer()
+                Try
+                    ComPort.DiscardInBuffer()
+                Catch ex As Exception
+                End Try
                 Interlocked.Exchange(IsRunning, False)
                 RaiseStateChanged(False)
                 _pollThread.Join()
