@@ -93,14 +93,14 @@ Partial Module DeviceModule
             SB_Comm_byte(1) = data_byte
 
 
-            ' Write failures are swallowed, and the frame is not retried.
+            ' Write failures are logged, and the frame is not retried.
             Try
                 _codec.LogBytes(SB_Comm_byte)
                 ComPort.Write(SB_Comm_byte, 0, 2)
 
             Catch ex As Exception
                 ex1 = ex
-
+                _codec.LogText(ex.ToString())
             End Try
 
         End Sub
@@ -298,6 +298,7 @@ Partial Module DeviceModule
         ''' </summary>
         Private Sub PollLoop()
             Dim value As Byte
+            Dim ok As Boolean
 
 
             Do
@@ -317,12 +318,12 @@ Partial Module DeviceModule
 
                     ' ** Send Control Register read only status register check **
                     SyncLock _portLock
-                        ' A failed read yields 0, which is stored and reported like a real value.
-                        QueryCell(reg_addr, value)
+                        ' A failed read leaves the stored value and reports nothing.
+                        ok = QueryCell(reg_addr, value)
                     End SyncLock
                     ' SetLevel writes into the same Levels cell, so when the device reads back the
                     ' written value no change event is raised.
-                    If System.Threading.Interlocked.Exchange(Levels(reg_addr, 0), value) <> value Then
+                    If ok AndAlso System.Threading.Interlocked.Exchange(Levels(reg_addr, 0), value) <> value Then
                         RaiseValueChanged(reg_addr, value, 0)
                     End If
                     ' With a 1 ms pause after each of the 113 reads, one cycle takes at least
@@ -332,9 +333,9 @@ Partial Module DeviceModule
                 Next
 
                 SyncLock _portLock
-                    QueryCell(127, value)
+                    ok = QueryCell(127, value)
                 End SyncLock
-                If System.Threading.Interlocked.Exchange(Levels(127, 0), value) <> value Then
+                If ok AndAlso System.Threading.Interlocked.Exchange(Levels(127, 0), value) <> value Then
                     RaiseValueChanged(127, value, 0)
                 End If
                 Threading.Thread.Sleep(1)
@@ -419,7 +420,7 @@ Terminate:
 
         ''' <summary>
         ''' Write frame with the top bit set on the address, e.g. 5 becomes 133. Addresses above 127
-        ''' overflow the Byte conversion before the Try. Write errors are swallowed.
+        ''' overflow the Byte conversion before the Try. Write errors are logged.
         ''' </summary>
         Private Sub SendFrameSafely(ByVal address As Byte, ByVal data_byte As Byte)
             Dim SB_Comm_byte(1) As Byte
@@ -436,7 +437,7 @@ Terminate:
 
             Catch ex As Exception
                 ex1 = ex
-
+                _codec.LogText(ex.ToString())
             End Try
 
         End Sub

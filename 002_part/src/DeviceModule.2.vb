@@ -218,6 +218,7 @@ Partial Module DeviceModule
 
         Private Sub PollLoop()
             Dim value As Byte
+            Dim ok As Boolean
             Do
                 ' Each enabled bank polls indexes 0..111 with a 1 ms sleep after each, so one bank
                 ' costs at least 112 ms per pass.
@@ -236,9 +237,9 @@ Partial Module DeviceModule
                                 SendCommand(pending(0), pending(1), pending(2))
                             End While
                             SyncLock _syncRoot
-                                QueryChannel(index, value, channel)
+                                ok = QueryChannel(index, value, channel)
                             End SyncLock
-                            If Interlocked.Exchange(Levels(index, channel), value) <> value Then
+                            If ok AndAlso Interlocked.Exchange(Levels(index, channel), value) <> value Then
                                 RaiseValueChanged(index, value, channel)
                             End If
                             Thread.Sleep(1)
@@ -246,9 +247,9 @@ Partial Module DeviceModule
                         ' Index 127 is read from bank 0 after every enabled bank, so it is polled
                         ' up to three times per pass.
                         SyncLock _syncRoot
-                            QueryChannel(127, value, 0)
+                            ok = QueryChannel(127, value, 0)
                         End SyncLock
-                        If Interlocked.Exchange(Levels(127, 0), value) <> value Then
+                        If ok AndAlso Interlocked.Exchange(Levels(127, 0), value) <> value Then
                             RaiseValueChanged(127, value, 0)
                         End If
                     End If
@@ -329,6 +330,7 @@ Partial Module DeviceModule
                     _codec.LogBytes(command)
                     ComPort.Write(command, 0, 2)
                 Catch ex As Exception
+                    _codec.LogText(ex.ToString())
                 End Try
             End If
         End Sub

@@ -428,6 +428,7 @@ Partial Module DeviceModule
         Private Sub PollLoop()
             Dim FinalMessage As Byte
             Dim ReadByte() As Byte
+            Dim ok As Boolean
             Do
                 For ControllerIDVar As Byte = 0 To 111
                     If CBool(Interlocked.Read(_stopRequested)) Then
@@ -437,17 +438,17 @@ Partial Module DeviceModule
                         SendFrame(ReadByte(0), ReadByte(1))
                     End While
                     SyncLock _writeLock
-                        TryQueryCell(ControllerIDVar, FinalMessage)
+                        ok = TryQueryCell(ControllerIDVar, FinalMessage)
                     End SyncLock
-                    If Interlocked.Exchange(Levels(ControllerIDVar, 0), FinalMessage) <> FinalMessage Then
+                    If ok AndAlso Interlocked.Exchange(Levels(ControllerIDVar, 0), FinalMessage) <> FinalMessage Then
                         RaiseValueChanged(ControllerIDVar, FinalMessage, 0)
                     End If
                     Thread.Sleep(1)
                 Next
                 SyncLock _writeLock
-                    TryQueryCell(127, FinalMessage)
+                    ok = TryQueryCell(127, FinalMessage)
                 End SyncLock
-                If Interlocked.Exchange(Levels(127, 0), FinalMessage) <> FinalMessage Then
+                If ok AndAlso Interlocked.Exchange(Levels(127, 0), FinalMessage) <> FinalMessage Then
                     RaiseValueChanged(127, FinalMessage, 0)
                 End If
                 Thread.Sleep(1)
