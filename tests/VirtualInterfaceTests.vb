@@ -77,6 +77,24 @@ Public Class VirtualInterfaceTests
         Assert.False(_store.GetReadyFlag())
     End Sub
 
+    Private Sub OpenSx(ByVal secondBus As Boolean)
+        _pair = New StandInPair("sx-client")
+        AppSettings.GetSettings().VSXPort = _pair.PortName
+        AppSettings.GetSettings().VSXSecondBus = secondBus
+        AppSettings.GetSettings().VSXExpertMode = False
+        Assert.True(DeviceModule.ReadyWatcher.OpenPort())
+    End Sub
+
+    ' With two buses, block mode on (FE 80) sends both buses; each ends with address 127 (FF on
+    ' the second bus) and its global bit.
+    <Fact>
+    Public Sub SxClientGetsTheGlobalBitOfBothBusesInBlockMode()
+        _store.WriteGlobalCounter(&HE0)
+        OpenSx(True)
+        _pair.Type("FE 80")
+        Assert.True(_pair.WaitFor("FF 80"))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             DeviceModule.BusyWatcher.Disconnect()

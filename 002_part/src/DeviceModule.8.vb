@@ -327,13 +327,13 @@ Partial Module DeviceModule
                                 Loop Until address = 112
                                 bus += 1
                             Loop Until bus = 2
-                            ' Pair 112 of bus 0 carries address 127, the global bit, in place of
-                            ' an ordinary address.
+                            ' Pair 112 of each bus carries address 127, the global bit, in place
+                            ' of an ordinary address (255 on bus 1).
                             snapshot(224) = 127
                             snapshot(225) = Interlocked.Read(_relayStates(127, 0))
                             If _dualChannel Then
-                                snapshot(450) = 0
-                                snapshot(451) = Interlocked.Read(_relayStates(0, 0))
+                                snapshot(450) = 255
+                                snapshot(451) = Interlocked.Read(_relayStates(127, 1))
                             Else
                                 ' With a single bus, only bus 0's 226 bytes are sent.
                                 ReDim Preserve snapshot(225)
