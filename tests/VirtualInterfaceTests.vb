@@ -95,6 +95,20 @@ Public Class VirtualInterfaceTests
         Assert.True(_pair.WaitFor("FF 80"))
     End Sub
 
+    ' After a read ended with the separator 3B, a request with a byte above 127 in its address
+    ' place is dropped, and the next read is answered.
+    <Fact>
+    Public Sub SxClientRequestWithHighAddressAfterSeparatorIsDropped()
+        _bits.SetState(8, 0, 45)
+        _bits.SetState(9, 0, 46)
+        OpenSx(False)
+        _pair.Type("08 3B")
+        Assert.True(_pair.WaitFor("< 2D"))
+        _pair.Type("06 85 3B")
+        _pair.Type("09 3B")
+        Assert.True(_pair.WaitFor("< 2E"))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             DeviceModule.BusyWatcher.Disconnect()

@@ -431,6 +431,8 @@ Partial Module DeviceModule
                                     _logger.LogText(ex.ToString)
                                     Exit Sub
                                 End Try
+                                ' A byte above 127 is no address: it is dropped as unknown too.
+                                If received(0) > 127 Then received(1) = received(0)
                                 If received(1) <> 59 Then
                                     received(0) = received(1)
                                     ReDim Preserve received(0)
