@@ -109,6 +109,24 @@ Public Class VirtualInterfaceTests
         Assert.True(_pair.WaitFor("< 2E"))
     End Sub
 
+    ' The cable of both virtual interfaces is pulled: the virtual central disconnects itself, the
+    ' virtual SX interface's port closes on ClosePort and opens again on a new port.
+    <Fact>
+    Public Sub UnpluggedVirtualInterfacesCloseAndOpenAgain()
+        _bits.SetState(8, 0, 45)
+        Using central As New StandInPair("central-client")
+            AppSettings.GetSettings().VRMXPort = central.PortName
+            Assert.True(DeviceModule.BusyWatcher.Connect())
+            OpenSx(False)
+            _pair.Dispose()
+        End Using
+        Assert.True(WaitUntil(Function() Not _store.GetBusyFlag()))
+        DeviceModule.ReadyWatcher.ClosePort()
+        OpenSx(False)
+        _pair.Type("08 00")
+        Assert.True(_pair.WaitFor("< 2D"))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             DeviceModule.BusyWatcher.Disconnect()

@@ -116,7 +116,14 @@ Partial Module DeviceModule
                     ' The same lock as DrainInput, so two readers never consume bytes of one frame
                     ' in turn.
                     SyncLock _syncLock
-                        available = SerialPort.BytesToRead
+                        Try
+                            available = SerialPort.BytesToRead
+                        Catch ex As Exception
+                            ' A failed port is logged and disconnected, as a failed frame is.
+                            _logger.LogText(ex.ToString)
+                            Call Disconnect()
+                            Exit Sub
+                        End Try
                         If available > 0 Then
                             ProcessFrame()
                         Else

@@ -187,16 +187,22 @@ Partial Module DeviceModule
             ' Spins without sleeping for the first 1000 empty polls, then sleeps 1 ms per loop
             ' until data arrives again.
             While Interlocked.Read(_isRunning) And _serialPort.IsOpen
-                If _serialPort.BytesToRead >= 1 Then
-                    ' Reading under the same lock as ClosePort keeps the port from closing
-                    ' mid-message.
-                    SyncLock _syncLock
-                        ProcessIncoming()
-                    End SyncLock
-                    idleCount = 0
-                Else
-                    idleCount += 1
-                End If
+                Try
+                    If _serialPort.BytesToRead >= 1 Then
+                        ' Reading under the same lock as ClosePort keeps the port from closing
+                        ' mid-message.
+                        SyncLock _syncLock
+                            ProcessIncoming()
+                        End SyncLock
+                        idleCount = 0
+                    Else
+                        idleCount += 1
+                    End If
+                Catch ex As Exception
+                    ' A failed port ends the loop; ClosePort still closes it.
+                    _logger.LogText(ex.ToString)
+                    Exit Sub
+                End Try
                 If idleCount > 1000 Then
                     Thread.Sleep(1)
                 End If
