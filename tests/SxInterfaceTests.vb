@@ -75,6 +75,41 @@ Public Class SxInterfaceTests
         Assert.False(_store.GetErrorFlag())
     End Sub
 
+    ' A burst of store changes queues writes while the poll thread sends them: none is lost.
+    <Theory>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.DmpNano))>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.Serial57600))>
+    <InlineData(CInt(ProtocolTypes.InterfaceType.AutoHsxController))>
+    Public Sub PolledInterfaceSendsEveryQueuedWrite(ByVal kind As Integer)
+        Connect("polled", CType(kind, ProtocolTypes.InterfaceType))
+        For i As Integer = 1 To 100000
+            _bits.SetState(CByte(i Mod 100), 3, CByte(i Mod 250))
+        Next
+        _bits.SetState(5, 3, 251)
+        Assert.True(_pair.WaitFor("< 85 FB", 10000))
+    End Sub
+
+    ' The interface's cable is pulled while it runs: Disconnect still closes its port, so the
+    ' same interface connects again on a new port.
+    <Theory>
+    <InlineData("pushed2", CInt(ProtocolTypes.InterfaceType.SerialUsb))>
+    <InlineData("pushed", CInt(ProtocolTypes.InterfaceType.ParallelPort))>
+    <InlineData("dualbus", CInt(ProtocolTypes.InterfaceType.HsxControllerBox))>
+    <InlineData("polled", CInt(ProtocolTypes.InterfaceType.AutoHsxController))>
+    Public Sub UnpluggedInterfaceDisconnectsAndConnectsAgain(ByVal mode As String, ByVal kind As Integer)
+        _bits.SetState(8, 3, 0)
+        Connect(mode, CType(kind, ProtocolTypes.InterfaceType))
+        _pair.Dispose()
+        Threading.Thread.Sleep(500)
+        DeviceModule.ErrorWatcher.Disconnect()
+        Assert.False(_store.GetErrorFlag())
+        _pair = New StandInPair(mode)
+        AppSettings.GetSettings().HSXPort = _pair.PortName
+        DeviceModule.ErrorWatcher.ConnectDriver()
+        _pair.Type("0 8 77")
+        Assert.True(WaitUntil(Function() _bits.ReadState(8, 3) = 77))
+    End Sub
+
     ' a bus ticked in the SX settings dialog and confirmed with OK once is polled at the connect
     <Fact>
     Public Sub BusTickedAndConfirmedOnceIsPolled()

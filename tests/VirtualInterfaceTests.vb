@@ -77,6 +77,56 @@ Public Class VirtualInterfaceTests
         Assert.False(_store.GetReadyFlag())
     End Sub
 
+    Private Sub OpenSx(ByVal secondBus As Boolean)
+        _pair = New StandInPair("sx-client")
+        AppSettings.GetSettings().VSXPort = _pair.PortName
+        AppSettings.GetSettings().VSXSecondBus = secondBus
+        AppSettings.GetSettings().VSXExpertMode = False
+        Assert.True(DeviceModule.ReadyWatcher.OpenPort())
+    End Sub
+
+    ' With two buses, block mode on (FE 80) sends both buses; each ends with address 127 (FF on
+    ' the second bus) and its global bit.
+    <Fact>
+    Public Sub SxClientGetsTheGlobalBitOfBothBusesInBlockMode()
+        _store.WriteGlobalCounter(&HE0)
+        OpenSx(True)
+        _pair.Type("FE 80")
+        Assert.True(_pair.WaitFor("FF 80"))
+    End Sub
+
+    ' After a read ended with the separator 3B, a request with a byte above 127 in its address
+    ' place is dropped, and the next read is answered.
+    <Fact>
+    Public Sub SxClientRequestWithHighAddressAfterSeparatorIsDropped()
+        _bits.SetState(8, 0, 45)
+        _bits.SetState(9, 0, 46)
+        OpenSx(False)
+        _pair.Type("08 3B")
+        Assert.True(_pair.WaitFor("< 2D"))
+        _pair.Type("06 85 3B")
+        _pair.Type("09 3B")
+        Assert.True(_pair.WaitFor("< 2E"))
+    End Sub
+
+    ' The cable of both virtual interfaces is pulled: the virtual central disconnects itself, the
+    ' virtual SX interface's port closes on ClosePort and opens again on a new port.
+    <Fact>
+    Public Sub UnpluggedVirtualInterfacesCloseAndOpenAgain()
+        _bits.SetState(8, 0, 45)
+        Using central As New StandInPair("central-client")
+            AppSettings.GetSettings().VRMXPort = central.PortName
+            Assert.True(DeviceModule.BusyWatcher.Connect())
+            OpenSx(False)
+            _pair.Dispose()
+        End Using
+        Assert.True(WaitUntil(Function() Not _store.GetBusyFlag()))
+        DeviceModule.ReadyWatcher.ClosePort()
+        OpenSx(False)
+        _pair.Type("08 00")
+        Assert.True(_pair.WaitFor("< 2D"))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             DeviceModule.BusyWatcher.Disconnect()

@@ -31,19 +31,21 @@ Partial Module DeviceModule
                 SyncLock _syncLock
                     ' Nothing is read until a whole two-byte frame is waiting, so a half-arrived
                     ' frame is picked up on a later pass.
-                    If ComPort.BytesToRead >= 2 Then
-                        Try
+                    Try
+                        If ComPort.BytesToRead >= 2 Then
                             ComPort.Read(buffer, 0, 2)
                             _codec.LogRawBytes(buffer)
                             received = True
-                        Catch ex As Exception
-                            ' A read error ends the loop at once, so the closing log line is not
-                            ' written.
-                            Return
-                        End Try
-                    Else
-                        received = False
-                    End If
+                        Else
+                            received = False
+                        End If
+                    Catch ex As Exception
+                        ' A port error is logged and reported as StateChanged(False), then ends
+                        ' the loop at once, so the closing log line is not written.
+                        _codec.LogText(ex.ToString())
+                        RaiseStateChanged(False)
+                        Return
+                    End Try
                 End SyncLock
                 If received Then
                     ' The low 7 bits of the first byte are the index, e.g. 133 And 127 = 5.
@@ -111,7 +113,7 @@ Partial Module DeviceModule
         Private _isStopping As Boolean = False
         Private _syncRoot As Object = New Object()
         Private _currentChannel As Byte = 0
-        Private _pendingWrites As Queue(Of Byte()) = New Queue(Of Byte())()
+        Private _pendingWrites As System.Collections.Concurrent.ConcurrentQueue(Of Byte()) = New System.Collections.Concurrent.ConcurrentQueue(Of Byte())()
         Private _codec As LogModule.PlainDumpLogger = New LogModule.PlainDumpLogger()
 
         Public Overrides Function SupportedBaudRates() As Object()
@@ -163,7 +165,10 @@ Partial Module DeviceModule
                 _readerThread.Join()
                 _readerThread = Nothing
                 _codec.LogBytes(New Byte() {126, 0})
-                ComPort.Write(New Byte() {126, 0}, 0, 2)
+                Try
+                    ComPort.Write(New Byte() {126, 0}, 0, 2)
+                Catch ex As Exception
+                End Try
                 ' With this reset, the next session sends no select for bank 0 and sends one for
                 ' any other bank.
                 Interlocked.Exchange(_currentChannel, 0)
@@ -213,6 +218,7 @@ Partial Module DeviceModule
 
         Private Sub PollLoop()
             Dim value As Byte
+            Dim ok As Boolean
             Do
                 ' Each enabled bank polls indexes 0..111 with a 1 ms sleep after each, so one bank
                 ' costs at least 112 ms per pass.
@@ -226,14 +232,14 @@ Partial Module DeviceModule
                             End If
                             ' Queued writes are flushed before every query, so a level change
                             ' waits at most one query before it is sent.
-                            While _pendingWrites.Count <> 0
-                                Dim pending() As Byte = _pendingWrites.Dequeue()
+                            Dim pending() As Byte
+                            While _pendingWrites.TryDequeue(pending)
                                 SendCommand(pending(0), pending(1), pending(2))
                             End While
                             SyncLock _syncRoot
-                                QueryChannel(index, value, channel)
+                                ok = QueryChannel(index, value, channel)
                             End SyncLock
-                            If Interlocked.Exchange(Levels(index, channel), value) <> value Then
+                            If ok AndAlso Interlocked.Exchange(Levels(index, channel), value) <> value Then
                                 RaiseValueChanged(index, value, channel)
                             End If
                             Thread.Sleep(1)
@@ -241,9 +247,9 @@ Partial Module DeviceModule
                         ' Index 127 is read from bank 0 after every enabled bank, so it is polled
                         ' up to three times per pass.
                         SyncLock _syncRoot
-                            QueryChannel(127, value, 0)
+                            ok = QueryChannel(127, value, 0)
                         End SyncLock
-                        If Interlocked.Exchange(Levels(127, 0), value) <> value Then
+                        If ok AndAlso Interlocked.Exchange(Levels(127, 0), value) <> value Then
                             RaiseValueChanged(127, value, 0)
                         End If
                     End If
@@ -324,6 +330,7 @@ Partial Module DeviceModule
                     _codec.LogBytes(command)
                     ComPort.Write(command, 0, 2)
                 Catch ex As Exception
+                    _codec.LogText(ex.ToString())
                 End Try
             End If
         End Sub
@@ -435,7 +442,10 @@ Partial Module DeviceModule
                 update._value = 80
                 update._column = 0
                 SendFrame(update)
-                ComPort.DiscardInBuffer()
+                Try
+                    ComPort.DiscardInBuffer()
+                Catch ex As Exception
+                End Try
                 Interlocked.Exchange(IsRunning, False)
                 RaiseStateChanged(False)
                 _readerThread.Join()

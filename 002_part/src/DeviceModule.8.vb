@@ -187,16 +187,22 @@ Partial Module DeviceModule
             ' Spins without sleeping for the first 1000 empty polls, then sleeps 1 ms per loop
             ' until data arrives again.
             While Interlocked.Read(_isRunning) And _serialPort.IsOpen
-                If _serialPort.BytesToRead >= 1 Then
-                    ' Reading under the same lock as ClosePort keeps the port from closing
-                    ' mid-message.
-                    SyncLock _syncLock
-                        ProcessIncoming()
-                    End SyncLock
-                    idleCount = 0
-                Else
-                    idleCount += 1
-                End If
+                Try
+                    If _serialPort.BytesToRead >= 1 Then
+                        ' Reading under the same lock as ClosePort keeps the port from closing
+                        ' mid-message.
+                        SyncLock _syncLock
+                            ProcessIncoming()
+                        End SyncLock
+                        idleCount = 0
+                    Else
+                        idleCount += 1
+                    End If
+                Catch ex As Exception
+                    ' A failed port ends the loop; ClosePort still closes it.
+                    _logger.LogText(ex.ToString)
+                    Exit Sub
+                End Try
                 If idleCount > 1000 Then
                     Thread.Sleep(1)
                 End If
@@ -327,13 +333,13 @@ Partial Module DeviceModule
                                 Loop Until address = 112
                                 bus += 1
                             Loop Until bus = 2
-                            ' Pair 112 of bus 0 carries address 127, the global bit, in place of
-                            ' an ordinary address.
+                            ' Pair 112 of each bus carries address 127, the global bit, in place
+                            ' of an ordinary address (255 on bus 1).
                             snapshot(224) = 127
                             snapshot(225) = Interlocked.Read(_relayStates(127, 0))
                             If _dualChannel Then
-                                snapshot(450) = 0
-                                snapshot(451) = Interlocked.Read(_relayStates(0, 0))
+                                snapshot(450) = 255
+                                snapshot(451) = Interlocked.Read(_relayStates(127, 1))
                             Else
                                 ' With a single bus, only bus 0's 226 bytes are sent.
                                 ReDim Preserve snapshot(225)
@@ -431,6 +437,8 @@ Partial Module DeviceModule
                                     _logger.LogText(ex.ToString)
                                     Exit Sub
                                 End Try
+                                ' A byte above 127 is no address: it is dropped as unknown too.
+                                If received(0) > 127 Then received(1) = received(0)
                                 If received(1) <> 59 Then
                                     received(0) = received(1)
                                     ReDim Preserve received(0)

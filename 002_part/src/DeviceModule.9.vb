@@ -287,17 +287,19 @@ Partial Module DeviceModule
             _frameCodec.LogText("Serialport reading thread started")
             While CBool(Interlocked.Read(IsRunning))
                 SyncLock _writeLock
-                    If ComPort.BytesToRead >= 3 Then
-                        Try
+                    Try
+                        If ComPort.BytesToRead >= 3 Then
                             ComPort.Read(ReadByte, 0, 3)
                             HasData = True
                             _frameCodec.LogRawBytes(ReadByte)
-                        Catch ex As Exception
-                            Return
-                        End Try
-                    Else
-                        HasData = False
-                    End If
+                        Else
+                            HasData = False
+                        End If
+                    Catch ex As Exception
+                        _frameCodec.LogText(ex.ToString())
+                        RaiseStateChanged(False)
+                        Return
+                    End Try
                 End SyncLock
                 If HasData And ReadByte(0) >= 128 Then
                     If Interlocked.Exchange(Levels(ReadByte(1), ReadByte(0) - 128), ReadByte(2)) <> ReadByte(2) Then
@@ -337,7 +339,7 @@ Partial Module DeviceModule
         Private _readerThread As Thread
         Private _stopRequested As Boolean = False
         Private _writeLock As Object = New Object
-        Private _pendingFrames As New Queue(Of Byte())
+        Private _pendingFrames As New System.Collections.Concurrent.ConcurrentQueue(Of Byte())
         Private _codec As New LogModule.PlainDumpLogger
 
         Public Sub New()
@@ -426,27 +428,27 @@ Partial Module DeviceModule
         Private Sub PollLoop()
             Dim FinalMessage As Byte
             Dim ReadByte() As Byte
+            Dim ok As Boolean
             Do
                 For ControllerIDVar As Byte = 0 To 111
                     If CBool(Interlocked.Read(_stopRequested)) Then
                         Exit Sub
                     End If
-                    While _pendingFrames.Count <> 0
-                        ReadByte = _pendingFrames.Dequeue()
+                    While _pendingFrames.TryDequeue(ReadByte)
                         SendFrame(ReadByte(0), ReadByte(1))
                     End While
                     SyncLock _writeLock
-                        TryQueryCell(ControllerIDVar, FinalMessage)
+                        ok = TryQueryCell(ControllerIDVar, FinalMessage)
                     End SyncLock
-                    If Interlocked.Exchange(Levels(ControllerIDVar, 0), FinalMessage) <> FinalMessage Then
+                    If ok AndAlso Interlocked.Exchange(Levels(ControllerIDVar, 0), FinalMessage) <> FinalMessage Then
                         RaiseValueChanged(ControllerIDVar, FinalMessage, 0)
                     End If
                     Thread.Sleep(1)
                 Next
                 SyncLock _writeLock
-                    TryQueryCell(127, FinalMessage)
+                    ok = TryQueryCell(127, FinalMessage)
                 End SyncLock
-                If Interlocked.Exchange(Levels(127, 0), FinalMessage) <> FinalMessage Then
+                If ok AndAlso Interlocked.Exchange(Levels(127, 0), FinalMessage) <> FinalMessage Then
                     RaiseValueChanged(127, FinalMessage, 0)
                 End If
                 Thread.Sleep(1)
