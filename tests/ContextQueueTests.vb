@@ -40,13 +40,17 @@ Public Class ContextQueueTests
     <Fact>
     Public Sub RestartLeavesOneDispatchThread()
         Dim worker As New ContextQueueHelpers.ContextQueueWorker
+        Dim running As New Threading.ManualResetEvent(False)
         Dim release As New Threading.ManualResetEvent(False)
         Dim done As New Threading.ManualResetEvent(False)
         Dim seen As New List(Of Integer)
         Dim active, most As Integer
         worker.Start()
-        worker.Enqueue(Sub(state) release.WaitOne(), Nothing)
-        Threading.Thread.Sleep(100)
+        worker.Enqueue(Sub(state)
+                           running.Set()
+                           release.WaitOne()
+                       End Sub, Nothing)
+        Assert.True(running.WaitOne(5000))
         worker.Start()
         release.Set()
         For i As Integer = 1 To 50
