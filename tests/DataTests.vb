@@ -228,7 +228,7 @@ Public Class DataTests
         AppSettings.GetSettings().MonitorRMXMode = True
         AppState.GetRmxStore().LoadRecords()
         AppState._dataCache.Start()
-        Dim form As MainForm = AppInfoProvider.ana().aoe()
+        Dim form As MainForm = New MainForm()
         Dim grid As DataGridView = CType(form.GroupItems.Controls(0), DataGridView)
         Dim names As Func(Of String()) = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.Cells(1).Value)).ToArray()
         Try

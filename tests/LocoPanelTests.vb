@@ -45,7 +45,7 @@ Public Class LocoPanelTests
         Using pair As New StandInPair("central")
             LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
             AppSettings.GetSettings().RMXPort = pair.PortName
-            Dim form As MainForm = AppInfoProvider.ana().aoe()
+            Dim form As MainForm = New MainForm()
             Dim panel As MonthlyScheduleControl = form.DetailsPane
             Try
                 form.Show()

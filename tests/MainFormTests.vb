@@ -1,6 +1,6 @@
 Public Class MainFormTests
 
-    ' the start as the program makes it: MainForm from AppInfoProvider, its load restores the
+    ' the start as the program makes it: a new MainForm, as My.Forms makes it; its load restores the
     ' tiles' bus and address, the loco slots, the theme and the folded side panel from the settings
     <Fact>
     Public Sub StartRestoresTheSavedState()
@@ -9,7 +9,7 @@ Public Class MainFormTests
         AppSettings.GetSettings().LocoNo2 = 17
         AppSettings.GetSettings().KGlobalPalette = ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue
         AppSettings.GetSettings().SystemPanelCollapsed = True
-        Dim form As MainForm = AppInfoProvider.ana().aoe()
+        Dim form As MainForm = New MainForm()
         Dim collapsed As Boolean
         Try
             form.Show()
@@ -30,13 +30,13 @@ Public Class MainFormTests
     <Fact>
     Public Sub ViewItemKeepsItsPanelHiddenAcrossRestart()
         AppSettings.GetSettings().SwitchboardVisible = True
-        Dim form As MainForm = AppInfoProvider.ana().aoe()
+        Dim form As MainForm = New MainForm()
         form.Show()
         form.ShowToolbarMenuItem.PerformClick()
         Assert.False(form.BottomHeaderGroup.Visible)
         form.Close()
         AppSettings.GetSettings().Reload()
-        form = AppInfoProvider.ana().aoe()
+        form = New MainForm()
         Try
             form.Show()
             Assert.False(form.ShowToolbarMenuItem.Checked)
@@ -58,7 +58,7 @@ Public Class MainFormTests
             LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
             AppSettings.GetSettings().RMXPort = pair.PortName
             AppState._dataCache.Start()
-            Dim form As MainForm = AppInfoProvider.ana().aoe()
+            Dim form As MainForm = New MainForm()
             Try
                 form.Show()
                 form.FirstPage.SetActiveBus(1)

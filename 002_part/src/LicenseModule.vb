@@ -194,7 +194,7 @@ Friend Module LicenseModule
                             Return False
                         End Try
 
-                        Dim hash_procc As Integer = Math.Abs(AppInfoProvider.amz().Name.GetHashCode())
+                        Dim hash_procc As Integer = Math.Abs(My.User.Name.GetHashCode())
 
                         If Msg_HD = cpuID Then
                             If Msg_MD = hash_procc Then

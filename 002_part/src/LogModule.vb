@@ -163,13 +163,13 @@ Module LogModule
                 _writer.Close()
             End SyncLock
 
-            WriteLine(StringDecoder.DecodeString(2001850337) + AppInfoProvider.amy().Info.Version.ToString)
+            WriteLine(StringDecoder.DecodeString(2001850337) + My.Application.Info.Version.ToString)
             ' TotalPhysicalMemory is in bytes; dividing by 1048576 gives whole MiB, e.g.
             ' 8589934592 gives 8192.
-            WriteLine(StringDecoder.DecodeString(2001850245) + CStr(CLng(AppInfoProvider.amx().Info.TotalPhysicalMemory) \ 1048576L) + StringDecoder.DecodeString(2001850289))
+            WriteLine(StringDecoder.DecodeString(2001850245) + CStr(CLng(My.Computer.Info.TotalPhysicalMemory) \ 1048576L) + StringDecoder.DecodeString(2001850289))
             WriteLine(StringDecoder.DecodeString(2001850296) + Environment.OSVersion.VersionString)
-            WriteLine(StringDecoder.DecodeString(2001850277) + AppInfoProvider.amx().Info.OSVersion)
-            WriteLine(StringDecoder.DecodeString(2001850198) + AppInfoProvider.amx().Info.OSPlatform)
+            WriteLine(StringDecoder.DecodeString(2001850277) + My.Computer.Info.OSVersion)
+            WriteLine(StringDecoder.DecodeString(2001850198) + My.Computer.Info.OSPlatform)
         End Sub
         Public Shared Sub StopSession()
 

@@ -593,7 +593,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
         Try
             ' A failure to start the process is written to the log and not shown to the user.
-            Shell(AppInfoProvider.GetInstance().Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)
+            Shell(My.Application.Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)
         Catch ex As Exception
             LogModule.LogWriter.WriteLine(ex.ToString)
         End Try
