@@ -45,14 +45,14 @@ Public Class DataTests
         AddLocos()
         Assert.True(IO.File.Exists(IO.Path.Combine(_folder, "RMX", "MAIN.dbm")))
         Dim store As New DeviceModule.Commands()
-        AppSettings.GetSettings().LocoAlphaSorting = True
+        My.Settings.LocoAlphaSorting = True
         store.LoadRecords()
         Assert.Equal(New String() {"Cargo", "Express", "Shunter"}, store.GetCategoryNames(1))
         ' a link moved to another address, then a reload, leave no record behind either address
         store.SetLink(3, 9)
         store.SetLink(3, 10)
         Assert.Equal(0, store.GetParentLink(9))
-        AppSettings.GetSettings().LocoAlphaSorting = False
+        My.Settings.LocoAlphaSorting = False
         store.LoadRecords()
         Assert.Equal(0, store.GetParentLink(10))
         Assert.Equal(New Integer() {3, 5, 7}, store.GetCategoryIds(1))
@@ -158,7 +158,7 @@ Public Class DataTests
                 Assert.False(DeviceModule.SystemFlags.IsOpening)
             Finally
                 dialog.Dispose()
-                AppSettings.GetSettings().Reset()
+                My.Settings.Reset()
             End Try
         End Using
     End Sub
@@ -182,7 +182,7 @@ Public Class DataTests
                 Assert.Equal(New Object() {3, 5, 7, 1234}, central.Select(Function(row) row(0)))
             Finally
                 dialog.Dispose()
-                AppSettings.GetSettings().Reset()
+                My.Settings.Reset()
             End Try
         End Using
     End Sub
@@ -191,7 +191,7 @@ Public Class DataTests
     ' status and writes no file.
     <Fact>
     Public Sub ACentralJobWithNoPortShowsItsErrorAndEnds()
-        AppSettings.GetSettings().RMXPort = ""
+        My.Settings.RMXPort = ""
         Dim file As String = IO.Path.Combine(_folder, "central.msd")
         Using dialog As MainDialog = Manager()
             Try
@@ -199,7 +199,7 @@ Public Class DataTests
                 Assert.Equal(StringDecoder.DecodeString(2001847075), dialog.KdbTools1.DBStatusLabel.Text)
                 Assert.False(IO.File.Exists(file))
             Finally
-                AppSettings.GetSettings().Reset()
+                My.Settings.Reset()
             End Try
         End Using
     End Sub
@@ -209,8 +209,8 @@ Public Class DataTests
     Private Shared Function ManagerOnStandIn(ByVal pair As StandInPair, ByVal ParamArray locos()() As Object) As MainDialog
         Text.Encoding.RegisterProvider(New CodePages.CodePageProvider())
         LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-        AppSettings.GetSettings().RMXPort = pair.PortName
-        AppSettings.GetSettings().RMXWatchDog = False
+        My.Settings.RMXPort = pair.PortName
+        My.Settings.RMXWatchDog = False
         Dim link As New DeviceModule.PortSettings
         link.Connect(0)
         For Each loco As Object() In locos
@@ -224,8 +224,8 @@ Public Class DataTests
     <Fact>
     Public Sub SortItemReordersTheMonitorInRmxMode()
         AddLocos()
-        AppSettings.GetSettings().LocoAlphaSorting = False
-        AppSettings.GetSettings().MonitorRMXMode = True
+        My.Settings.LocoAlphaSorting = False
+        My.Settings.MonitorRMXMode = True
         AppState.GetRmxStore().LoadRecords()
         AppState._dataCache.Start()
         Dim form As MainForm = New MainForm()
@@ -242,7 +242,7 @@ Public Class DataTests
             Assert.Equal(New String() {"Cargo", "Express", "Shunter"}, names())
         Finally
             form.Close()
-            AppSettings.GetSettings().Reset()
+            My.Settings.Reset()
         End Try
     End Sub
 

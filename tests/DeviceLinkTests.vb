@@ -12,8 +12,8 @@ Public Class DeviceLinkTests
     Private Function Connect(ByVal watchdog As Boolean) As StandInPair
         _pair = New StandInPair("central")
         LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-        AppSettings.GetSettings().RMXPort = _pair.PortName
-        AppSettings.GetSettings().RMXWatchDog = watchdog
+        My.Settings.RMXPort = _pair.PortName
+        My.Settings.RMXWatchDog = watchdog
         _link.Connect(0)
         Return _pair
     End Function

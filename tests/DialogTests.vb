@@ -12,9 +12,9 @@ Public Class DialogTests
         dialog.StopOnDisconnectCheckBox.Checked = True
         Dim port As String = dialog.PortComboBox.Text
         dialog.OkButton.PerformClick()
-        AppSettings.GetSettings().Reload()
-        Assert.Equal(19200, AppSettings.GetSettings().RMXBaudRate)
-        Assert.True(AppSettings.GetSettings().RMXWatchDog)
+        My.Settings.Reload()
+        Assert.Equal(19200, My.Settings.RMXBaudRate)
+        Assert.True(My.Settings.RMXWatchDog)
         dialog = New PositionedSettingsDialog
         Try
             dialog.Show()
@@ -23,27 +23,27 @@ Public Class DialogTests
             Assert.Equal({True, False, True, True}, {dialog.WatchDogCheckBox.Checked, dialog.SaveRMX0CheckBox.Checked, dialog.SaveRMX1CheckBox.Checked, dialog.StopOnDisconnectCheckBox.Checked})
         Finally
             dialog.Close()
-            AppSettings.GetSettings().Reset()
+            My.Settings.Reset()
         End Try
     End Sub
 
     ' a stored baud rate that is not in its dialog's list shows no item: OK keeps it and closes
     <Fact>
     Public Sub OkKeepsAStoredBaudRateThatIsNotListed()
-        AppSettings.GetSettings().VRMXBaudRate = 250000
-        AppSettings.GetSettings().VSXBaudRate = 250000
-        AppSettings.GetSettings().RMXBaudRate = 250000
-        AppSettings.GetSettings().HSXBaudRate = 250000
+        My.Settings.VRMXBaudRate = 250000
+        My.Settings.VSXBaudRate = 250000
+        My.Settings.RMXBaudRate = 250000
+        My.Settings.HSXBaudRate = 250000
         Try
             Dim vrmx As New VrmxSettingsForm, vsx As New VsxSettingsForm, central As New PositionedSettingsDialog, sx As New HsxSettingsForm
             ShowAndConfirm(vrmx, vrmx.OkButton)
             ShowAndConfirm(vsx, vsx.OkButton)
             ShowAndConfirm(central, central.OkButton)
             ShowAndConfirm(sx, sx.OkButton)
-            AppSettings.GetSettings().Reload()
-            Assert.Equal({250000, 250000, 250000, 250000}, {AppSettings.GetSettings().VRMXBaudRate, AppSettings.GetSettings().VSXBaudRate, AppSettings.GetSettings().RMXBaudRate, AppSettings.GetSettings().HSXBaudRate})
+            My.Settings.Reload()
+            Assert.Equal({250000, 250000, 250000, 250000}, {My.Settings.VRMXBaudRate, My.Settings.VSXBaudRate, My.Settings.RMXBaudRate, My.Settings.HSXBaudRate})
         Finally
-            AppSettings.GetSettings().Reset()
+            My.Settings.Reset()
         End Try
     End Sub
 

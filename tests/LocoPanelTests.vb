@@ -44,7 +44,7 @@ Public Class LocoPanelTests
     Public Sub PanelOneDrivesTheLocoItsNumberPicks()
         Using pair As New StandInPair("central")
             LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-            AppSettings.GetSettings().RMXPort = pair.PortName
+            My.Settings.RMXPort = pair.PortName
             Dim form As MainForm = New MainForm()
             Dim panel As MonthlyScheduleControl = form.DetailsPane
             Try
@@ -75,7 +75,7 @@ Public Class LocoPanelTests
             Finally
                 form.CU.Disconnect()
                 form.Close()
-                AppSettings.GetSettings().Reset()
+                My.Settings.Reset()
             End Try
         End Using
     End Sub

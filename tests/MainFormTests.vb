@@ -4,11 +4,11 @@ Public Class MainFormTests
     ' tiles' bus and address, the loco slots, the theme and the folded side panel from the settings
     <Fact>
     Public Sub StartRestoresTheSavedState()
-        AppSettings.GetSettings().WDActiveBus3 = 1
-        AppSettings.GetSettings().WDAddr3 = 5
-        AppSettings.GetSettings().LocoNo2 = 17
-        AppSettings.GetSettings().KGlobalPalette = ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue
-        AppSettings.GetSettings().SystemPanelCollapsed = True
+        My.Settings.WDActiveBus3 = 1
+        My.Settings.WDAddr3 = 5
+        My.Settings.LocoNo2 = 17
+        My.Settings.KGlobalPalette = ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue
+        My.Settings.SystemPanelCollapsed = True
         Dim form As MainForm = New MainForm()
         Dim collapsed As Boolean
         Try
@@ -19,8 +19,8 @@ Public Class MainFormTests
             Assert.Equal(ComponentFactory.Krypton.Toolkit.PaletteModeManager.SparkleBlue, AppState.GetManager().GlobalPaletteMode)
         Finally
             form.Close()
-            collapsed = AppSettings.GetSettings().SystemPanelCollapsed
-            AppSettings.GetSettings().Reset()
+            collapsed = My.Settings.SystemPanelCollapsed
+            My.Settings.Reset()
         End Try
         ' the folded side panel is saved folded again at close
         Assert.True(collapsed)
@@ -29,13 +29,13 @@ Public Class MainFormTests
     ' a View item hides its panel, and after a restart the item and the panel are as left
     <Fact>
     Public Sub ViewItemKeepsItsPanelHiddenAcrossRestart()
-        AppSettings.GetSettings().SwitchboardVisible = True
+        My.Settings.SwitchboardVisible = True
         Dim form As MainForm = New MainForm()
         form.Show()
         form.ShowToolbarMenuItem.PerformClick()
         Assert.False(form.BottomHeaderGroup.Visible)
         form.Close()
-        AppSettings.GetSettings().Reload()
+        My.Settings.Reload()
         form = New MainForm()
         Try
             form.Show()
@@ -45,7 +45,7 @@ Public Class MainFormTests
             Assert.True(form.BottomHeaderGroup.Visible)
         Finally
             form.Close()
-            AppSettings.GetSettings().Reset()
+            My.Settings.Reset()
         End Try
     End Sub
 
@@ -56,7 +56,7 @@ Public Class MainFormTests
     Public Sub ConnectPowerAndTileBehindTheLicenceCheck()
         Using pair As New StandInPair("central")
             LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-            AppSettings.GetSettings().RMXPort = pair.PortName
+            My.Settings.RMXPort = pair.PortName
             AppState._dataCache.Start()
             Dim form As MainForm = New MainForm()
             Try
@@ -80,7 +80,7 @@ Public Class MainFormTests
                 form.CU.Disconnect()
                 form.Close()
                 AppState._dataCache.Stop()
-                AppSettings.GetSettings().Reset()
+                My.Settings.Reset()
             End Try
         End Using
     End Sub

@@ -76,7 +76,7 @@ Public Class ScreenTests
     Public Sub DecoderLineIsReadFromAndWrittenToTheCentral()
         Using pair As New StandInPair("central")
             LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.Unlimited
-            AppSettings.GetSettings().RMXPort = pair.PortName
+            My.Settings.RMXPort = pair.PortName
             Dim link As New DeviceModule.PortSettings
             link.Connect(0)
             Try

@@ -12,12 +12,12 @@ Public Class SxInterfaceTests
 
     Private Sub Connect(ByVal mode As String, ByVal kind As ProtocolTypes.InterfaceType)
         _pair = New StandInPair(mode)
-        AppSettings.GetSettings().HSXPort = _pair.PortName
-        AppSettings.GetSettings().HSXBaudRate = 9600
-        AppSettings.GetSettings().HSXBus0 = 3
-        AppSettings.GetSettings().HSXBus1 = 4
-        AppSettings.GetSettings().HSXBus0Enabled = True
-        AppSettings.GetSettings().HSXBus1Enabled = True
+        My.Settings.HSXPort = _pair.PortName
+        My.Settings.HSXBaudRate = 9600
+        My.Settings.HSXBus0 = 3
+        My.Settings.HSXBus1 = 4
+        My.Settings.HSXBus0Enabled = True
+        My.Settings.HSXBus1Enabled = True
         _store.SetConnectedFlag(True)
         DeviceModule.ErrorWatcher.SetInterfaceType(kind)
         DeviceModule.ErrorWatcher.ConnectDriver()
@@ -104,7 +104,7 @@ Public Class SxInterfaceTests
         DeviceModule.ErrorWatcher.Disconnect()
         Assert.False(_store.GetErrorFlag())
         _pair = New StandInPair(mode)
-        AppSettings.GetSettings().HSXPort = _pair.PortName
+        My.Settings.HSXPort = _pair.PortName
         DeviceModule.ErrorWatcher.ConnectDriver()
         _pair.Type("0 8 77")
         Assert.True(WaitUntil(Function() _bits.ReadState(8, 3) = 77))
@@ -114,7 +114,7 @@ Public Class SxInterfaceTests
     <Fact>
     Public Sub BusTickedAndConfirmedOnceIsPolled()
         _pair = New StandInPair("polled")
-        AppSettings.GetSettings().HSXBus1Enabled = False
+        My.Settings.HSXBus1Enabled = False
         Try
             Using dialog As New HsxSettingsForm
                 dialog.Show()
@@ -123,12 +123,12 @@ Public Class SxInterfaceTests
                 dialog.OkButton.PerformClick()
             End Using
             ' the dialog's port list was read before the pair was made
-            AppSettings.GetSettings().HSXPort = _pair.PortName
+            My.Settings.HSXPort = _pair.PortName
             _store.SetConnectedFlag(True)
             DeviceModule.ErrorWatcher.ConnectDriver()
             Assert.True(_pair.WaitFor("< FE 01"))
         Finally
-            AppSettings.GetSettings().Reset()
+            My.Settings.Reset()
         End Try
     End Sub
 
@@ -136,7 +136,7 @@ Public Class SxInterfaceTests
     Public Sub PortThatDoesNotOpenLeavesTheInterfaceOffAndReportsIt()
         Dim reported As Boolean = False
         Dim handler As New DeviceModule.Commands.ResumeHandler(Sub() reported = True)
-        AppSettings.GetSettings().HSXPort = "/dev/ttyUSB-missing"
+        My.Settings.HSXPort = "/dev/ttyUSB-missing"
         _store.SetConnectedFlag(True)
         DeviceModule.Commands.AddStarted(handler)
         DeviceModule.ErrorWatcher.ConnectDriver()

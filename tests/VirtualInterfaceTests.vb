@@ -32,7 +32,7 @@ Public Class VirtualInterfaceTests
         _store.SetTagName(4321, "Test")
         _bits.SetState(5, 1, 42)
         _pair = New StandInPair("central-client")
-        AppSettings.GetSettings().VRMXPort = _pair.PortName
+        My.Settings.VRMXPort = _pair.PortName
         Assert.True(DeviceModule.BusyWatcher.Connect())
         Assert.True(_store.GetBusyFlag())
         _pair.Type("04 00")
@@ -58,9 +58,9 @@ Public Class VirtualInterfaceTests
     Public Sub SxClientReadsAndWritesInBothBlockModes()
         _bits.SetState(5, 0, 42)
         _pair = New StandInPair("sx-client")
-        AppSettings.GetSettings().VSXPort = _pair.PortName
-        AppSettings.GetSettings().VSXSecondBus = False
-        AppSettings.GetSettings().VSXExpertMode = False
+        My.Settings.VSXPort = _pair.PortName
+        My.Settings.VSXSecondBus = False
+        My.Settings.VSXExpertMode = False
         Assert.True(DeviceModule.ReadyWatcher.OpenPort())
         Assert.True(_store.GetReadyFlag())
         _pair.Type("05 00")
@@ -79,9 +79,9 @@ Public Class VirtualInterfaceTests
 
     Private Sub OpenSx(ByVal secondBus As Boolean)
         _pair = New StandInPair("sx-client")
-        AppSettings.GetSettings().VSXPort = _pair.PortName
-        AppSettings.GetSettings().VSXSecondBus = secondBus
-        AppSettings.GetSettings().VSXExpertMode = False
+        My.Settings.VSXPort = _pair.PortName
+        My.Settings.VSXSecondBus = secondBus
+        My.Settings.VSXExpertMode = False
         Assert.True(DeviceModule.ReadyWatcher.OpenPort())
     End Sub
 
@@ -115,7 +115,7 @@ Public Class VirtualInterfaceTests
     Public Sub UnpluggedVirtualInterfacesCloseAndOpenAgain()
         _bits.SetState(8, 0, 45)
         Using central As New StandInPair("central-client")
-            AppSettings.GetSettings().VRMXPort = central.PortName
+            My.Settings.VRMXPort = central.PortName
             Assert.True(DeviceModule.BusyWatcher.Connect())
             OpenSx(False)
             _pair.Dispose()

@@ -50,38 +50,38 @@ Friend Module AppState
 
         Public Sub LoadLocoNumbers()
             ' Slots are numbered 1 to 12, not 0 to 11.
-            _locoStore.SetCategoryValue(1, AppSettings.GetSettings().LocoNo1)
-            _locoStore.SetCategoryValue(2, AppSettings.GetSettings().LocoNo2)
-            _locoStore.SetCategoryValue(3, AppSettings.GetSettings().LocoNo3)
-            _locoStore.SetCategoryValue(4, AppSettings.GetSettings().LocoNo4)
-            _locoStore.SetCategoryValue(5, AppSettings.GetSettings().LocoNo5)
-            _locoStore.SetCategoryValue(6, AppSettings.GetSettings().LocoNo6)
-            _locoStore.SetCategoryValue(7, AppSettings.GetSettings().LocoNo7)
-            _locoStore.SetCategoryValue(8, AppSettings.GetSettings().LocoNo8)
-            _locoStore.SetCategoryValue(9, AppSettings.GetSettings().LocoNo9)
-            _locoStore.SetCategoryValue(10, AppSettings.GetSettings().LocoNo10)
-            _locoStore.SetCategoryValue(11, AppSettings.GetSettings().LocoNo11)
-            _locoStore.SetCategoryValue(12, AppSettings.GetSettings().LocoNo12)
+            _locoStore.SetCategoryValue(1, My.Settings.LocoNo1)
+            _locoStore.SetCategoryValue(2, My.Settings.LocoNo2)
+            _locoStore.SetCategoryValue(3, My.Settings.LocoNo3)
+            _locoStore.SetCategoryValue(4, My.Settings.LocoNo4)
+            _locoStore.SetCategoryValue(5, My.Settings.LocoNo5)
+            _locoStore.SetCategoryValue(6, My.Settings.LocoNo6)
+            _locoStore.SetCategoryValue(7, My.Settings.LocoNo7)
+            _locoStore.SetCategoryValue(8, My.Settings.LocoNo8)
+            _locoStore.SetCategoryValue(9, My.Settings.LocoNo9)
+            _locoStore.SetCategoryValue(10, My.Settings.LocoNo10)
+            _locoStore.SetCategoryValue(11, My.Settings.LocoNo11)
+            _locoStore.SetCategoryValue(12, My.Settings.LocoNo12)
         End Sub
 
         Public Sub SaveLocoNumbers()
             ' Slot order must mirror LoadLocoNumbers so each number returns to the setting it came
             ' from.
-            AppSettings.GetSettings().LocoNo1 = _locoStore.GetCategoryValue(1)
-            AppSettings.GetSettings().LocoNo2 = _locoStore.GetCategoryValue(2)
-            AppSettings.GetSettings().LocoNo3 = _locoStore.GetCategoryValue(3)
-            AppSettings.GetSettings().LocoNo4 = _locoStore.GetCategoryValue(4)
-            AppSettings.GetSettings().LocoNo5 = _locoStore.GetCategoryValue(5)
-            AppSettings.GetSettings().LocoNo6 = _locoStore.GetCategoryValue(6)
-            AppSettings.GetSettings().LocoNo7 = _locoStore.GetCategoryValue(7)
-            AppSettings.GetSettings().LocoNo8 = _locoStore.GetCategoryValue(8)
-            AppSettings.GetSettings().LocoNo9 = _locoStore.GetCategoryValue(9)
-            AppSettings.GetSettings().LocoNo10 = _locoStore.GetCategoryValue(10)
-            AppSettings.GetSettings().LocoNo11 = _locoStore.GetCategoryValue(11)
-            AppSettings.GetSettings().LocoNo12 = _locoStore.GetCategoryValue(12)
+            My.Settings.LocoNo1 = _locoStore.GetCategoryValue(1)
+            My.Settings.LocoNo2 = _locoStore.GetCategoryValue(2)
+            My.Settings.LocoNo3 = _locoStore.GetCategoryValue(3)
+            My.Settings.LocoNo4 = _locoStore.GetCategoryValue(4)
+            My.Settings.LocoNo5 = _locoStore.GetCategoryValue(5)
+            My.Settings.LocoNo6 = _locoStore.GetCategoryValue(6)
+            My.Settings.LocoNo7 = _locoStore.GetCategoryValue(7)
+            My.Settings.LocoNo8 = _locoStore.GetCategoryValue(8)
+            My.Settings.LocoNo9 = _locoStore.GetCategoryValue(9)
+            My.Settings.LocoNo10 = _locoStore.GetCategoryValue(10)
+            My.Settings.LocoNo11 = _locoStore.GetCategoryValue(11)
+            My.Settings.LocoNo12 = _locoStore.GetCategoryValue(12)
             ' One save after all twelve assignments; without it the values last only until the
             ' application exits.
-            AppSettings.GetSettings().Save()
+            My.Settings.Save()
         End Sub
 
     End Class

@@ -155,7 +155,7 @@ Namespace DataServices
             ' The manager runs while the central is disconnected: a central job opens the link on the
             ' central settings itself, licence exchange included, and closes it when the job ends.
             Dim central As Boolean = _job <> Job.DbSave AndAlso _job <> Job.DbDelete
-            If central AndAlso Not DeviceModule.SystemFlags.OpenPort(AppSettings.GetSettings().RMXPort, AppSettings.GetSettings().RMXBaudRate) Then
+            If central AndAlso Not DeviceModule.SystemFlags.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
                 Throw New IO.IOException(StringDecoder.DecodeString(2001847075))
             End If
             Try

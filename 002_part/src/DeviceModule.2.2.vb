@@ -259,7 +259,7 @@ Partial Module DeviceModule
             Dim records As RMXPCZ.RMXDataDataSet.RecordCollection
             ' The setting only picks which query runs; the lists take the row order that query
             ' returns.
-            If AppSettings.GetSettings().LocoAlphaSorting Then
+            If My.Settings.LocoAlphaSorting Then
                 _dataGateway.__nd1341948588b4fd6d92eee5c(_dataSet.frk())
                 records = _dataGateway.__n9aef08351d67b9ed760a3495()
             Else

@@ -720,7 +720,7 @@ Partial Friend Module DeviceModule
             Dim data(1) As Byte
 
 
-            If (AppSettings.GetSettings().SaveRMX1 And Not (levels Is Nothing)) Then
+            If (My.Settings.SaveRMX1 And Not (levels Is Nothing)) Then
 
                 LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001847624))
 
@@ -745,7 +745,7 @@ Partial Friend Module DeviceModule
             End If
 
 
-            If (AppSettings.GetSettings().SaveRMX1 And Not (config Is Nothing)) Then
+            If (My.Settings.SaveRMX1 And Not (config Is Nothing)) Then
 
                 LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001847557))
 

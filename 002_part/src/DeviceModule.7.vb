@@ -6,10 +6,10 @@ Partial Module DeviceModule
             ' the channels.
             If _isActive Then Return True
             Dim index As Integer
-            Threading.Interlocked.Exchange(_dataReceiving, AppSettings.GetSettings.VRMXEventHandling)
+            Threading.Interlocked.Exchange(_dataReceiving, My.Settings.VRMXEventHandling)
             Try
-                SerialPort.PortName = AppSettings.GetSettings.VRMXPort
-                SerialPort.BaudRate = AppSettings.GetSettings.VRMXBaudRate
+                SerialPort.PortName = My.Settings.VRMXPort
+                SerialPort.BaudRate = My.Settings.VRMXBaudRate
                 SerialPort.Handshake = IO.Ports.Handshake.None
                 SerialPort.Parity = IO.Ports.Parity.None
                 SerialPort.DataBits = 8
@@ -413,7 +413,7 @@ Partial Module DeviceModule
         ''' When the central connects, this interface follows if VRMXAutoConnect is set.
         ''' </summary>
         Private Sub AutoConnect(ByRef connected As Boolean) Handles Transport.[Error]
-            If connected AndAlso AppSettings.GetSettings.VRMXAutoConnect Then Connect()
+            If connected AndAlso My.Settings.VRMXAutoConnect Then Connect()
         End Sub
     End Class
 End Module

@@ -71,30 +71,30 @@ Partial Module DeviceModule
         Public Function OpenPort() As Boolean
             If _transceiver.GetConnectedFlag() Then
                 If Not _isRunning Then
-                    _serialPort.PortName = AppSettings.GetSettings().VSXPort
-                    _serialPort.BaudRate = AppSettings.GetSettings().VSXBaudRate
+                    _serialPort.PortName = My.Settings.VSXPort
+                    _serialPort.BaudRate = My.Settings.VSXBaudRate
                     _serialPort.Parity = IO.Ports.Parity.None
                     _serialPort.DataBits = 8
                     _serialPort.StopBits = IO.Ports.StopBits.One
                     _serialPort.Handshake = IO.Ports.Handshake.None
                     _serialPort.RtsEnable = True
                     _serialPort.DtrEnable = True
-                    _eventDriven = AppSettings.GetSettings().VSXEventHandling
-                    _dualChannel = AppSettings.GetSettings().VSXSecondBus
+                    _eventDriven = My.Settings.VSXEventHandling
+                    _dualChannel = My.Settings.VSXSecondBus
                     ' Timeout in ms is 40000 divided by bytes per second, rounded up. For example,
                     ' 9600 baud gives 1200 B/s and 34 ms, plus 200 ms outside expert mode, for 234
                     ' ms.
                     _responseTimeoutMs = CInt(Math.Ceiling(40000.0 / (_serialPort.BaudRate / 8)))
-                    _expertMode = AppSettings.GetSettings().VSXExpertMode
+                    _expertMode = My.Settings.VSXExpertMode
                     If _expertMode Then
-                        _busIds(0) = AppSettings.GetSettings().VSXBus0
-                        _busIds(1) = AppSettings.GetSettings().VSXBus1
+                        _busIds(0) = My.Settings.VSXBus0
+                        _busIds(1) = My.Settings.VSXBus1
                         ' Two columns with the same bus id would both receive every state change
                         ' for that bus, so this configuration is refused.
                         If _dualChannel And _busIds(0) = _busIds(1) Then
                             Return False
                         End If
-                        _responseTimeoutMs += AppSettings.GetSettings().VSXTimeout
+                        _responseTimeoutMs += My.Settings.VSXTimeout
                     Else
                         If _dualChannel Then
                             ' Outside expert mode the ids are fixed: 9 and 1 with two buses, 0

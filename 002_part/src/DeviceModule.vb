@@ -521,7 +521,7 @@ Partial Friend Module DeviceModule
         Public Sub New()
             RMX = AppState.GetRmxStore()
             SX = New BitStore()
-            SetInterfaceType(CType(AppSettings.GetSettings().HSXIType, ProtocolTypes.InterfaceType))
+            SetInterfaceType(CType(My.Settings.HSXIType, ProtocolTypes.InterfaceType))
         End Sub
 
         Public Function GetDriverNames() As String()
@@ -543,10 +543,10 @@ Partial Friend Module DeviceModule
                 Else
                     ' Scratch is set before Open2 because SetupBusEvents reads it when the driver
                     ' reports its running state, to map each driver bus to a store bus.
-                    SXDriver.Scratch(0) = CByte(AppSettings.GetSettings().HSXBus0)
-                    SXDriver.Scratch(1) = CByte(AppSettings.GetSettings().HSXBus1)
-                    SXDriver.Scratch(2) = CByte(AppSettings.GetSettings().HSXBus2)
-                    RMX.SetErrorFlag(SXDriver.Open2(AppSettings.GetSettings().HSXPort, AppSettings.GetSettings().HSXBaudRate))
+                    SXDriver.Scratch(0) = CByte(My.Settings.HSXBus0)
+                    SXDriver.Scratch(1) = CByte(My.Settings.HSXBus1)
+                    SXDriver.Scratch(2) = CByte(My.Settings.HSXBus2)
+                    RMX.SetErrorFlag(SXDriver.Open2(My.Settings.HSXPort, My.Settings.HSXBaudRate))
                     ' A failed open is reported through Started (the SX tile shows its error state).
                     If Not RMX.GetErrorFlag() Then RMX.RaiseStarted()
                 End If
@@ -571,42 +571,42 @@ Partial Friend Module DeviceModule
                 Select Case value
                     Case ProtocolTypes.InterfaceType.Serial115k
                         SXDriver = New GeneralDriver()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
                     Case ProtocolTypes.InterfaceType.HsxControllerBox
                         SXDriver = New DualBusDriver()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
-                        SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
+                        SXDriver.Enabled(1) = My.Settings.HSXBus1Enabled
                         SXDriver.Enabled(2) = False
                     Case ProtocolTypes.InterfaceType.DmpNano
                         SXDriver = New SerialLink()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
                     Case ProtocolTypes.InterfaceType.Serial57600
                         SXDriver = New BasicDriver()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
                     Case ProtocolTypes.InterfaceType.AutoHsxController
                         SXDriver = New GeneralDriver()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
-                        SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
-                        SXDriver.Enabled(2) = AppSettings.GetSettings().HSXBus2Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
+                        SXDriver.Enabled(1) = My.Settings.HSXBus1Enabled
+                        SXDriver.Enabled(2) = My.Settings.HSXBus2Enabled
                     Case ProtocolTypes.InterfaceType.MidiTimingFix
                         SXDriver = New GeneralDriver()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
-                        SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
-                        SXDriver.Enabled(2) = AppSettings.GetSettings().HSXBus2Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
+                        SXDriver.Enabled(1) = My.Settings.HSXBus1Enabled
+                        SXDriver.Enabled(2) = My.Settings.HSXBus2Enabled
                     Case ProtocolTypes.InterfaceType.SerialUsb
                         SXDriver = New FramedPortDevice()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
-                        SXDriver.Enabled(1) = AppSettings.GetSettings().HSXBus1Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
+                        SXDriver.Enabled(1) = My.Settings.HSXBus1Enabled
                         SXDriver.Enabled(2) = False
                     Case ProtocolTypes.InterfaceType.ParallelPort
                         SXDriver = New ContextPortDevice()
-                        SXDriver.Enabled(0) = AppSettings.GetSettings().HSXBus0Enabled
+                        SXDriver.Enabled(0) = My.Settings.HSXBus0Enabled
                         SXDriver.Enabled(1) = False
                         SXDriver.Enabled(2) = False
                 End Select
@@ -682,7 +682,7 @@ Partial Friend Module DeviceModule
         ''' When the central connects, the SX interface follows if HSXAutoConnect is set.
         ''' </summary>
         Private Sub AutoConnect(ByRef connected As Boolean) Handles RMX.[Error]
-            If connected AndAlso AppSettings.GetSettings().HSXAutoConnect Then ConnectDriver()
+            If connected AndAlso My.Settings.HSXAutoConnect Then ConnectDriver()
         End Sub
 
         ''' <summary>

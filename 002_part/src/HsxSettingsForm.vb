@@ -108,47 +108,47 @@ Partial Class HsxSettingsForm
 
         PortComboBox.Items.Clear()
         PortComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverNames()))
-        PortComboBox.Text = AppSettings.GetSettings().HSXPort
+        PortComboBox.Text = My.Settings.HSXPort
 
         BaudRateComboBox.Items.Clear()
         ' Each handler has already filled this list. It is refilled here so the saved rate can be
         ' put back after the handler chose item 0.
         BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
-        BaudRateComboBox.Text = AppSettings.GetSettings().HSXBaudRate
+        BaudRateComboBox.Text = My.Settings.HSXBaudRate
 
-        AutoConnectCheckBox.Checked = AppSettings.GetSettings().HSXAutoConnect
+        AutoConnectCheckBox.Checked = My.Settings.HSXAutoConnect
 
-        Bus0EnabledCheckBox.Checked = AppSettings.GetSettings().HSXBus0Enabled
-        Bus1EnabledCheckBox.Checked = AppSettings.GetSettings().HSXBus1Enabled
-        Bus2EnabledCheckBox.Checked = AppSettings.GetSettings().HSXBus2Enabled
+        Bus0EnabledCheckBox.Checked = My.Settings.HSXBus0Enabled
+        Bus1EnabledCheckBox.Checked = My.Settings.HSXBus1Enabled
+        Bus2EnabledCheckBox.Checked = My.Settings.HSXBus2Enabled
 
         ' SelectedIndex must lie between -1 and 9, since each bus list has ten entries; index 0 is
         ' "COM 1". Any other stored value makes the setter throw.
-        Bus0ComboBox.SelectedIndex = AppSettings.GetSettings().HSXBus0
-        Bus1ComboBox.SelectedIndex = AppSettings.GetSettings().HSXBus1
-        Bus2ComboBox.SelectedIndex = AppSettings.GetSettings().HSXBus2
+        Bus0ComboBox.SelectedIndex = My.Settings.HSXBus0
+        Bus1ComboBox.SelectedIndex = My.Settings.HSXBus1
+        Bus2ComboBox.SelectedIndex = My.Settings.HSXBus2
 
     End Sub
 
     Private Sub SaveSettings()
         ' The interface is read back from ErrorWatcher, not from the radio buttons, because each
         ' handler has already passed the choice to SetInterfaceType.
-        AppSettings.GetSettings().HSXIType = DeviceModule.ErrorWatcher.GetInterfaceType()
+        My.Settings.HSXIType = DeviceModule.ErrorWatcher.GetInterfaceType()
         ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
-        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().HSXPort = PortComboBox.Text
-        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().HSXBaudRate = BaudRateComboBox.Text
-        AppSettings.GetSettings().HSXAutoConnect = AutoConnectCheckBox.Checked
+        If PortComboBox.SelectedIndex >= 0 Then My.Settings.HSXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then My.Settings.HSXBaudRate = BaudRateComboBox.Text
+        My.Settings.HSXAutoConnect = AutoConnectCheckBox.Checked
 
-        AppSettings.GetSettings().HSXBus0Enabled = Bus0EnabledCheckBox.Checked
-        AppSettings.GetSettings().HSXBus1Enabled = Bus1EnabledCheckBox.Checked
-        AppSettings.GetSettings().HSXBus2Enabled = Bus2EnabledCheckBox.Checked
+        My.Settings.HSXBus0Enabled = Bus0EnabledCheckBox.Checked
+        My.Settings.HSXBus1Enabled = Bus1EnabledCheckBox.Checked
+        My.Settings.HSXBus2Enabled = Bus2EnabledCheckBox.Checked
 
         ' The bus port is stored as a list index, not as text. It is -1 when nothing is selected,
         ' and Refreshsettings loads it back by index.
-        AppSettings.GetSettings().HSXBus0 = Bus0ComboBox.SelectedIndex
-        AppSettings.GetSettings().HSXBus1 = Bus1ComboBox.SelectedIndex
-        AppSettings.GetSettings().HSXBus2 = Bus2ComboBox.SelectedIndex
-        AppSettings.GetSettings().Save()
+        My.Settings.HSXBus0 = Bus0ComboBox.SelectedIndex
+        My.Settings.HSXBus1 = Bus1ComboBox.SelectedIndex
+        My.Settings.HSXBus2 = Bus2ComboBox.SelectedIndex
+        My.Settings.Save()
     End Sub
 
     Private Sub InterfaceType1RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType1RadioButton.CheckedChanged

@@ -66,54 +66,54 @@ Partial Friend NotInheritable Class MainForm
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
         ' The setting is read back from the manager, so it stores the mode the manager actually
         ' holds. Every ApplyPaletteMode handler follows this same pattern.
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
     Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs) Handles FindMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
     Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
     Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs) Handles CutMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleBlue
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleOrange
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparklePurple
-        AppSettings.GetSettings().KGlobalPalette = AppState.GetManager().GlobalPaletteMode
+        My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     '=============================================================
@@ -125,7 +125,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
         Dim showing As Boolean = GetGridLinesMenuItem().Checked
-        AppSettings.GetSettings().CentralHeaderVisible = showing
+        My.Settings.CentralHeaderVisible = showing
         GetSettingsItems().Visible = showing
         ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
         ' when they are hidden.
@@ -148,7 +148,7 @@ Partial Friend NotInheritable Class MainForm
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
         ' while the item is checked. The setting is written first: the panel's binding to it only
         ' starts once the panel is created, and then takes the setting's value.
-        AppSettings.GetSettings().MonitorVisible = GetShowStatusMenuItem().Checked
+        My.Settings.MonitorVisible = GetShowStatusMenuItem().Checked
         GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
     End Sub
 
@@ -160,7 +160,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the bottom panel
     '*************************************************************
     Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
-        AppSettings.GetSettings().SwitchboardVisible = GetShowToolbarMenuItem().Checked
+        My.Settings.SwitchboardVisible = GetShowToolbarMenuItem().Checked
         GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
     End Sub
 
@@ -172,7 +172,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the third panel
     '*************************************************************
     Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
-        AppSettings.GetSettings().LocoboardVisible = GetLastMenuItem().Checked
+        My.Settings.LocoboardVisible = GetLastMenuItem().Checked
         GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
     End Sub
 
@@ -184,7 +184,7 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the fourth panel
     '*************************************************************
     Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
-        AppSettings.GetSettings().Locoboard2Visible = GetFourthPanelMenuItem().Checked
+        My.Settings.Locoboard2Visible = GetFourthPanelMenuItem().Checked
         GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
     End Sub
 
@@ -198,8 +198,8 @@ Partial Friend NotInheritable Class MainForm
     Private Sub SaveLocoAlphaSorting(sender As Object, e As EventArgs) Handles mmiLocoAlpha.Click
         ' Sorts only when the setting actually changes, so unchecking and rechecking to the same
         ' value does not re-sort the list.
-        If AppSettings.GetSettings().LocoAlphaSorting <> GetAlphaSortMenuItem().Checked Then
-            AppSettings.GetSettings().LocoAlphaSorting = GetAlphaSortMenuItem().Checked
+        If My.Settings.LocoAlphaSorting <> GetAlphaSortMenuItem().Checked Then
+            My.Settings.LocoAlphaSorting = GetAlphaSortMenuItem().Checked
             GetLocoManager().QueueRefreshNotify()
         End If
     End Sub
@@ -576,10 +576,10 @@ Partial Friend NotInheritable Class MainForm
         Select Case GetActionButtonSpec().Type
             Case PaletteButtonSpecStyle.ArrowRight
                 GetActionButtonSpec().Type = PaletteButtonSpecStyle.ArrowLeft
-                AppSettings.GetSettings().SystemPanelCollapsed = False
+                My.Settings.SystemPanelCollapsed = False
             Case PaletteButtonSpecStyle.ArrowLeft
                 GetActionButtonSpec().Type = PaletteButtonSpecStyle.ArrowRight
-                AppSettings.GetSettings().SystemPanelCollapsed = True
+                My.Settings.SystemPanelCollapsed = True
         End Select
     End Sub
 

@@ -12,14 +12,14 @@ Partial Friend NotInheritable Class PositionedSettingsDialog
     Private Sub SaveRMXSettings()
 
         ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
-        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().RMXPort = PortComboBox.Text
-        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().RMXBaudRate = CInt(BaudRateComboBox.Text)
-        AppSettings.GetSettings().RMXWatchDog = WatchDogCheckBox.Checked
-        AppSettings.GetSettings().SaveRMX0 = SaveRMX0CheckBox.Checked
-        AppSettings.GetSettings().SaveRMX1 = SaveRMX1CheckBox.Checked
-        AppSettings.GetSettings().StopOnDisconnect = StopOnDisconnectCheckBox.Checked
+        If PortComboBox.SelectedIndex >= 0 Then My.Settings.RMXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then My.Settings.RMXBaudRate = CInt(BaudRateComboBox.Text)
+        My.Settings.RMXWatchDog = WatchDogCheckBox.Checked
+        My.Settings.SaveRMX0 = SaveRMX0CheckBox.Checked
+        My.Settings.SaveRMX1 = SaveRMX1CheckBox.Checked
+        My.Settings.StopOnDisconnect = StopOnDisconnectCheckBox.Checked
 
-        AppSettings.GetSettings().Save()
+        My.Settings.Save()
 
     End Sub
 
@@ -30,14 +30,14 @@ Partial Friend NotInheritable Class PositionedSettingsDialog
 
         PortComboBox.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames())
         ' A stored port that is not present now leaves no item selected.
-        PortComboBox.Text = AppSettings.GetSettings().RMXPort
+        PortComboBox.Text = My.Settings.RMXPort
         BaudRateComboBox.Items.AddRange(DeviceModule.RelayChannel.GetBaudRates())
-        BaudRateComboBox.Text = CStr(AppSettings.GetSettings().RMXBaudRate)
+        BaudRateComboBox.Text = CStr(My.Settings.RMXBaudRate)
 
-        WatchDogCheckBox.Checked = AppSettings.GetSettings().RMXWatchDog
-        SaveRMX0CheckBox.Checked = AppSettings.GetSettings().SaveRMX0
-        SaveRMX1CheckBox.Checked = AppSettings.GetSettings().SaveRMX1
-        StopOnDisconnectCheckBox.Checked = AppSettings.GetSettings().StopOnDisconnect
+        WatchDogCheckBox.Checked = My.Settings.RMXWatchDog
+        SaveRMX0CheckBox.Checked = My.Settings.SaveRMX0
+        SaveRMX1CheckBox.Checked = My.Settings.SaveRMX1
+        StopOnDisconnectCheckBox.Checked = My.Settings.StopOnDisconnect
 
     End Sub
 

@@ -10,20 +10,20 @@ Partial Friend NotInheritable Class VrmxSettingsForm
 
     Private Sub SaveVRMXSettings()
 
-        AppSettings.GetSettings().VRMXAutoConnect = AutoConnectCheckBox.Checked
-        AppSettings.GetSettings().VRMXEventHandling = EventHandlingCheckBox.Checked
+        My.Settings.VRMXAutoConnect = AutoConnectCheckBox.Checked
+        My.Settings.VRMXEventHandling = EventHandlingCheckBox.Checked
         ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
-        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VRMXPort = PortComboBox.Text
-        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
+        If PortComboBox.SelectedIndex >= 0 Then My.Settings.VRMXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then My.Settings.VRMXBaudRate = CInt(BaudRateComboBox.Text)
 
-        AppSettings.GetSettings().Save()
+        My.Settings.Save()
 
     End Sub
 
     Private Sub LoadVRMXSettings()
 
-        AutoConnectCheckBox.Checked = AppSettings.GetSettings().VRMXAutoConnect
-        EventHandlingCheckBox.Checked = AppSettings.GetSettings().VRMXEventHandling
+        AutoConnectCheckBox.Checked = My.Settings.VRMXAutoConnect
+        EventHandlingCheckBox.Checked = My.Settings.VRMXEventHandling
 
         ' Clearing first keeps a reload from listing the entries twice.
         PortComboBox.Items.Clear()
@@ -35,11 +35,11 @@ Partial Friend NotInheritable Class VrmxSettingsForm
 
         ' If the stored port is not among the present ports, no item is selected. A match fires
         ' SelectedIndexChanged, which writes the same value back.
-        PortComboBox.Text = AppSettings.GetSettings().VRMXPort
+        PortComboBox.Text = My.Settings.VRMXPort
         ' Items must be added before Text is set, because a drop-down list can only show a value
         ' that is one of its items.
         BaudRateComboBox.Items.AddRange(DeviceModule.RelayChannel.GetBaudRates())
-        BaudRateComboBox.Text = CStr(AppSettings.GetSettings().VRMXBaudRate)
+        BaudRateComboBox.Text = CStr(My.Settings.VRMXBaudRate)
 
 
     End Sub
@@ -52,25 +52,25 @@ Partial Friend NotInheritable Class VrmxSettingsForm
 
     Private Sub AutoConnectCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles AutoConnectCheckBox.CheckedChanged
 
-        AppSettings.GetSettings().VRMXAutoConnect = AutoConnectCheckBox.Checked
+        My.Settings.VRMXAutoConnect = AutoConnectCheckBox.Checked
 
     End Sub
 
     Private Sub EventHandlingCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles EventHandlingCheckBox.CheckedChanged
 
-        AppSettings.GetSettings().VRMXEventHandling = EventHandlingCheckBox.Checked
+        My.Settings.VRMXEventHandling = EventHandlingCheckBox.Checked
 
     End Sub
 
     Private Sub PortComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PortComboBox.SelectedIndexChanged
 
-        AppSettings.GetSettings().VRMXPort = PortComboBox.Text
+        My.Settings.VRMXPort = PortComboBox.Text
 
     End Sub
 
     Private Sub BaudRateComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BaudRateComboBox.SelectedIndexChanged
 
-        AppSettings.GetSettings().VRMXBaudRate = CInt(BaudRateComboBox.Text)
+        My.Settings.VRMXBaudRate = CInt(BaudRateComboBox.Text)
 
     End Sub
 

@@ -11,28 +11,28 @@ Partial Friend NotInheritable Class VsxSettingsForm
 
     Private Sub VsxSettingsForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         PortComboBox.Items.AddRange(DeviceModule.RelayChannel.GetPortNames())
-        PortComboBox.Text = AppSettings.GetSettings().VSXPort
+        PortComboBox.Text = My.Settings.VSXPort
         BaudRateComboBox.Items.AddRange(DeviceModule.RelayChannel.GetBaudRates())
-        BaudRateComboBox.Text = CStr(AppSettings.GetSettings().VSXBaudRate)
-        EventHandlingCheckBox.Checked = AppSettings.GetSettings().VSXEventHandling
-        SecondBusCheckBox.Checked = AppSettings.GetSettings().VSXSecondBus
-        ExpertModeCheckBox.Checked = AppSettings.GetSettings().VSXExpertMode
-        Bus0UpDown.Value = AppSettings.GetSettings().VSXBus0
-        Bus1UpDown.Value = AppSettings.GetSettings().VSXBus1
-        TimeoutUpDown.Value = AppSettings.GetSettings().VSXTimeout
+        BaudRateComboBox.Text = CStr(My.Settings.VSXBaudRate)
+        EventHandlingCheckBox.Checked = My.Settings.VSXEventHandling
+        SecondBusCheckBox.Checked = My.Settings.VSXSecondBus
+        ExpertModeCheckBox.Checked = My.Settings.VSXExpertMode
+        Bus0UpDown.Value = My.Settings.VSXBus0
+        Bus1UpDown.Value = My.Settings.VSXBus1
+        TimeoutUpDown.Value = My.Settings.VSXTimeout
     End Sub
 
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
         ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
-        If PortComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VSXPort = PortComboBox.Text
-        If BaudRateComboBox.SelectedIndex >= 0 Then AppSettings.GetSettings().VSXBaudRate = CInt(BaudRateComboBox.Text)
-        AppSettings.GetSettings().VSXEventHandling = EventHandlingCheckBox.Checked
-        AppSettings.GetSettings().VSXSecondBus = SecondBusCheckBox.Checked
-        AppSettings.GetSettings().VSXExpertMode = ExpertModeCheckBox.Checked
-        AppSettings.GetSettings().VSXBus0 = CInt(Bus0UpDown.Value)
-        AppSettings.GetSettings().VSXBus1 = CInt(Bus1UpDown.Value)
-        AppSettings.GetSettings().VSXTimeout = CInt(TimeoutUpDown.Value)
-        AppSettings.GetSettings().Save()
+        If PortComboBox.SelectedIndex >= 0 Then My.Settings.VSXPort = PortComboBox.Text
+        If BaudRateComboBox.SelectedIndex >= 0 Then My.Settings.VSXBaudRate = CInt(BaudRateComboBox.Text)
+        My.Settings.VSXEventHandling = EventHandlingCheckBox.Checked
+        My.Settings.VSXSecondBus = SecondBusCheckBox.Checked
+        My.Settings.VSXExpertMode = ExpertModeCheckBox.Checked
+        My.Settings.VSXBus0 = CInt(Bus0UpDown.Value)
+        My.Settings.VSXBus1 = CInt(Bus1UpDown.Value)
+        My.Settings.VSXTimeout = CInt(TimeoutUpDown.Value)
+        My.Settings.Save()
         Me.Close()
     End Sub
 

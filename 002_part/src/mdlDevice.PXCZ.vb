@@ -358,7 +358,7 @@ Partial Module DeviceModule
         ''' The connected flag is set only when OpenPort succeeds, licence check included.
         ''' </summary>
         Public Sub Connect(ByVal mode As Integer)
-            If SystemFlags.OpenPort(AppSettings.GetSettings().RMXPort, AppSettings.GetSettings().RMXBaudRate) Then
+            If SystemFlags.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
                 AppState.GetRmxStore().SetConnectedFlag(True)
             End If
         End Sub
@@ -443,7 +443,7 @@ Partial Module DeviceModule
                 ' RTS raised.
                 _comPort.StopBits = StopBits.Two
                 _comPort.RtsEnable = True
-                _busyFlag = AppSettings.GetSettings().RMXWatchDog
+                _busyFlag = My.Settings.RMXWatchDog
                 _logger.LogText(StringDecoder.DecodeString(2001847261) & _comPort.PortName & StringDecoder.DecodeString(2001847288) & CStr(_comPort.BaudRate) & StringDecoder.DecodeString(2001847271))
                 _comPort.Open()
             Catch ex As Exception
@@ -515,7 +515,7 @@ Partial Module DeviceModule
             ' The dispatcher is stopped first, so no queued callback runs while the port is being
             ' shut down.
             _dispatcher.Stop()
-            If AppSettings.GetSettings().StopOnDisconnect Then
+            If My.Settings.StopOnDisconnect Then
                 SetPowerState(False)
             End If
             ' The idle command, and the optional power-off, are sent while the port is still open.
@@ -531,7 +531,7 @@ Partial Module DeviceModule
             Catch ex As Exception
                 _logger.LogText(ex.ToString())
             End Try
-            If AppSettings.GetSettings().SaveRMX0 Then
+            If My.Settings.SaveRMX0 Then
                 ' Qualifying channels are packed into rows 0 to count-1 in index order, and the
                 ' rows after that stay zero. For example, if only channels 5 and 12 qualify, rows
                 ' 0 and 1 hold them.
@@ -554,7 +554,7 @@ Partial Module DeviceModule
                 ReDim saved(0, 5)
             End If
             ' If SaveRMX1 is off, status goes out as 112 zero bytes.
-            If AppSettings.GetSettings().SaveRMX1 Then
+            If My.Settings.SaveRMX1 Then
                 For i = 0 To 111
                     Interlocked.Exchange(status(i), _channelMatrix(i, 1))
                 Next
