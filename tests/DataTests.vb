@@ -155,7 +155,7 @@ Public Class DataTests
                 Dim loaded As String = IO.Path.Combine(_folder, "loaded.msd")
                 Finish(dialog, dialog.KdbTools1.CentralSaveButton, dialog.KdbTools1.CentralSaveFileDialog, loaded)
                 Assert.Equal(IO.File.ReadAllText(file), IO.File.ReadAllText(loaded))
-                Assert.False(DeviceModule.SystemFlags.IsOpening)
+                Assert.False(DeviceModule.CentralLink.IsOpening)
             Finally
                 dialog.Dispose()
                 My.Settings.Reset()
@@ -214,7 +214,7 @@ Public Class DataTests
         Dim link As New DeviceModule.PortSettings
         link.Connect(0)
         For Each loco As Object() In locos
-            Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(CInt(loco(0)), CByte(loco(1)), CByte(loco(2)), CStr(loco(3)), False))
+            Assert.True(DeviceModule.CentralProxy.TryHandleCommand(CInt(loco(0)), CByte(loco(1)), CByte(loco(2)), CStr(loco(3)), False))
         Next
         link.Disconnect()
         Return Manager()

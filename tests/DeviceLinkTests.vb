@@ -60,7 +60,7 @@ Public Class DeviceLinkTests
         Dim pair As StandInPair = Connect(False)
         _link.SetActive(True)
         Assert.True(WaitUntil(Function() _store.ReadGlobalCounter() = &HE0))
-        Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(1234, 1, 28, "", False))
+        Assert.True(DeviceModule.CentralProxy.TryHandleCommand(1234, 1, 28, "", False))
         _store.SetWeight(1234, 10)
         Assert.True(pair.WaitFor("> 7D 09 20 04 D2 01 1C 1C 83"))
         Assert.True(pair.WaitFor("> 7D 07 24 01 0A 00 55"))

@@ -53,7 +53,7 @@ Public Class LocoPanelTests
                 Assert.True(MainFormTests.Pump(Function() form.tsmiStop.Enabled))
                 form.tsmiStop.PerformClick()
                 Assert.True(pair.WaitFor("< 7D 06 03 00 80 F8"))
-                Assert.True(DeviceModule.FrameBuilder.TryHandleCommand(77, 1, 28, "", False))
+                Assert.True(DeviceModule.CentralProxy.TryHandleCommand(77, 1, 28, "", False))
                 panel.LocoBox.Value = 77
                 panel.FasterButton.PerformClick()
                 panel.FasterButton.PerformClick()

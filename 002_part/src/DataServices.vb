@@ -155,7 +155,7 @@ Namespace DataServices
             ' The manager runs while the central is disconnected: a central job opens the link on the
             ' central settings itself, licence exchange included, and closes it when the job ends.
             Dim central As Boolean = _job <> Job.DbSave AndAlso _job <> Job.DbDelete
-            If central AndAlso Not DeviceModule.SystemFlags.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
+            If central AndAlso Not DeviceModule.CentralLink.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
                 Throw New IO.IOException(StringDecoder.DecodeString(2001847075))
             End If
             Try
@@ -171,7 +171,7 @@ Namespace DataServices
                             SendToCentral(row, list.Rows.IndexOf(row), list.Rows.Count)
                         Next
                     Case Job.CentralDelete
-                        DeviceModule.SystemFlags.ClearAllChannels()
+                        DeviceModule.CentralLink.ClearAllChannels()
                         _worker.ReportProgress(100, String.Empty)
                     Case Job.DbSave
                         WriteList(gateway.__n8eea5b487790a16a5d883652(), _path)
@@ -184,7 +184,7 @@ Namespace DataServices
                         gateway.Update(list)
                 End Select
             Finally
-                If central Then DeviceModule.SystemFlags.ClosePort()
+                If central Then DeviceModule.CentralLink.ClosePort()
             End Try
         End Sub
 
@@ -236,7 +236,7 @@ Namespace DataServices
         Private Function ReadCentral() As RMXPCZ.RMXDataDataSet.RecordCollection
             Dim modules() As DeviceModule.Commands.CommandInfo = Nothing
             Dim list As New RMXPCZ.RMXDataDataSet.RecordCollection()
-            Dim count As Integer = DeviceModule.SystemFlags.ReadModuleList(modules)
+            Dim count As Integer = DeviceModule.CentralLink.ReadModuleList(modules)
             For i As Integer = 0 To count - 1
                 Dim row As DataRow = list.NewRow()
                 row(0) = modules(i).Address
@@ -249,7 +249,7 @@ Namespace DataServices
         End Function
 
         Private Sub SendToCentral(ByVal row As DataRow, ByVal index As Integer, ByVal total As Integer)
-            DeviceModule.SystemFlags.SendChannelName(CInt(row(0)), CByte(row(1)), CByte(row(17)), CStr(row(3)))
+            DeviceModule.CentralLink.SendChannelName(CInt(row(0)), CByte(row(1)), CByte(row(17)), CStr(row(3)))
             Report(index, total, CStr(row(3)))
         End Sub
 

@@ -6,8 +6,8 @@ Partial Module DeviceModule
     ''' <summary>
     ''' The one central link; the proxies and PortSettings forward to it.
     ''' </summary>
-    Friend SystemFlags As New DeviceLink
-    Friend FrameBuilder As ControllerBase = New RmxProxy
+    Friend CentralLink As New DeviceLink
+    Friend CentralProxy As ControllerBase = New RmxProxy
 
     Partial Friend NotInheritable Class Commands
         Private Shared _reloaded As ItemAddedHandler
@@ -306,31 +306,31 @@ Partial Module DeviceModule
         Private WithEvents _rmxStore As Commands = AppState.GetRmxStore()
 
         ''' <summary>
-        ''' Each override in RmxProxy passes its arguments unchanged to SystemFlags and returns its
+        ''' Each override in RmxProxy passes its arguments unchanged to CentralLink and returns its
         ''' result.
         ''' </summary>
         Public Overrides Function TryHandleCommand(ByVal Addr As Integer, ByVal Ch As Byte, ByVal Adr As Byte, ByVal Txt As String, ByVal SingleBit As Boolean) As Boolean
-            Return SystemFlags.SendChannelName(Addr, Ch, Adr, Txt, SingleBit)
+            Return CentralLink.SendChannelName(Addr, Ch, Adr, Txt, SingleBit)
         End Function
 
         Public Overrides Sub OnIdle()
-            SystemFlags.ClearAllChannels()
+            CentralLink.ClearAllChannels()
         End Sub
 
         Public Overrides Function ReadChannels(ByRef ADInfoAvail() As Commands.CommandInfo) As Integer
-            Return SystemFlags.ReadModuleList(ADInfoAvail)
+            Return CentralLink.ReadModuleList(ADInfoAvail)
         End Function
 
         Public Overrides Function TryReadData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal SetLow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
-            Return SystemFlags.ReadChannelValue(RMXNo, SourceRMXNo, SetLow0, SetLow1, SourceLine)
+            Return CentralLink.ReadChannelValue(RMXNo, SourceRMXNo, SetLow0, SetLow1, SourceLine)
         End Function
 
         Public Overrides Function TryWriteData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal Setlow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
-            Return SystemFlags.WriteChannelValue(RMXNo, SourceRMXNo, Setlow0, SetLow1, SourceLine)
+            Return CentralLink.WriteChannelValue(RMXNo, SourceRMXNo, Setlow0, SetLow1, SourceLine)
         End Function
 
         Public Overrides Function TryHandleFrame(ByRef config As ConfigTypes.ChannelConfig, ByVal force As Boolean) As Boolean
-            Return SystemFlags.SyncChannelConfig(config, force)
+            Return CentralLink.SyncChannelConfig(config, force)
         End Function
     End Class
 
@@ -358,7 +358,7 @@ Partial Module DeviceModule
         ''' The connected flag is set only when OpenPort succeeds, licence check included.
         ''' </summary>
         Public Sub Connect(ByVal mode As Integer)
-            If SystemFlags.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
+            If CentralLink.OpenPort(My.Settings.RMXPort, My.Settings.RMXBaudRate) Then
                 AppState.GetRmxStore().SetConnectedFlag(True)
             End If
         End Sub
@@ -367,28 +367,28 @@ Partial Module DeviceModule
         ''' ClosePort clears the connected flag last.
         ''' </summary>
         Public Sub Disconnect()
-            SystemFlags.ClosePort()
+            CentralLink.ClosePort()
         End Sub
 
         Public Function IsActive() As Boolean
-            Return SystemFlags.OutputEnabled
+            Return CentralLink.OutputEnabled
         End Function
 
         Public Sub SetActive(ByVal value As Boolean)
-            SystemFlags.OutputEnabled = value
+            CentralLink.OutputEnabled = value
         End Sub
 
         Public Property CU_SolMarchaRMX() As Boolean
             Get
-                Return SystemFlags.OutputEnabled
+                Return CentralLink.OutputEnabled
             End Get
             Set(ByVal value As Boolean)
-                SystemFlags.OutputEnabled = value
+                CentralLink.OutputEnabled = value
             End Set
         End Property
 
         Public Sub SetAutomatic(ByVal value As Boolean)
-            SystemFlags.OutputEnabled = value
+            CentralLink.OutputEnabled = value
         End Sub
 
         Public Sub Process(ByVal mode As Integer)

@@ -254,7 +254,7 @@ Partial Module DeviceModule
         ''' then its payload). Reads come from the snapshot Connect took and from the store; writes go
         ''' into the snapshot and on into the store and BitStore as DeviceLink.DispatchFrame passes
         ''' the central's data, and are echoed. Programming goes on to the central through
-        ''' FrameBuilder. An unknown or short request gets code 1 with 255.
+        ''' CentralProxy. An unknown or short request gets code 1 with 255.
         ''' </summary>
         Private Sub HandleCommand(ByVal frame() As Byte)
             Dim slot As Integer, value As Byte, done As Boolean, name() As Byte, config As New ConfigTypes.ChannelConfig
@@ -341,13 +341,13 @@ Partial Module DeviceModule
                         value = frame(5)
                         Select Case frame(4)
                             Case 8, &HA, &HB
-                                done = FrameBuilder.TryReadData(ToWordValue(frame(2), frame(3)), value, frame(4) = &HA, False, 0)
+                                done = CentralProxy.TryReadData(ToWordValue(frame(2), frame(3)), value, frame(4) = &HA, False, 0)
                             Case 4 To 7
-                                done = FrameBuilder.TryWriteData(ToWordValue(frame(2), frame(3)), value, (frame(4) And 2) <> 0, False, 0)
+                                done = CentralProxy.TryWriteData(ToWordValue(frame(2), frame(3)), value, (frame(4) And 2) <> 0, False, 0)
                             Case Else
                                 config.DeviceId = frame(2) And 127 : config.Segment = frame(2) \ 128 + 1
                                 config.Port = frame(3) And 7 : config.Group = (frame(3) \ 8) And 7 : config.Zone = frame(3) \ 64 + 1
-                                done = FrameBuilder.TryHandleFrame(config, frame(4) = 2)
+                                done = CentralProxy.TryHandleFrame(config, frame(4) = 2)
                         End Select
                         SendFrame(New Byte() {&HC0, frame(1), frame(2), frame(3), If(done, frame(4), frame(4) Or &H80), value})
                     Case Else

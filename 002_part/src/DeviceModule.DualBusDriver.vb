@@ -98,9 +98,9 @@ Partial Module DeviceModule
                 If channel = 127 Then
                     Select Case value
                         Case 0
-                            FrameBuilder.SetFlag(False)
+                            CentralProxy.SetFlag(False)
                         Case Else
-                            FrameBuilder.SetFlag(True)
+                            CentralProxy.SetFlag(True)
                     End Select
                 End If
                 RaiseEvent StateNotified(channel, value, index)

@@ -84,14 +84,14 @@ Partial Module DeviceModule
 
         Public Function ReadAnalog(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
             If useTimeout Then
-                ' With a timeout requested, a timeout of 0 fails at once without calling the frame
-                ' builder.
+                ' With a timeout requested, a timeout of 0 fails at once without calling the central
+                ' proxy.
                 If timeout = 0 Then
                     Return False
                 End If
-                Return FrameBuilder.TryWriteData(index, value, False, True, timeout)
+                Return CentralProxy.TryWriteData(index, value, False, True, timeout)
             End If
-            Return FrameBuilder.TryWriteData(index, value, False, False, 0)
+            Return CentralProxy.TryWriteData(index, value, False, False, 0)
         End Function
 
         Public Function ReadDigital(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
@@ -99,9 +99,9 @@ Partial Module DeviceModule
                 If timeout = 0 Then
                     Return False
                 End If
-                Return FrameBuilder.TryReadData(index, value, True, True, timeout)
+                Return CentralProxy.TryReadData(index, value, True, True, timeout)
             End If
-            Return FrameBuilder.TryReadData(index, value, True, False, 0)
+            Return CentralProxy.TryReadData(index, value, True, False, 0)
         End Function
     End Class
 

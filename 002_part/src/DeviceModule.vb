@@ -473,11 +473,11 @@ Partial Friend Module DeviceModule
     ''' </summary>
     Friend MustInherit Class ControllerBase
         Public Function GetFlag() As Boolean
-            Return SystemFlags.OutputEnabled
+            Return CentralLink.OutputEnabled
         End Function
 
         Public Sub SetFlag(ByVal value As Boolean)
-            SystemFlags.OutputEnabled = value
+            CentralLink.OutputEnabled = value
         End Sub
 
         Public Overridable Function TryReadData(ByVal address As Integer, ByRef data As Byte, ByVal wait As Boolean, ByVal quiet As Boolean, ByVal retries As Integer) As Boolean
@@ -700,12 +700,12 @@ Partial Friend Module DeviceModule
                     ' type, channel 127 on bus 0 sets it from bit 7.
                     If _interfaceType = ProtocolTypes.InterfaceType.HsxControllerBox Then
                         If bus = 0 Then
-                            FrameBuilder.SetFlag((value And 128) <> 0)
+                            CentralProxy.SetFlag((value And 128) <> 0)
                         End If
                     End If
                 Case 127
                     If bus = 0 Then
-                        FrameBuilder.SetFlag((value And 128) <> 0)
+                        CentralProxy.SetFlag((value And 128) <> 0)
                     End If
             End Select
         End Sub

@@ -125,12 +125,12 @@ Partial Class PreferencesDialog
             System.Threading.Interlocked.Exchange(_currentSignalIndex, 0)
             System.Threading.Interlocked.Exchange(_extendedOperationActive, False)
 
-            DeviceModule.FrameBuilder.SetFlag(True)
+            DeviceModule.CentralProxy.SetFlag(True)
 
             ' The alarm pulse blocks the UI thread for 200 ms.
             Threading.Thread.Sleep(200)
 
-            DeviceModule.FrameBuilder.SetFlag(False)
+            DeviceModule.CentralProxy.SetFlag(False)
 
         End If
 
@@ -190,7 +190,7 @@ Partial Class PreferencesDialog
 
         GetButton11().Enabled = True
 
-        If e.Result = False Then DeviceModule.FrameBuilder.SetFlag(True) : Threading.Thread.Sleep(200) : DeviceModule.FrameBuilder.SetFlag(False)
+        If e.Result = False Then DeviceModule.CentralProxy.SetFlag(True) : Threading.Thread.Sleep(200) : DeviceModule.CentralProxy.SetFlag(False)
 
         GetButton1().Enabled = True
 
@@ -202,7 +202,7 @@ Partial Class PreferencesDialog
 
         GetButton1().Enabled = False
 
-        DeviceModule.FrameBuilder.SetFlag(False)
+        DeviceModule.CentralProxy.SetFlag(False)
 
         Me.Validate()
 
