@@ -223,7 +223,7 @@ Partial Module DeviceModule
         End Structure
 
         Public Delegate Sub ProgressHandler()
-        Public Delegate Sub IndexChangedHandler2(ByRef index As Integer, ByRef value As Integer)
+        Public Delegate Sub IndexChangedHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub ConnectedHandler(ByRef Value As Boolean)
         Public Delegate Sub GlobalSetHandler(ByRef value As Integer)
         Public Delegate Sub RowValueHandler(ByRef index As Integer, ByRef value As Integer)
@@ -273,7 +273,7 @@ Partial Module DeviceModule
             Public NewMelsecMap As Integer
         End Structure
 
-        Public Delegate Sub IndexChangedHandler(ByRef index As Integer, ByRef value As Integer)
+        Public Delegate Sub SourceValueChangedHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub DisplayValueHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub ErrorHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub MessageHandler(ByRef message As String)
@@ -494,7 +494,7 @@ Partial Module DeviceModule
             IsOpening = True
             _rmxStore.RaiseMapUpdated(map, status)
             ReleaseBusyState()
-            SendStatusRequest2()
+            RequestStatus()
             PollAllChannels()
             SyncConfiguration(map, status)
             IsOpening = True

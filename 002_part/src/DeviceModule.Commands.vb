@@ -6,7 +6,7 @@ Partial Module DeviceModule
 
 #Region "Events"
         Public Shared Event ValueChanged As IndexUpdateHandler
-        Public Shared Event SourceValueChanged As IndexChangedHandler
+        Public Shared Event SourceValueChanged As SourceValueChangedHandler
         Public Shared Event RowValueChanged As RowValueHandler
         Public Shared Event DisplayValueChanged As DisplayValueHandler
         Public Shared Custom Event Reloaded As ItemAddedHandler
@@ -20,7 +20,7 @@ Partial Module DeviceModule
                 If _reloaded IsNot Nothing Then _reloaded.Invoke(index, value)
             End RaiseEvent
         End Event
-        Public Shared Event IndexChanged As IndexChangedHandler2
+        Public Shared Event IndexChanged As IndexChangedHandler
         Public Shared Event CountChanged As CountChangedHandler
         Public Shared Event LevelChanged As ErrorHandler
         Public Shared Event StatusChanged As DataReceivedHandler

@@ -389,7 +389,7 @@ Partial Friend Module DeviceModule
         ''' Every reply is dispatched while the lock is held. A code 4 reply is followed by a 200 ms
         ''' pause before returning.
         ''' </summary>
-        Private Sub SendStatusRequest2()
+        Private Sub RequestStatus()
 
             Dim frame(1) As Byte
 

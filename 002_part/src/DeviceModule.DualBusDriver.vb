@@ -128,7 +128,7 @@ Partial Module DeviceModule
     End Class
 
     Private NotInheritable Class DualBusDriver
-        Inherits DeviceBase2
+        Inherits SxDriverBase
         Private WithEvents ComPort As New IO.Ports.SerialPort
         Private _frameCodec As New LogModule.PlainDumpLogger
         Private _currentRelay As Byte = 0
@@ -140,7 +140,7 @@ Partial Module DeviceModule
         Public Overrides Function SupportedBaudRates() As Object()
             Return New Object() {38400, 28800, 19200, 14400, 9600, 4800, 2400}
         End Function
-        Public Overrides Function Open2(com As String, baudrate As Integer) As Boolean
+        Public Overrides Function OpenPort(com As String, baudrate As Integer) As Boolean
             Dim cmd As CommandPacket
             If Interlocked.Read(IsRunning) = 0 Then
                 ComPort.Parity = IO.Ports.Parity.None
@@ -193,7 +193,7 @@ Partial Module DeviceModule
             End If
             Return CBool(Interlocked.Read(IsRunning))
         End Function
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             Dim cmd As CommandPacket
             If Interlocked.Read(IsRunning) = -1 Then
                 _scheduler.Stop()
@@ -334,7 +334,7 @@ Partial Module DeviceModule
     End Class
 
     Partial Private NotInheritable Class BasicDriver
-        Inherits DeviceBase2
+        Inherits SxDriverBase
         Private WithEvents ComPort As New IO.Ports.SerialPort()
         Private _readerThread As Thread
         Private _stopRequested As Boolean = False
@@ -347,7 +347,7 @@ Partial Module DeviceModule
         Public Overrides Function SupportedBaudRates() As Object()
             Return New Object() {19200, 9600, 4800, 2400}
         End Function
-        Public Overrides Function Open2(com As String, baudrate As Integer) As Boolean
+        Public Overrides Function OpenPort(com As String, baudrate As Integer) As Boolean
             If Interlocked.Read(IsRunning) = 0 Then
                 ComPort.Parity = IO.Ports.Parity.None
                 ComPort.DataBits = 8
@@ -378,7 +378,7 @@ Partial Module DeviceModule
                 End If
             End If
         End Function
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             If Interlocked.Read(IsRunning) = -1 Then
                 Interlocked.Exchange(IsRunning, False)
                 RaiseStateChanged(False)

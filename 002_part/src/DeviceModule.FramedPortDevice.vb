@@ -3,7 +3,7 @@ Imports System.Threading
 Partial Module DeviceModule
 
     Partial Private NotInheritable Class FramedPortDevice
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         ''' <summary>
         ''' Polls for two-byte status frames until IsRunning reads zero. A port exception is logged,

@@ -4,7 +4,7 @@ Imports System.Threading
 Partial Module DeviceModule
 
     Partial Private NotInheritable Class ContextPortDevice
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         Private Sub SendUpdate(ByVal e As ChannelUpdate)
             Dim buffer(1) As Byte
@@ -106,7 +106,7 @@ Partial Module DeviceModule
     End Class
 
     Private NotInheritable Class GeneralDriver
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         Private WithEvents ComPort As SerialPort = New SerialPort()
         Private _readerThread As Thread
@@ -120,7 +120,7 @@ Partial Module DeviceModule
             Return New Object() {115200, 57600, 38400, 28800, 19200, 14400, 9600, 4800, 2400}
         End Function
 
-        Public Overrides Function Open2(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public Overrides Function OpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
             ' Does nothing while already running. An empty port name or a zero baud rate leaves
             ' the driver stopped.
             If Interlocked.Read(IsRunning) = 0 Then
@@ -142,7 +142,7 @@ Partial Module DeviceModule
                         _readerThread = New Thread(AddressOf PollLoop)
                         _readerThread.IsBackground = True
                         ' Cleared before Start so the new loop does not see a stop left over from
-                        ' the last Close2.
+                        ' the last ClosePort.
                         Interlocked.Exchange(_isStopping, False)
                         _readerThread.Start()
                     Else
@@ -155,7 +155,7 @@ Partial Module DeviceModule
             Return Interlocked.Read(IsRunning) <> 0
         End Function
 
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             If Interlocked.Read(IsRunning) = -1 Then
                 Interlocked.Exchange(IsRunning, False)
                 RaiseStateChanged(False)
@@ -225,7 +225,7 @@ Partial Module DeviceModule
                 For channel As Byte = 0 To 2
                     If Enabled(channel) Then
                         For index As Byte = 0 To 111
-                            ' The stop flag is checked before each index, so Close2's Join waits
+                            ' The stop flag is checked before each index, so ClosePort's Join waits
                             ' for at most one query.
                             If Interlocked.Read(_isStopping) <> 0 Then
                                 Exit Sub
@@ -336,7 +336,7 @@ Partial Module DeviceModule
         End Sub
     End Class
 
-    Friend MustInherit Class DeviceBase2
+    Friend MustInherit Class SxDriverBase
         ''' <summary>
         ''' 128 indexes by 3 banks; Enabled and Scratch are sized to the same 3 banks.
         ''' </summary>
@@ -348,8 +348,8 @@ Partial Module DeviceModule
         Public Event ValueChanged As DriverDataHandler
         Public Event StateChanged As DriverStateHandler
 
-        Public MustOverride Function Open2(ByVal portName As String, ByVal baudRate As Integer) As Boolean
-        Public MustOverride Sub Close2()
+        Public MustOverride Function OpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public MustOverride Sub ClosePort()
         Public MustOverride Sub SetLevel(ByVal index As Byte, ByVal value As Byte, Optional ByVal channel As Byte = 0)
         Public MustOverride Function SupportedBaudRates() As Object()
 
@@ -378,7 +378,7 @@ Partial Module DeviceModule
     End Class
 
     Partial Private NotInheritable Class FramedPortDevice
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         Private WithEvents ComPort As SerialPort = New SerialPort()
         Private _codec As LogModule.PlainDumpLogger = New LogModule.PlainDumpLogger()
@@ -392,7 +392,7 @@ Partial Module DeviceModule
             Return New Object() {57600, 38400, 19200, 9600}
         End Function
 
-        Public Overrides Function Open2(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public Overrides Function OpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
             Dim update As CellUpdate
             If Interlocked.Read(IsRunning) = 0 Then
                 ComPort.Parity = Parity.None
@@ -432,7 +432,7 @@ Partial Module DeviceModule
             Return Interlocked.Read(IsRunning) <> 0
         End Function
 
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             Dim update As CellUpdate
             If Interlocked.Read(IsRunning) = -1 Then
                 ' The dispatcher is stopped first, so no queued frame can follow the closing mode
@@ -498,7 +498,7 @@ Partial Module DeviceModule
             SyncLock _syncRoot
                 Try
                     ' Row 126 becomes first byte 254, the select prefix, so the frame selects mode
-                    ' e._value And 1. Example: the 80 and 144 sent from Open2 both give mode 0.
+                    ' e._value And 1. Example: the 80 and 144 sent from OpenPort both give mode 0.
                     If e._row = 126 Then
                         Interlocked.Exchange(_currentMode, e._value And 1)
                     Else

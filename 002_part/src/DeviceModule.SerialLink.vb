@@ -5,7 +5,7 @@ Partial Module DeviceModule
 #Region " SPI Drivers "
 
     Partial Private NotInheritable Class BasicDriver
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
 #Region " Control Variables "
 
@@ -114,7 +114,7 @@ Partial Module DeviceModule
     ''' sends queued writes between reads.
     ''' </summary>
     Private NotInheritable Class SerialLink
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         ' Methods and Variables for serial interface control here
 
@@ -143,7 +143,7 @@ Partial Module DeviceModule
         ''' Returns False when the port name is empty, the baud rate is zero, or the probe fails.
         ''' When already running, it does not touch the port and also returns False.
         ''' </summary>
-        Public Overrides Function Open2(ByVal PortName As String, ByVal BaudRate As Integer) As Boolean
+        Public Overrides Function OpenPort(ByVal PortName As String, ByVal BaudRate As Integer) As Boolean
             If System.Threading.Interlocked.Read(IsRunning) = 0 Then
 
                 ' Open control port here
@@ -198,7 +198,7 @@ Partial Module DeviceModule
         ''' Acts only while running. Join blocks until PollLoop exits, which can take up to one read
         ''' timeout of about 1000 ms if the device stops answering.
         ''' </summary>
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             Dim ex1 As Exception
 
             If System.Threading.Interlocked.Read(IsRunning) = -1 Then

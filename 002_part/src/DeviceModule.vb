@@ -100,7 +100,7 @@ Partial Friend Module DeviceModule
         ''' Clears the running and enabled flags and reports not running; stored values and _history
         ''' are kept.
         ''' </summary>
-        Public Sub Reset2()
+        Public Sub ResetRunState()
             Interlocked.Exchange(_isRunning, False)
             Interlocked.Exchange(_isEnabled, False)
             Dim runHandler As RunStateChangedHandler = _runStateChanged
@@ -515,7 +515,7 @@ Partial Friend Module DeviceModule
     Friend NotInheritable Class HsxController
         Private WithEvents RMX As Commands
         Private WithEvents SX As BitStore
-        Private WithEvents SXDriver As DeviceBase2
+        Private WithEvents SXDriver As SxDriverBase
         Private _interfaceType As ProtocolTypes.InterfaceType
 
         Public Sub New()
@@ -525,7 +525,7 @@ Partial Friend Module DeviceModule
         End Sub
 
         Public Function GetDriverNames() As String()
-            Return DeviceBase2.PortNames()
+            Return SxDriverBase.PortNames()
         End Function
 
         Public Function GetDriverBaudRates() As Object
@@ -541,12 +541,12 @@ Partial Friend Module DeviceModule
                 If LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.ICM Then
                     RMX.SetErrorFlag(True)
                 Else
-                    ' Scratch is set before Open2 because SetupBusEvents reads it when the driver
+                    ' Scratch is set before OpenPort because SetupBusEvents reads it when the driver
                     ' reports its running state, to map each driver bus to a store bus.
                     SXDriver.Scratch(0) = CByte(My.Settings.HSXBus0)
                     SXDriver.Scratch(1) = CByte(My.Settings.HSXBus1)
                     SXDriver.Scratch(2) = CByte(My.Settings.HSXBus2)
-                    RMX.SetErrorFlag(SXDriver.Open2(My.Settings.HSXPort, My.Settings.HSXBaudRate))
+                    RMX.SetErrorFlag(SXDriver.OpenPort(My.Settings.HSXPort, My.Settings.HSXBaudRate))
                     ' A failed open is reported through Started (the SX tile shows its error state).
                     If Not RMX.GetErrorFlag() Then RMX.RaiseStarted()
                 End If
@@ -560,7 +560,7 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' The driver is replaced only while the RMX error flag is clear; ConnectDriver sets it to
-        ''' the Open2 result and Disconnect clears it. An interface type not listed below leaves
+        ''' the OpenPort result and Disconnect clears it. An interface type not listed below leaves
         ''' SXDriver Nothing. Each driver has three bus slots, and slots a type lacks are disabled.
         ''' </summary>
         Public Sub SetInterfaceType(ByVal value As ProtocolTypes.InterfaceType)
@@ -618,7 +618,7 @@ Partial Friend Module DeviceModule
         ''' </summary>
         Public Sub Disconnect()
             If SXDriver.GetIsRunning() = True Then
-                SXDriver.Close2()
+                SXDriver.ClosePort()
             End If
             RMX.SetErrorFlag(False)
         End Sub
@@ -742,7 +742,7 @@ Partial Friend Module DeviceModule
     End Class
 
     Partial Private NotInheritable Class ContextPortDevice
-        Inherits DeviceBase2
+        Inherits SxDriverBase
 
         Private WithEvents ComPort As SerialPort
         Private _codec As LogModule.PlainDumpLogger
@@ -767,7 +767,7 @@ Partial Friend Module DeviceModule
         ''' When already running, nothing is reopened and True is returned. ProbePort opens and
         ''' closes the port itself, so it is opened again here with the settings set above.
         ''' </summary>
-        Public Overrides Function Open2(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public Overrides Function OpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
             Dim update As ChannelUpdate
             If Interlocked.Read(IsRunning) = False Then
                 ComPort.Parity = Parity.None
@@ -814,7 +814,7 @@ Partial Friend Module DeviceModule
         ''' The running flag is cleared and StateChanged raised before waiting for the receive
         ''' thread; the port is closed only after that thread has ended.
         ''' </summary>
-        Public Overrides Sub Close2()
+        Public Overrides Sub ClosePort()
             Dim update As ChannelUpdate
             If Interlocked.Read(IsRunning) = True Then
                 _diagnosticSession.Stop()
