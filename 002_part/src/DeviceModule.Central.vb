@@ -341,7 +341,7 @@ Partial Module DeviceModule
         Public MustOverride Function ReadModuleList(ByRef modules() As Commands.CommandInfo) As Integer
         Public MustOverride Sub ClearAllChannels()
         Public MustOverride Function SendChannelName(ByVal channel As Integer, ByVal group As Byte, ByVal kind As Byte, ByVal name As String, Optional ByVal skipRelay As Boolean = False) As Boolean
-        Friend MustOverride Function GetChannelExtra(ByVal channel As Integer) As Byte
+        Friend MustOverride Function GetSxAddress(ByVal channel As Integer) As Byte
         Public MustOverride Property OutputEnabled() As Boolean
         Public MustOverride Function ReadChannelValue(ByVal target As Integer, ByRef data As Byte, Optional ByVal ur As Boolean = False, Optional ByVal autoAck As Boolean = False, Optional ByVal ackuring As Integer = 0) As Boolean
         Public MustOverride Function WriteChannelValue(ByVal target As Integer, ByRef data As Byte, ByVal ur As Boolean, Optional ByVal autoAck As Boolean = False, Optional ByVal ackuring As Integer = 0) As Boolean
@@ -418,11 +418,11 @@ Partial Module DeviceModule
         ''' </summary>
         Private _channels(9999) As ChannelState
         Private _channelIndexes(127) As Integer
-        Private _channelFlags(9999) As Boolean
+        Private _addressPending(9999) As Boolean
         ''' <summary>
         ''' 128 rows by 2 columns. ClosePort saves only column 1 of rows 0 to 111.
         ''' </summary>
-        Private _channelMatrix(127, 1) As Byte
+        Private _sxValues(127, 1) As Byte
         Private _lastActivity As DateTime = Now
         Private _syncLock As New Object
 
@@ -556,7 +556,7 @@ Partial Module DeviceModule
             ' If SaveRMX1 is off, status goes out as 112 zero bytes.
             If My.Settings.SaveRMX1 Then
                 For i = 0 To 111
-                    Interlocked.Exchange(status(i), _channelMatrix(i, 1))
+                    Interlocked.Exchange(status(i), _sxValues(i, 1))
                 Next
             End If
             _rmxStore.RaiseBlockUpdated(saved, status)

@@ -6,7 +6,7 @@ Partial Friend Module DeviceModule
 
 #Region "General Methods"
 
-        Private Sub SendChannelStateFrame(ByVal e As ChannelUpdate)
+        Private Sub PushLevelMid(ByVal e As ChannelUpdate)
 
             Dim pending As New Queue(Of Byte())
             Dim retries As Integer
@@ -24,15 +24,15 @@ Partial Friend Module DeviceModule
                 ' nothing is sent below.
                 If System.Threading.Interlocked.Exchange(_channels(e.Row).LevelMid, e.Column) <> e.Column Then
 
-                    ' Frame layout: 40, channel extra, low level, new mid level, high level. The
+                    ' Frame layout: 40, SX address, low level, new mid level, high level. The
                     ' device acknowledges by echoing all five bytes.
                     frame(0) = 40
-                    frame(1) = GetChannelExtra(e.Row)
+                    frame(1) = GetSxAddress(e.Row)
                     frame(2) = CByte(System.Threading.Interlocked.Read(_channels(e.Row).LevelLow))
                     frame(3) = CByte(e.Column)
                     frame(4) = CByte(System.Threading.Interlocked.Read(_channels(e.Row).LevelHigh))
 
-                    ' An extra of 0 means the channel has no device-side value yet, so nothing is
+                    ' An SX address of 0 means the channel has no device-side value yet, so nothing is
                     ' sent.
                     If frame(1) <> 0 Then
 
@@ -116,7 +116,7 @@ Partial Friend Module DeviceModule
         End Sub
 
 
-        Private Sub QueueChannelChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.LevelChanged
+        Private Sub QueueLevelHigh(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.LevelChanged
 
             If _rmxStore.GetTag(row) <> 0 Then
 
@@ -126,14 +126,14 @@ Partial Friend Module DeviceModule
 
                 update.Column = value
 
-                _dispatcher.Enqueue(AddressOf SendChannelStatusFrame, update)
+                _dispatcher.Enqueue(AddressOf PushLevelHigh, update)
 
             End If
 
         End Sub
 
 
-        Private Sub SendChannelStatusFrame(ByVal e As ChannelUpdate)
+        Private Sub PushLevelHigh(ByVal e As ChannelUpdate)
 
             Dim pending As New Queue(Of Byte())
             Dim retries As Integer
@@ -146,12 +146,12 @@ Partial Friend Module DeviceModule
 
             If _rmxStore.GetTag(e.Row) <> 0 Then
 
-                ' Same protocol as SendChannelStateFrame, but this one changes the high level. Low
+                ' Same protocol as PushLevelMid, but this one changes the high level. Low
                 ' and mid are taken from the stored channel state.
                 If System.Threading.Interlocked.Exchange(_channels(e.Row).LevelHigh, e.Column) <> e.Column Then
 
                     frame(0) = 40
-                    frame(1) = GetChannelExtra(e.Row)
+                    frame(1) = GetSxAddress(e.Row)
                     frame(2) = _channels(e.Row).LevelLow
                     frame(3) = _channels(e.Row).LevelMid
                     frame(4) = CByte(e.Column)
@@ -233,13 +233,13 @@ Partial Friend Module DeviceModule
         End Sub
 
 
-        Private Sub SetLevelValue(ByVal channel As Byte, ByVal value As Byte, ByVal kind As Byte) Handles _sxStore.StateNotified
+        Private Sub OnSxStateNotified(ByVal channel As Byte, ByVal value As Byte, ByVal kind As Byte) Handles _sxStore.StateNotified
 
             If kind = 1 Then
 
                 ' Only kind 1 is handled. Channels above 111 are stored but not forwarded,
-                ' matching the 0 To 111 range that ApplyIncomingFrame accepts.
-                If System.Threading.Interlocked.Exchange(_channelMatrix(channel, 1), value) <> value AndAlso channel <= 111 Then
+                ' matching the 0 To 111 range that WriteSxValue accepts.
+                If System.Threading.Interlocked.Exchange(_sxValues(channel, 1), value) <> value AndAlso channel <= 111 Then
 
                     Dim data(1) As Byte
 
@@ -247,7 +247,7 @@ Partial Friend Module DeviceModule
 
                     data(1) = value
 
-                    _dispatcher.Enqueue(AddressOf ApplyIncomingFrame, data)
+                    _dispatcher.Enqueue(AddressOf WriteSxValue, data)
 
                 End If
 
@@ -260,7 +260,7 @@ Partial Friend Module DeviceModule
         ''' data(0) is the channel and data(1) is the value. Channel 127 is not sent as a frame; it
         ''' switches output on or off instead.
         ''' </summary>
-        Private Sub ApplyIncomingFrame(ByVal data() As Byte)
+        Private Sub WriteSxValue(ByVal data() As Byte)
 
             Dim pending As New Queue(Of Byte())
             Dim retries As Integer = 0
@@ -726,14 +726,14 @@ Partial Friend Module DeviceModule
 
                 For i = 0 To 111
 
-                    If (System.Threading.Interlocked.Read(_channelMatrix(i, 1)) <> levels(i)) Then
+                    If (System.Threading.Interlocked.Read(_sxValues(i, 1)) <> levels(i)) Then
 
                         data(0) = CByte(i)
 
                         data(1) = levels(i)
 
 
-                        ApplyIncomingFrame(data)
+                        WriteSxValue(data)
 
                     End If
 
@@ -768,7 +768,7 @@ Partial Friend Module DeviceModule
 
                             update.Column = 0
 
-                            PushChannelExt(update)
+                            PushStateLow(update)
 
                             _rmxStore.SetWeight(update.Row, update.Column)
 
@@ -793,7 +793,7 @@ Partial Friend Module DeviceModule
 
                             update.Column = config(i, 2)
 
-                            PushChannelExv(update)
+                            PushStateHigh(update)
 
                             ' The command table is updated after each push whether or not the
                             ' device acknowledged it.
@@ -805,7 +805,7 @@ Partial Friend Module DeviceModule
 
                             update.Column = config(i, 3)
 
-                            PushChannelExqGroup(update)
+                            PushLevelLow(update)
 
                             _rmxStore.SetPriority(update.Row, update.Column)
 
@@ -815,7 +815,7 @@ Partial Friend Module DeviceModule
 
                             update.Column = config(i, 4)
 
-                            SendChannelStateFrame(update)
+                            PushLevelMid(update)
 
                             _rmxStore.SetCount(update.Row, update.Column)
 
@@ -825,7 +825,7 @@ Partial Friend Module DeviceModule
 
                             update.Column = config(i, 5)
 
-                            SendChannelStatusFrame(update)
+                            PushLevelHigh(update)
 
                             _rmxStore.SetOffset(update.Row, update.Column)
 
@@ -1146,7 +1146,7 @@ Partial Friend Module DeviceModule
 
 
         ''' <summary>
-        ''' _channels must have at least 10000 entries. Every channel with a nonzero extra is zeroed
+        ''' _channels must have at least 10000 entries. Every channel with a nonzero SX address is zeroed
         ''' first. A 2 s pause then separates that from the clear command.
         ''' </summary>
         Public Overrides Sub ClearAllChannels()
@@ -1192,21 +1192,21 @@ Partial Friend Module DeviceModule
 
             For i = 1 To 9999
 
-                If (_channels(i).Extra > 0) Then
+                If (_channels(i).SxAddress > 0) Then
 
                     cleared = True
 
                     update.Row = i
 
-                    PushChannelExt(update)
+                    PushStateLow(update)
 
-                    PushChannelExv(update)
+                    PushStateHigh(update)
 
-                    PushChannelExqGroup(update)
+                    PushLevelLow(update)
 
-                    SendChannelStateFrame(update)
+                    PushLevelMid(update)
 
-                    SendChannelStatusFrame(update)
+                    PushLevelHigh(update)
 
                 End If
 
@@ -1379,21 +1379,21 @@ Partial Friend Module DeviceModule
             ' pause.
             If kind = 31 Then
 
-                If _channels(channel).Extra > 0 Then
+                If _channels(channel).SxAddress > 0 Then
 
                     update.Row = channel
 
                     update.Column = 0
 
-                    PushChannelExt(update)
+                    PushStateLow(update)
 
-                    PushChannelExv(update)
+                    PushStateHigh(update)
 
-                    PushChannelExqGroup(update)
+                    PushLevelLow(update)
 
-                    SendChannelStateFrame(update)
+                    PushLevelMid(update)
 
-                    SendChannelStatusFrame(update)
+                    PushLevelHigh(update)
 
 
                     System.Threading.Thread.Sleep(500)
@@ -1470,15 +1470,15 @@ Partial Friend Module DeviceModule
         Private Sub MarkChannelDirty(ByRef channel As Integer)
 
 
-            ' While output is off, nothing is queued; the channel is only marked in _channelFlags.
+            ' While output is off, nothing is queued; the channel is only marked in _addressPending.
             If (OutputEnabled = True) Then
 
-                _dispatcher.Enqueue(AddressOf GetChannelExtra, channel)
+                _dispatcher.Enqueue(AddressOf GetSxAddress, channel)
 
 
             Else
 
-                _channelFlags(channel) = True
+                _addressPending(channel) = True
 
             End If
 
@@ -1491,7 +1491,7 @@ Partial Friend Module DeviceModule
 #Region "Entri"
 
 
-        Friend Overrides Function GetChannelExtra(ByVal channel As Integer) As Byte
+        Friend Overrides Function GetSxAddress(ByVal channel As Integer) As Byte
 
             Dim match As Boolean
 
@@ -1509,9 +1509,9 @@ Partial Friend Module DeviceModule
             pending = New Queue(Of Byte())
 
 
-            ' A nonzero cached extra is returned without any device traffic. Only a zero extra
+            ' A nonzero cached SX address is returned without any device traffic. Only a zero address
             ' triggers a query.
-            If (_channels(channel).Extra = 0) Then
+            If (_channels(channel).SxAddress = 0) Then
 
                 ReDim frame(2)
 
@@ -1519,7 +1519,7 @@ Partial Friend Module DeviceModule
 
 
                 ' Query 0x20 with the channel's high and low bytes. The answer is the code 32
-                ' reply echoing those two bytes, with the extra in byte 3.
+                ' reply echoing those two bytes, with the SX address in byte 3.
                 frame(0) = &H20
 
                 frame(1) = HighByte(channel)
@@ -1603,7 +1603,7 @@ Partial Friend Module DeviceModule
 
                     Else
 
-                        QueryChannel(channel, result)
+                        PushCachedState(channel, result)
 
                     End If
 
@@ -1617,14 +1617,14 @@ Partial Friend Module DeviceModule
                 Else
 
                     ' With output off, no query is sent. The channel is flagged and 0 is returned.
-                    _channelFlags(channel) = True
+                    _addressPending(channel) = True
 
                 End If
 
 
             Else
 
-                Return CByte(System.Threading.Interlocked.Read(_channels(channel).Extra))
+                Return CByte(System.Threading.Interlocked.Read(_channels(channel).SxAddress))
 
             End If
 

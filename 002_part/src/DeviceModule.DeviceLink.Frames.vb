@@ -245,9 +245,9 @@ Partial Friend Module DeviceModule
                     Me._rmxStore.WriteGlobalCounter(frame(1))
                 Case 6
                     ' Only entries with frame(1) = 1 are stored, so this writes column 1 of
-                    ' _channelMatrix only.
-                    If frame(1) = 1 AndAlso UBound(frame) >= 3 AndAlso frame(2) <= UBound(Me._channelMatrix, 1) AndAlso frame(1) <= UBound(Me._channelMatrix, 2) Then
-                        Interlocked.Exchange(Me._channelMatrix(frame(2), frame(1)), frame(3))
+                    ' _sxValues only.
+                    If frame(1) = 1 AndAlso UBound(frame) >= 3 AndAlso frame(2) <= UBound(Me._sxValues, 1) AndAlso frame(1) <= UBound(Me._sxValues, 2) Then
+                        Interlocked.Exchange(Me._sxValues(frame(2), frame(1)), frame(3))
                         Me._sxStore.SetState(frame(2), frame(1), frame(3))
                     End If
                 Case 8
@@ -285,26 +285,26 @@ Partial Friend Module DeviceModule
                         Exit Select
                     End If
                     channel = Me.ComputeSlotIndex(frame(1), frame(2))
-                    If Not Me.IsChannelSlot(channel) OrElse channel > UBound(Me._channelFlags) OrElse frame(3) > UBound(Me._channelIndexes) Then
+                    If Not Me.IsChannelSlot(channel) OrElse channel > UBound(Me._addressPending) OrElse frame(3) > UBound(Me._channelIndexes) Then
                         Exit Select
                     End If
-                    ' Mode and limit both zero unlinks the channel by clearing its Extra and the
+                    ' Mode and limit both zero unlinks the channel by clearing its SxAddress and the
                     ' address entry frame(3). Otherwise the entry of its old address is cleared
                     ' while it still names this channel, and that address is pointed at this
                     ' channel, so commands 36 and 40, which carry only the address, can find it.
                     If frame(4) = 0 AndAlso frame(5) = 0 Then
-                        Interlocked.Exchange(Me._channels(channel).Extra, 0)
+                        Interlocked.Exchange(Me._channels(channel).SxAddress, 0)
                         Interlocked.Exchange(Me._channelIndexes(frame(3)), 0)
                         Me._rmxStore.SetLink(channel, 0)
                     Else
 
-                        Interlocked.CompareExchange(Me._channelIndexes(Me._channels(channel).Extra), 0, channel)
-                        Interlocked.Exchange(Me._channels(channel).Extra, frame(3))
+                        Interlocked.CompareExchange(Me._channelIndexes(Me._channels(channel).SxAddress), 0, channel)
+                        Interlocked.Exchange(Me._channels(channel).SxAddress, frame(3))
                         Interlocked.Exchange(Me._channels(channel).Mode, frame(4))
-                        Interlocked.Exchange(Me._channels(channel).Flags, frame(5))
+                        Interlocked.Exchange(Me._channels(channel).Limit, frame(5))
 
                         Interlocked.Exchange(Me._channelIndexes(frame(3)), channel)
-                        Me._channelFlags(channel) = False
+                        Me._addressPending(channel) = False
                         Me._rmxStore.SetTag(channel, frame(4))
                         Me._rmxStore.SetLink(channel, frame(3))
                     End If
@@ -318,7 +318,7 @@ Partial Friend Module DeviceModule
                     If Interlocked.Read(Me._channelIndexes(frame(1))) > 0 Then
                         ' A StateLow above the channel's Limit is dropped along with its
                         ' StateHigh, without any notice.
-                        If Interlocked.Read(Me._channels(Interlocked.Read(Me._channelIndexes(frame(1)))).Flags) >= frame(2) Then
+                        If Interlocked.Read(Me._channels(Interlocked.Read(Me._channelIndexes(frame(1)))).Limit) >= frame(2) Then
                             Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).StateLow, frame(2))
                             Interlocked.Exchange(Me._channels(Me._channelIndexes(frame(1))).StateHigh, frame(3))
 
@@ -399,13 +399,13 @@ Partial Friend Module DeviceModule
         ''' Copies row and value now and leaves the work to the dispatcher thread. Rows for which
         ''' GetTag is false are ignored.
         ''' </summary>
-        Private Sub QueueChannelIndex(ByRef row As Integer, ByRef value As Integer) Handles _rmxStore.StatusChanged
+        Private Sub QueueStateLow(ByRef row As Integer, ByRef value As Integer) Handles _rmxStore.StatusChanged
             If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExt), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushStateLow), update)
             End If
         End Sub
         ''' <summary>
@@ -413,7 +413,7 @@ Partial Friend Module DeviceModule
         ''' cache is swapped before sending, so an unchanged value sends nothing, and repeating a
         ''' value whose send failed does not resend it.
         ''' </summary>
-        Private Sub PushChannelExt(ByVal update As ChannelUpdate)
+        Private Sub PushStateLow(ByVal update As ChannelUpdate)
             Dim request(3), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
             If Me._rmxStore.GetTag(update.Row) Then
@@ -421,7 +421,7 @@ Partial Friend Module DeviceModule
                 If Interlocked.Exchange(Me._channels(update.Row).StateLow, update.Column) <> update.Column Then
 
                     request(0) = 36
-                    request(1) = Me.GetChannelExtra(update.Row)
+                    request(1) = Me.GetSxAddress(update.Row)
                     request(2) = update.Column
                     request(3) = Interlocked.Read(Me._channels(update.Row).StateHigh)
 
@@ -551,26 +551,26 @@ Partial Friend Module DeviceModule
 
             Return data
         End Function
-        Private Sub QueueChannelExpValue(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.SessionChanged
+        Private Sub QueueStateHigh(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.SessionChanged
             If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExv), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushStateHigh), update)
             End If
         End Sub
         ''' <summary>
-        ''' Same exchange as PushChannelExt, but for StateHigh, with the cached StateLow sent
+        ''' Same exchange as PushStateLow, but for StateHigh, with the cached StateLow sent
         ''' alongside.
         ''' </summary>
-        Private Sub PushChannelExv(ByVal update As ChannelUpdate)
+        Private Sub PushStateHigh(ByVal update As ChannelUpdate)
             Dim request(3), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
             If Me._rmxStore.GetTag(update.Row) Then
                 If Interlocked.Exchange(Me._channels(update.Row).StateHigh, update.Column) <> update.Column Then
                     request(0) = 36
-                    request(1) = Me.GetChannelExtra(update.Row)
+                    request(1) = Me.GetSxAddress(update.Row)
                     request(2) = Interlocked.Read(Me._channels(update.Row).StateLow)
                     request(3) = update.Column
                     If request(1) = 0 Then
@@ -615,27 +615,27 @@ Partial Friend Module DeviceModule
                 End If
             End If
         End Sub
-        Private Sub QueueChannelByteChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.IndexChanged
+        Private Sub QueueLevelLow(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.IndexChanged
             If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushChannelExqGroup), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushLevelLow), update)
             End If
         End Sub
         ''' <summary>
         ''' Command 40 carries three level bytes. Only LevelLow comes from the update, the other two
         ''' come from the cache, and all five request bytes must echo back.
         ''' </summary>
-        Private Sub PushChannelExqGroup(ByVal update As ChannelUpdate)
+        Private Sub PushLevelLow(ByVal update As ChannelUpdate)
             Dim request(4), reply() As Byte, mismatches As Integer, matched As Boolean, pending As Queue(Of Byte())
             pending = New Queue(Of Byte()) : ReDim reply(20) : mismatches = 0
             If Me._rmxStore.GetTag(update.Row) Then
 
                 If Interlocked.Exchange(Me._channels(update.Row).LevelLow, update.Column) <> update.Column Then
                     request(0) = 40
-                    request(1) = Me.GetChannelExtra(update.Row)
+                    request(1) = Me.GetSxAddress(update.Row)
 
                     request(2) = update.Column
                     request(3) = Interlocked.Read(Me._channels(update.Row).LevelMid)
@@ -684,13 +684,13 @@ Partial Friend Module DeviceModule
                 End If
             End If
         End Sub
-        Private Sub QueueChannelDataChange(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.CountChanged
+        Private Sub QueueLevelMid(ByRef row As Integer, ByRef value As Byte) Handles _rmxStore.CountChanged
             If Me._rmxStore.GetTag(row) Then
                 Dim update As ChannelUpdate
                 update = New ChannelUpdate
                 update.Row = row
                 update.Column = value
-                Me._dispatcher.Enqueue(New ContextCallback(AddressOf SendChannelStateFrame), update)
+                Me._dispatcher.Enqueue(New ContextCallback(AddressOf PushLevelMid), update)
             End If
         End Sub
 

@@ -7,7 +7,7 @@ Partial Friend Module DeviceModule
 
         ' ACK => byte 36
         ' NAK => byte 255 = CMD unknown
-        Private Sub QueryChannel(ByVal target As Integer, ByVal ch As Byte)
+        Private Sub PushCachedState(ByVal target As Integer, ByVal ch As Byte)
             Dim dataout() As Byte
             Dim datain() As Byte
             Dim i As Byte
@@ -118,7 +118,7 @@ Partial Friend Module DeviceModule
                 Do
                     Select Case ReadFrame(datain, 2000)
                         Case &H24
-                            ' Unlike QueryChannel, the echo itself is also handed to DispatchFrame
+                            ' Unlike PushCachedState, the echo itself is also handed to DispatchFrame
                             ' before it is compared.
                             DispatchFrame(datain)
                             ACK = True
@@ -244,11 +244,11 @@ Partial Friend Module DeviceModule
             End SyncLock
             If value Then
                 ' This runs after _syncLock is released. A True Boolean widens to -1, so indices
-                ' 1-9999 that are flagged each get GetChannelExtra queued, and _channelFlags needs at
+                ' 1-9999 that are flagged each get GetSxAddress queued, and _addressPending needs at
                 ' least 10000 entries.
                 For i = 1 To 9999
-                    If Interlocked.Read(_channelFlags(i)) = -1 Then
-                        _dispatcher.Enqueue(AddressOf GetChannelExtra, i)
+                    If Interlocked.Read(_addressPending(i)) = -1 Then
+                        _dispatcher.Enqueue(AddressOf GetSxAddress, i)
                     End If
                 Next
             End If
@@ -276,7 +276,7 @@ Partial Friend Module DeviceModule
                 dataout(4) = &H8
             End If
             If autoAck Then
-                dataout(1) = GetChannelExtra(ackuring)
+                dataout(1) = GetSxAddress(ackuring)
                 ' Here autoAck overrides ur, so the command is 0x0B whether ur is set or not.
                 dataout(4) = &HB
             Else
@@ -362,7 +362,7 @@ Partial Friend Module DeviceModule
                 dataout(4) = &H4
             End If
             If autoAck Then
-                dataout(1) = GetChannelExtra(ackuring)
+                dataout(1) = GetSxAddress(ackuring)
                 ' Adding 1 keeps the ur distinction, giving 5 or 7.
                 dataout(4) += 1
             Else
@@ -508,12 +508,12 @@ Partial Friend Module DeviceModule
 
         Friend Structure ChannelState
             Public Mode As Byte
-            Public Flags As Byte
+            Public Limit As Byte
             Public LevelLow As Byte
             Public LevelMid As Byte
             Public LevelHigh As Byte
             Public StateLow As Byte
-            Public Extra As Byte
+            Public SxAddress As Byte
             Public StateHigh As Byte
         End Structure
 
