@@ -407,7 +407,7 @@ Partial Module DeviceModule
         Private WithEvents _rmxStore As Commands = AppState.GetRmxStore()
         Private WithEvents _sxStore As New BitStore
         Private WithEvents _comPort As New SerialPort
-        Private _busyFlag As Boolean = False
+        Private _watchdogEnabled As Boolean = False
         Private _logger As New LogModule.PacketDecoder
         Private _statusBlock As New LicenseModule.LicenseValidator
         Private _pollThread As Thread
@@ -443,7 +443,7 @@ Partial Module DeviceModule
                 ' RTS raised.
                 _comPort.StopBits = StopBits.Two
                 _comPort.RtsEnable = True
-                _busyFlag = My.Settings.RMXWatchDog
+                _watchdogEnabled = My.Settings.RMXWatchDog
                 _logger.LogText(StringDecoder.DecodeString(2001847261) & _comPort.PortName & StringDecoder.DecodeString(2001847288) & CStr(_comPort.BaudRate) & StringDecoder.DecodeString(2001847271))
                 _comPort.Open()
             Catch ex As Exception
@@ -493,7 +493,7 @@ Partial Module DeviceModule
             ' start-up returns at once.
             IsOpening = True
             _rmxStore.RaiseMapUpdated(map, status)
-            ReleaseBusyState()
+            EnableWatchdog()
             RequestStatus()
             PollAllChannels()
             SyncConfiguration(map, status)
@@ -518,8 +518,8 @@ Partial Module DeviceModule
             If My.Settings.StopOnDisconnect Then
                 SetPowerState(False)
             End If
-            ' The idle command, and the optional power-off, are sent while the port is still open.
-            SendIdleCommand()
+            ' The watchdog-off command, and the optional power-off, are sent while the port is still open.
+            DisableWatchdog()
             IsOpening = False
             _pollThread = Nothing
             FlushReceiveBuffer()

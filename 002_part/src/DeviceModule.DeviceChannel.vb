@@ -39,7 +39,7 @@ Partial Module DeviceModule
                 Threading.Interlocked.Exchange(_isActive, True)
                 SetRunning(True)
                 Transport.SetBusyFlag(True)
-                Threading.Interlocked.Exchange(_isPolling, False)
+                Threading.Interlocked.Exchange(_watchdogEnabled, False)
 
                 WatchdogTimer.Start()
                 _dispatcher.Start()
@@ -65,7 +65,7 @@ Partial Module DeviceModule
             ' Clearing the running flag before closing the port lets ReadLoop leave its loop.
             ' Disconnect can also run on the reader thread, through ProcessFrame.
             Call SetRunning(False)
-            Threading.Interlocked.Exchange(_isPolling, False)
+            Threading.Interlocked.Exchange(_watchdogEnabled, False)
             WatchdogTimer.Stop()
 
             If Threading.Interlocked.Read(_dataReceiving) = True Then
@@ -170,9 +170,9 @@ Partial Module DeviceModule
             End Select
         End Sub
         Private Sub CheckTimeout()
-            ' Only while polling, and only after 5000 ms with no frame, good or bad, the address,
+            ' Only while the watchdog is on, and only after 5000 ms with no frame, good or bad, the address,
             ' busy flag and both channels are reset and automatic mode is turned off.
-            If _isPolling AndAlso _lastActivity.AddMilliseconds(5000) < Now Then
+            If _watchdogEnabled AndAlso _lastActivity.AddMilliseconds(5000) < Now Then
                 _currentAddress = 0
                 _isBusy = False
                 _channelEnabled(0) = False
@@ -268,8 +268,8 @@ Partial Module DeviceModule
                         Select Case frame(2)
                             Case &H80 : Settings.SetAutomatic(True)
                             Case &H40 : Settings.SetAutomatic(False)
-                            Case 4 : _isPolling = True
-                            Case 2 : _isPolling = False
+                            Case 4 : _watchdogEnabled = True
+                            Case 2 : _watchdogEnabled = False
                             Case &H20 : SendPart(frame(1))
                         End Select
                         ForwardPollRefresh(Nothing)
@@ -383,7 +383,7 @@ Partial Module DeviceModule
         ''' watchdog.
         ''' </summary>
         Private Sub ForwardPollRefresh(ByVal state As Object)
-            SendFrame(New Byte() {4, CByte((Transport.ReadGlobalCounter() And &HEF) Or If(_isPolling, &H10, 0))})
+            SendFrame(New Byte() {4, CByte((Transport.ReadGlobalCounter() And &HEF) Or If(_watchdogEnabled, &H10, 0))})
         End Sub
         ''' <summary>
         ''' Refuses a request with code 1 and the reason: 15 for a bad checksum, 255 otherwise.

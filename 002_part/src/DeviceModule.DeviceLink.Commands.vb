@@ -451,7 +451,7 @@ Partial Friend Module DeviceModule
 #Region "Special Calls"
 
 
-        Private Sub ReleaseBusyState()
+        Private Sub EnableWatchdog()
 
 
             Dim reply() As Byte
@@ -461,7 +461,7 @@ Partial Friend Module DeviceModule
 
             ' The flag counts as set when it reads as -1, which is the numeric value Visual Basic
             ' gives to True.
-            If System.Threading.Interlocked.Read(_busyFlag) = -1 Then
+            If System.Threading.Interlocked.Read(_watchdogEnabled) = -1 Then
 
                 ReDim frame(2)
 
@@ -491,14 +491,14 @@ Partial Friend Module DeviceModule
                             Case 4
 
                                 ' Bit 0x10 of the status byte in a code 4 reply decides whether
-                                ' the busy flag stays set.
+                                ' the watchdog stays enabled.
                                 If (reply(1) And &H10) = &H10 Then
 
-                                    System.Threading.Interlocked.Exchange(_busyFlag, True)
+                                    System.Threading.Interlocked.Exchange(_watchdogEnabled, True)
 
                                 Else
 
-                                    System.Threading.Interlocked.Exchange(_busyFlag, False)
+                                    System.Threading.Interlocked.Exchange(_watchdogEnabled, False)
 
                                 End If
 
@@ -536,10 +536,10 @@ Partial Friend Module DeviceModule
 
 
         ''' <summary>
-        ''' Sends command 3, subcode 2, and only while the busy flag is set. Callers use it before
+        ''' Sends command 3, subcode 2, and only while the watchdog is enabled. Callers use it before
         ''' long-running commands.
         ''' </summary>
-        Private Sub SendIdleCommand()
+        Private Sub DisableWatchdog()
 
 
             Dim reply() As Byte
@@ -547,7 +547,7 @@ Partial Friend Module DeviceModule
             Dim frame() As Byte
 
 
-            If System.Threading.Interlocked.Read(_busyFlag) = -1 Then
+            If System.Threading.Interlocked.Read(_watchdogEnabled) = -1 Then
 
                 ReDim frame(2)
 
@@ -629,7 +629,7 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' Each unit (0 and 1) is polled under its own lock, so other senders can get in between
-        ''' the two polls. The busy state is rechecked once both are done.
+        ''' the two polls. The watchdog is enabled again once both are done.
         ''' </summary>
         Private Sub PollAllChannels()
 
@@ -644,7 +644,7 @@ Partial Friend Module DeviceModule
             frame(2) = &H20
 
 
-            SendIdleCommand()
+            DisableWatchdog()
 
             For i As Byte = 0 To 1
 
@@ -698,7 +698,7 @@ Partial Friend Module DeviceModule
 
             Next
 
-            ReleaseBusyState()
+            EnableWatchdog()
 
 
         End Sub
@@ -1045,7 +1045,7 @@ Partial Friend Module DeviceModule
             frame(1) = &H2
 
 
-            SendIdleCommand()
+            DisableWatchdog()
 
 
             SyncLock _syncLock
@@ -1136,7 +1136,7 @@ Partial Friend Module DeviceModule
             End SyncLock
 
 
-            ReleaseBusyState()
+            EnableWatchdog()
 
 
             Return count
@@ -1187,7 +1187,7 @@ Partial Friend Module DeviceModule
             frame(4) = &H1F
 
 
-            SendIdleCommand()
+            DisableWatchdog()
 
 
             For i = 1 To 9999
@@ -1250,7 +1250,7 @@ Partial Friend Module DeviceModule
                             Else
 
                                 ' This exit, and the one on code 255, leave without calling
-                                ' ReleaseBusyState.
+                                ' EnableWatchdog.
                                 Exit Sub
 
                             End If
@@ -1306,7 +1306,7 @@ Partial Friend Module DeviceModule
             End SyncLock
 
 
-            ReleaseBusyState()
+            EnableWatchdog()
 
 
         End Sub
@@ -1372,7 +1372,7 @@ Partial Friend Module DeviceModule
             frame(4) = kind
 
 
-            SendIdleCommand()
+            DisableWatchdog()
 
 
             ' For kind 31, any stored levels are zeroed on the device first, followed by a 500 ms
@@ -1421,7 +1421,7 @@ Partial Friend Module DeviceModule
                             DispatchFrame(reply)
 
                             ' Error and abort replies return False without calling
-                            ' ReleaseBusyState.
+                            ' EnableWatchdog.
                             Return False
 
 
@@ -1459,7 +1459,7 @@ Partial Friend Module DeviceModule
             End SyncLock
 
 
-            ReleaseBusyState()
+            EnableWatchdog()
 
             Return True
 

@@ -44,7 +44,7 @@ Partial Friend Module DeviceModule
                 ' so polls go out every 3 seconds regardless of traffic.
                 If Now > _lastActivity.AddSeconds(3) Then
 
-                    If Interlocked.Read(_busyFlag) = True Then
+                    If Interlocked.Read(_watchdogEnabled) = True Then
                         SyncLock _syncLock
                             Me.SendFrame(statusRequest, False)
                             _lastActivity = Now
@@ -76,7 +76,7 @@ Partial Friend Module DeviceModule
                             Loop Until idleCount >= 1000
                         End SyncLock
                     Else
-                        ' With _busyFlag clear, no poll is sent, but the 3-second timer is still
+                        ' With _watchdogEnabled clear, no poll is sent, but the 3-second timer is still
                         ' rearmed.
                         _lastActivity = Now
                     End If

@@ -287,8 +287,8 @@ Partial Friend Module DeviceModule
             dataout(5) = data
 
 
-            ' SendIdleCommand runs before the lock is taken.
-            SendIdleCommand()
+            ' DisableWatchdog runs before the lock is taken.
+            DisableWatchdog()
 
             SyncLock _syncLock
                 SendFrame(dataout, False)
@@ -373,7 +373,7 @@ Partial Friend Module DeviceModule
             dataout(5) = data
 
 
-            SendIdleCommand()
+            DisableWatchdog()
 
             SyncLock _syncLock
                 SendFrame(dataout, False)
@@ -451,7 +451,7 @@ Partial Friend Module DeviceModule
             End If
             dataout(5) = 0
 
-            SendIdleCommand()
+            DisableWatchdog()
 
             SyncLock _syncLock
                 _logger.LogText(StringDecoder.DecodeString(2001848111))
@@ -538,7 +538,7 @@ Partial Friend Module DeviceModule
         Private _isBusy As Boolean
         Private _dataReceiving As Boolean
         Private _lastActivity As Date
-        Private _isPolling As Boolean = False
+        Private _watchdogEnabled As Boolean = False
         Private _syncLock As Object = New Object
 
         Public Sub New()
