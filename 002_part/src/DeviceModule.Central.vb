@@ -259,18 +259,18 @@ Partial Module DeviceModule
         ''' Title stays Nothing until GetTagName or SetTagName fills it for that index.
         ''' </summary>
         Friend Structure Record
-            Public Groups As Integer
-            Public Index As Integer
+            Public Tag As Integer
+            Public Code As Integer
             Public Page As Integer
             Public Row As Integer
             Public DIn As Integer
             Public AutoArm As Integer
-            Public Signal As Integer
+            Public Link As Integer
             Public Value As Integer
             Public Flags As Integer
             Public Title As String
-            Public GraphAxis As Integer
-            Public NewMelsecMap As Integer
+            Public Level As Integer
+            Public Group As Integer
         End Structure
 
         Public Delegate Sub SourceValueChangedHandler(ByRef index As Integer, ByRef value As Integer)

@@ -273,10 +273,10 @@ Partial Module DeviceModule
                 id = CInt(row(0))
                 _records(id).Title = CStr(row(3))
                 _records(id).Flags = CInt(row(1))
-                _records(id).Groups = CInt(row(17))
-                _records(id).Index = CInt(row(2))
-                _records(id).GraphAxis = CInt(row(4))
-                _records(id).NewMelsecMap = CInt(row(5))
+                _records(id).Tag = CInt(row(17))
+                _records(id).Code = CInt(row(2))
+                _records(id).Level = CInt(row(4))
+                _records(id).Group = CInt(row(5))
                 ' Ids and names are added in pairs, so position k in _categoryIds(i) and
                 ' _categoryNames(i) always refers to the same record.
                 _categoryIds(1).Add(id)
@@ -375,22 +375,22 @@ Partial Module DeviceModule
         End Sub
 
         Public Function GetLevel(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).GraphAxis))
+            Return CInt(Interlocked.Read(_records(index).Level))
         End Function
 
         ''' <summary>
         ''' Unlike the setters below, this raises no event and does not check for a change.
         ''' </summary>
         Public Sub SetLevel(ByVal index As Integer, ByVal value As Integer)
-            Interlocked.Exchange(_records(index).GraphAxis, value)
+            Interlocked.Exchange(_records(index).Level, value)
         End Sub
 
         Public Function GetGroup(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).NewMelsecMap))
+            Return CInt(Interlocked.Read(_records(index).Group))
         End Function
 
         Public Sub SetGroup(ByVal index As Integer, ByVal value As Integer)
-            Interlocked.Exchange(_records(index).NewMelsecMap, value)
+            Interlocked.Exchange(_records(index).Group, value)
         End Sub
 
         ''' <summary>
@@ -527,7 +527,7 @@ Partial Module DeviceModule
         End Sub
 
         Public Function GetLink(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).Signal))
+            Return CInt(Interlocked.Read(_records(index).Link))
         End Function
 
         Public Sub SetLink(ByVal index As Integer, ByVal value As Integer)
@@ -535,8 +535,8 @@ Partial Module DeviceModule
             Dim change As CellChange
             ' Read before the exchange, because clearing the reverse slot needs the link being
             ' replaced.
-            oldLink = Interlocked.Read(_records(index).Signal)
-            If Interlocked.Exchange(_records(index).Signal, value) <> value Then
+            oldLink = Interlocked.Read(_records(index).Link)
+            If Interlocked.Exchange(_records(index).Link, value) <> value Then
                 ' The old link's reverse slot is cleared while it still names this record, and a
                 ' nonzero link points its slot at this record. For example, SetLink(7, 42) makes
                 ' GetParentLink(42) return 7, and a later SetLink(7, 43) makes it return 0.
@@ -563,7 +563,7 @@ Partial Module DeviceModule
         End Function
 
         Public Function GetTag(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).Groups))
+            Return CInt(Interlocked.Read(_records(index).Tag))
         End Function
 
         ''' <summary>
@@ -571,16 +571,16 @@ Partial Module DeviceModule
         ''' entry exists the code keeps its old value, and a non-numeric entry makes CInt throw.
         ''' </summary>
         Public Sub SetTag(ByVal index As Integer, ByVal value As Integer)
-            If Interlocked.Exchange(_records(index).Groups, value) <> value Then
+            If Interlocked.Exchange(_records(index).Tag, value) <> value Then
                 Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
                 If code IsNot Nothing Then
-                    _records(index).Index = CInt(code)
+                    _records(index).Code = CInt(code)
                 End If
             End If
         End Sub
 
         Public Function GetCode(ByVal index As Integer) As Integer
-            Return CInt(Interlocked.Read(_records(index).Index))
+            Return CInt(Interlocked.Read(_records(index).Code))
         End Function
 
     End Class
