@@ -309,24 +309,24 @@ Partial Module DeviceModule
         ''' Each override in RmxProxy passes its arguments unchanged to CentralLink and returns its
         ''' result.
         ''' </summary>
-        Public Overrides Function TryHandleCommand(ByVal Addr As Integer, ByVal Ch As Byte, ByVal Adr As Byte, ByVal Txt As String, ByVal SingleBit As Boolean) As Boolean
-            Return CentralLink.SendChannelName(Addr, Ch, Adr, Txt, SingleBit)
+        Public Overrides Function TryHandleCommand(ByVal address As Integer, ByVal command As Byte, ByVal parameter As Byte, ByVal text As String, ByVal force As Boolean) As Boolean
+            Return CentralLink.SendChannelName(address, command, parameter, text, force)
         End Function
 
         Public Overrides Sub OnIdle()
             CentralLink.ClearAllChannels()
         End Sub
 
-        Public Overrides Function ReadChannels(ByRef ADInfoAvail() As Commands.CommandInfo) As Integer
-            Return CentralLink.ReadModuleList(ADInfoAvail)
+        Public Overrides Function ReadChannels(ByRef channels() As Commands.CommandInfo) As Integer
+            Return CentralLink.ReadModuleList(channels)
         End Function
 
-        Public Overrides Function TryReadData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal SetLow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
-            Return CentralLink.ReadChannelValue(RMXNo, SourceRMXNo, SetLow0, SetLow1, SourceLine)
+        Public Overrides Function TryReadData(ByVal address As Integer, ByRef data As Byte, ByVal wait As Boolean, ByVal quiet As Boolean, ByVal retries As Integer) As Boolean
+            Return CentralLink.ReadChannelValue(address, data, wait, quiet, retries)
         End Function
 
-        Public Overrides Function TryWriteData(ByVal RMXNo As Integer, ByRef SourceRMXNo As Byte, ByVal Setlow0 As Boolean, ByVal SetLow1 As Boolean, ByVal SourceLine As Integer) As Boolean
-            Return CentralLink.WriteChannelValue(RMXNo, SourceRMXNo, Setlow0, SetLow1, SourceLine)
+        Public Overrides Function TryWriteData(ByVal address As Integer, ByRef data As Byte, ByVal wait As Boolean, ByVal quiet As Boolean, ByVal retries As Integer) As Boolean
+            Return CentralLink.WriteChannelValue(address, data, wait, quiet, retries)
         End Function
 
         Public Overrides Function TryHandleFrame(ByRef config As ConfigTypes.ChannelConfig, ByVal force As Boolean) As Boolean
@@ -378,7 +378,7 @@ Partial Module DeviceModule
             CentralLink.OutputEnabled = value
         End Sub
 
-        Public Property CU_SolMarchaRMX() As Boolean
+        Public Property OutputEnabled() As Boolean
             Get
                 Return CentralLink.OutputEnabled
             End Get
@@ -387,15 +387,15 @@ Partial Module DeviceModule
             End Set
         End Property
 
-        Public Sub SetAutomatic(ByVal value As Boolean)
+        Public Sub SetOutputEnabled(ByVal value As Boolean)
             CentralLink.OutputEnabled = value
         End Sub
 
-        Public Sub Process(ByVal mode As Integer)
+        Public Sub ConnectSxInterface(ByVal mode As Integer)
             ErrorWatcher.ConnectDriver()
         End Sub
 
-        Public Sub ProcessError(ByVal mode As Integer)
+        Public Sub DisconnectSxInterface(ByVal mode As Integer)
             ErrorWatcher.Disconnect()
         End Sub
 

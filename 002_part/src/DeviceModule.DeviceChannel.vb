@@ -171,13 +171,13 @@ Partial Module DeviceModule
         End Sub
         Private Sub CheckTimeout()
             ' Only while the watchdog is on, and only after 5000 ms with no frame, good or bad, the address,
-            ' busy flag and both channels are reset and automatic mode is turned off.
+            ' busy flag and both channels are reset and output is turned off.
             If _watchdogEnabled AndAlso _lastActivity.AddMilliseconds(5000) < Now Then
                 _currentAddress = 0
                 _isBusy = False
                 _channelEnabled(0) = False
                 _channelEnabled(1) = False
-                Settings.SetAutomatic(False)
+                Settings.SetOutputEnabled(False)
                 _dispatcher.Enqueue(AddressOf ForwardPollRefresh, Nothing)
             End If
         End Sub
@@ -266,8 +266,8 @@ Partial Module DeviceModule
                         ' 80 and 40 switch the output on and off, 04 and 02 the watchdog; 20 asks
                         ' for part frame(1). Each is answered with the status.
                         Select Case frame(2)
-                            Case &H80 : Settings.SetAutomatic(True)
-                            Case &H40 : Settings.SetAutomatic(False)
+                            Case &H80 : Settings.SetOutputEnabled(True)
+                            Case &H40 : Settings.SetOutputEnabled(False)
                             Case 4 : _watchdogEnabled = True
                             Case 2 : _watchdogEnabled = False
                             Case &H20 : SendPart(frame(1))

@@ -98,9 +98,9 @@ Partial Module DeviceModule
                 If channel = 127 Then
                     Select Case value
                         Case 0
-                            CentralProxy.SetFlag(False)
+                            CentralProxy.SetOutputEnabled(False)
                         Case Else
-                            CentralProxy.SetFlag(True)
+                            CentralProxy.SetOutputEnabled(True)
                     End Select
                 End If
                 RaiseEvent StateNotified(channel, value, index)

@@ -472,11 +472,11 @@ Partial Friend Module DeviceModule
     ''' returns 0 unless overridden.
     ''' </summary>
     Friend MustInherit Class ControllerBase
-        Public Function GetFlag() As Boolean
+        Public Function GetOutputEnabled() As Boolean
             Return CentralLink.OutputEnabled
         End Function
 
-        Public Sub SetFlag(ByVal value As Boolean)
+        Public Sub SetOutputEnabled(ByVal value As Boolean)
             CentralLink.OutputEnabled = value
         End Sub
 
@@ -700,12 +700,12 @@ Partial Friend Module DeviceModule
                     ' type, channel 127 on bus 0 sets it from bit 7.
                     If _interfaceType = ProtocolTypes.InterfaceType.HsxControllerBox Then
                         If bus = 0 Then
-                            CentralProxy.SetFlag((value And 128) <> 0)
+                            CentralProxy.SetOutputEnabled((value And 128) <> 0)
                         End If
                     End If
                 Case 127
                     If bus = 0 Then
-                        CentralProxy.SetFlag((value And 128) <> 0)
+                        CentralProxy.SetOutputEnabled((value And 128) <> 0)
                     End If
             End Select
         End Sub

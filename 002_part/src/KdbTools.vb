@@ -38,11 +38,11 @@ Partial Public NotInheritable Class KdbTools
         ' control from closing, while this one runs.
         Me.DBButtonGroup.Enabled = False
         Me.DBCloseButton.Enabled = False
-        wasOutputEnabled = DeviceModule.CentralProxy.GetFlag()
+        wasOutputEnabled = DeviceModule.CentralProxy.GetOutputEnabled()
         wasBusy = RMX.GetBusyFlag()
         wasReady = RMX.GetReadyFlag()
         wasError = RMX.GetErrorFlag()
-        DeviceModule.CentralProxy.SetFlag(False)
+        DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         ' Each watcher is disconnected only when its matching flag is set.
         If (RMX.GetBusyFlag()) Then DeviceModule.BusyWatcher.Disconnect()
@@ -57,7 +57,7 @@ Partial Public NotInheritable Class KdbTools
         Me.ParentForm.Cursor = Cursors.Default
         Me.DBButtonGroup.Enabled = True
         Me.DBCloseButton.Enabled = True
-        If wasOutputEnabled Then DeviceModule.CentralProxy.SetFlag(True)
+        If wasOutputEnabled Then DeviceModule.CentralProxy.SetOutputEnabled(True)
         If wasBusy Then DeviceModule.BusyWatcher.Connect()
         If wasReady Then DeviceModule.ReadyWatcher.OpenPort()
         If wasError Then DeviceModule.ErrorWatcher.ConnectDriver()

@@ -40,10 +40,10 @@ Public Class KsxControl
 
 	Private Sub KryptonButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
 		If Not RMX.GetErrorFlag() Then
-			_Rmx_Sps.Process(0)
+			_Rmx_Sps.ConnectSxInterface(0)
 		Else
 			Me.KryptonButton4.Enabled = False
-			_Rmx_Sps.ProcessError(0)
+			_Rmx_Sps.DisconnectSxInterface(0)
 		End If
 	End Sub
 

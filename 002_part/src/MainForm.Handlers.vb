@@ -520,7 +520,7 @@ Partial Friend NotInheritable Class MainForm
 
             Case Keys.Escape
                 ' Escape cancels through the frame builder whatever tab or panel is active.
-                DeviceModule.CentralProxy.SetFlag(False)
+                DeviceModule.CentralProxy.SetOutputEnabled(False)
 
             Case Keys.F1
 

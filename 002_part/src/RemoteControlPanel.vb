@@ -14,7 +14,7 @@ Friend NotInheritable Class RemoteControlPanel
 
     Private Sub KryptonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
         Try
-            CU.CU_SolMarchaRMX = Not CU.CU_SolMarchaRMX
+            CU.OutputEnabled = Not CU.OutputEnabled
         Catch ex As Exception
 
         End Try
@@ -34,7 +34,7 @@ Friend NotInheritable Class RemoteControlPanel
 
     Private Sub CambioModoOperacionRMX()
         ' True lights the green lamp and shows AUTO; false lights the red lamp.
-        If CU.CU_SolMarchaRMX Then
+        If CU.OutputEnabled Then
             LbLed2.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Off
             LbLed1.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.On
             Me.KryptonButton2.Text = "AUTO"

@@ -125,12 +125,12 @@ Partial Class PreferencesDialog
             System.Threading.Interlocked.Exchange(_currentSignalIndex, 0)
             System.Threading.Interlocked.Exchange(_extendedOperationActive, False)
 
-            DeviceModule.CentralProxy.SetFlag(True)
+            DeviceModule.CentralProxy.SetOutputEnabled(True)
 
             ' The alarm pulse blocks the UI thread for 200 ms.
             Threading.Thread.Sleep(200)
 
-            DeviceModule.CentralProxy.SetFlag(False)
+            DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         End If
 
@@ -190,7 +190,7 @@ Partial Class PreferencesDialog
 
         GetButton11().Enabled = True
 
-        If e.Result = False Then DeviceModule.CentralProxy.SetFlag(True) : Threading.Thread.Sleep(200) : DeviceModule.CentralProxy.SetFlag(False)
+        If e.Result = False Then DeviceModule.CentralProxy.SetOutputEnabled(True) : Threading.Thread.Sleep(200) : DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         GetButton1().Enabled = True
 
@@ -202,7 +202,7 @@ Partial Class PreferencesDialog
 
         GetButton1().Enabled = False
 
-        DeviceModule.CentralProxy.SetFlag(False)
+        DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         Me.Validate()
 
