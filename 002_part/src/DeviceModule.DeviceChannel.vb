@@ -1,12 +1,12 @@
 Partial Module DeviceModule
     Partial Class DeviceChannel
         Function Connect() As Boolean
-            If Not Transport.GetConnectedFlag Then Return False
+            If Not _rmxStore.GetConnectedFlag Then Return False
             ' An active connection returns True without reapplying the port settings or reloading
             ' the channels.
             If _isActive Then Return True
             Dim index As Integer
-            Threading.Interlocked.Exchange(_dataReceiving, My.Settings.VRMXEventHandling)
+            Threading.Interlocked.Exchange(_eventDriven, My.Settings.VRMXEventHandling)
             Try
                 SerialPort.PortName = My.Settings.VRMXPort
                 SerialPort.BaudRate = My.Settings.VRMXBaudRate
@@ -16,20 +16,20 @@ Partial Module DeviceModule
                 SerialPort.StopBits = IO.Ports.StopBits.Two
                 SerialPort.RtsEnable = True
                 SerialPort.DtrEnable = True
-                ' _channels needs at least 10000 entries and _coilMatrix at least 128 rows with a
+                ' _channels needs at least 10000 entries and _sxValues at least 128 rows with a
                 ' column 1, or the setup fails and returns False.
                 For index = 0 To 9999
-                    Threading.Interlocked.Exchange(_channels(index).Counter1, Transport.GetWeight(index))
-                    Threading.Interlocked.Exchange(_channels(index).Counter3, Transport.ReadCounter(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags1, Transport.GetPriority(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags2, Transport.GetCount(index))
-                    Threading.Interlocked.Exchange(_channels(index).Flags3, Transport.GetOffset(index))
-                    Threading.Interlocked.Exchange(_channels(index).Counter2, Transport.GetLink(index))
-                    Threading.Interlocked.Exchange(_channels(index).Status1, Transport.GetTag(index))
-                    Threading.Interlocked.Exchange(_channels(index).Status2, Transport.GetCode(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter1, _rmxStore.GetWeight(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter3, _rmxStore.ReadCounter(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags1, _rmxStore.GetPriority(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags2, _rmxStore.GetCount(index))
+                    Threading.Interlocked.Exchange(_channels(index).Flags3, _rmxStore.GetOffset(index))
+                    Threading.Interlocked.Exchange(_channels(index).Counter2, _rmxStore.GetLink(index))
+                    Threading.Interlocked.Exchange(_channels(index).Status1, _rmxStore.GetTag(index))
+                    Threading.Interlocked.Exchange(_channels(index).Status2, _rmxStore.GetCode(index))
                 Next
                 For index = 0 To 127
-                    Threading.Interlocked.Exchange(_coilMatrix(index, 1), Protocol.ReadStateSnapshot(index, 1))
+                    Threading.Interlocked.Exchange(_sxValues(index, 1), _sxStore.ReadStateSnapshot(index, 1))
                 Next
                 _logger.LogText(StringDecoder.DecodeString(2001847261) + SerialPort.PortName + StringDecoder.DecodeString(2001847288) + CStr(SerialPort.BaudRate) + StringDecoder.DecodeString(2001847271))
                 SerialPort.Open()
@@ -38,14 +38,14 @@ Partial Module DeviceModule
                 ' as _isActive is False.
                 Threading.Interlocked.Exchange(_isActive, True)
                 SetRunning(True)
-                Transport.SetBusyFlag(True)
+                _rmxStore.SetBusyFlag(True)
                 Threading.Interlocked.Exchange(_watchdogEnabled, False)
 
                 WatchdogTimer.Start()
                 _dispatcher.Start()
                 ' The read mode is fixed at connect time from the flag captured above. Disconnect
                 ' uses the same flag to undo it.
-                If Threading.Interlocked.Read(_dataReceiving) = True Then
+                If Threading.Interlocked.Read(_eventDriven) = True Then
                     AddHandler SerialPort.DataReceived, AddressOf DrainInput
                 Else
                     _readerThread = New Threading.Thread(AddressOf ReadLoop)
@@ -68,7 +68,7 @@ Partial Module DeviceModule
             Threading.Interlocked.Exchange(_watchdogEnabled, False)
             WatchdogTimer.Stop()
 
-            If Threading.Interlocked.Read(_dataReceiving) = True Then
+            If Threading.Interlocked.Read(_eventDriven) = True Then
                 RemoveHandler SerialPort.DataReceived, AddressOf DrainInput
             End If
 
@@ -82,7 +82,7 @@ Partial Module DeviceModule
             End Try
 
             _logger.LogText(SerialPort.PortName + StringDecoder.DecodeString(2001847488))
-            Transport.SetBusyFlag(False)
+            _rmxStore.SetBusyFlag(False)
         End Sub
         Function IsConnected() As Boolean
             Return Threading.Interlocked.Read(_isActive)
@@ -147,7 +147,7 @@ Partial Module DeviceModule
             End While
         End Sub
         Private Sub DrainInput(ByVal sender As Object, ByVal e As IO.Ports.SerialDataReceivedEventArgs)
-            If Threading.Interlocked.Read(_dataReceiving) <> True Then Exit Sub
+            If Threading.Interlocked.Read(_eventDriven) <> True Then Exit Sub
             SyncLock _syncLock
                 ' A complete 5-byte header must be waiting before a frame is read.
                 While SerialPort.BytesToRead >= 5
@@ -177,8 +177,8 @@ Partial Module DeviceModule
                 _isBusy = False
                 _channelEnabled(0) = False
                 _channelEnabled(1) = False
-                Settings.SetOutputEnabled(False)
-                _dispatcher.Enqueue(AddressOf ForwardPollRefresh, Nothing)
+                _portSettings.SetOutputEnabled(False)
+                _dispatcher.Enqueue(AddressOf SendStatus, Nothing)
             End If
         End Sub
         ''' <summary>
@@ -240,7 +240,7 @@ Partial Module DeviceModule
                 Else
                     _logger.LogBytes(buffer)
                     _logger.LogText(StringDecoder.DecodeString(2001860735))
-                    _dispatcher.Enqueue(AddressOf ForwardByteEventA, 15)
+                    _dispatcher.Enqueue(AddressOf SendRefusal, 15)
                     result = 254
                 End If
             Catch ex As Exception
@@ -266,21 +266,21 @@ Partial Module DeviceModule
                         ' 80 and 40 switch the output on and off, 04 and 02 the watchdog; 20 asks
                         ' for part frame(1). Each is answered with the status.
                         Select Case frame(2)
-                            Case &H80 : Settings.SetOutputEnabled(True)
-                            Case &H40 : Settings.SetOutputEnabled(False)
+                            Case &H80 : _portSettings.SetOutputEnabled(True)
+                            Case &H40 : _portSettings.SetOutputEnabled(False)
                             Case 4 : _watchdogEnabled = True
                             Case 2 : _watchdogEnabled = False
                             Case &H20 : SendPart(frame(1))
                         End Select
-                        ForwardPollRefresh(Nothing)
+                        SendStatus(Nothing)
                     Case 4
-                        ForwardPollRefresh(Nothing)
+                        SendStatus(Nothing)
                     Case 5
-                        Threading.Interlocked.Exchange(_coilMatrix(frame(2), frame(1)), frame(3))
-                        If frame(1) = 1 Then Protocol.SetState(frame(2), 1, frame(3))
+                        Threading.Interlocked.Exchange(_sxValues(frame(2), frame(1)), frame(3))
+                        If frame(1) = 1 Then _sxStore.SetState(frame(2), 1, frame(3))
                         SendFrame(New Byte() {0, 0})
                     Case 6
-                        value = _coilMatrix(frame(2), frame(1))
+                        value = _sxValues(frame(2), frame(1))
                         ' Bit 0 of bus 0 channel 6D tells the protocol level DeviceLink checks on
                         ' opening.
                         If frame(1) = 0 AndAlso frame(2) = &H6D Then value = value Or 1
@@ -290,9 +290,9 @@ Partial Module DeviceModule
                             ' The module list: a code 8 record for each linked slot, ended by code 0.
                             For slot = 1 To 9999
                                 If _channels(slot).Counter2 <> 0 Then
-                                    name = Text.Encoding.GetEncoding(20106).GetBytes(Transport.GetTagName(slot))
+                                    name = Text.Encoding.GetEncoding(20106).GetBytes(_rmxStore.GetTagName(slot))
                                     ReDim Preserve name(Math.Min(UBound(name), 11))
-                                    SendFrame(New Byte() {8, CByte(slot \ 256), CByte(slot Mod 256), CByte(Transport.GetSlotFlags(slot)), CByte(_channels(slot).Status1)}.Concat(name).ToArray())
+                                    SendFrame(New Byte() {8, CByte(slot \ 256), CByte(slot Mod 256), CByte(_rmxStore.GetSlotFlags(slot)), CByte(_channels(slot).Status1)}.Concat(name).ToArray())
                                 End If
                             Next
                             SendFrame(New Byte() {0, 0})
@@ -300,9 +300,9 @@ Partial Module DeviceModule
                             slot = ToWordValue(frame(1), frame(2))
                             If slot > 0 Then
                                 Threading.Interlocked.Exchange(_channels(slot).Status1, frame(4))
-                                Transport.SetSlotFlags(slot, frame(3))
-                                Transport.SetTagName(slot, Text.Encoding.GetEncoding(20106).GetString(frame, 5, UBound(frame) - 4))
-                                Transport.SetTag(slot, frame(4))
+                                _rmxStore.SetSlotFlags(slot, frame(3))
+                                _rmxStore.SetTagName(slot, Text.Encoding.GetEncoding(20106).GetString(frame, 5, UBound(frame) - 4))
+                                _rmxStore.SetTag(slot, frame(4))
                             End If
                             SendFrame(frame)
                         End If
@@ -312,28 +312,28 @@ Partial Module DeviceModule
                             Threading.Interlocked.Exchange(_channels(slot).Counter2, frame(3))
                             Threading.Interlocked.Exchange(_channels(slot).Status1, frame(4))
                             Threading.Interlocked.Exchange(_channels(slot).Status2, frame(5))
-                            Transport.SetTag(slot, frame(4))
-                            Transport.SetLink(slot, frame(3))
+                            _rmxStore.SetTag(slot, frame(4))
+                            _rmxStore.SetLink(slot, frame(3))
                         End If
                         SendFrame(New Byte() {&H20, frame(1), frame(2), CByte(_channels(slot).Counter2), CByte(_channels(slot).Status1), CByte(_channels(slot).Status2)})
                     Case &H24
-                        slot = Transport.GetParentLink(frame(1))
+                        slot = _rmxStore.GetParentLink(frame(1))
                         If slot > 0 Then
                             Threading.Interlocked.Exchange(_channels(slot).Counter1, frame(2))
                             Threading.Interlocked.Exchange(_channels(slot).Counter3, frame(3))
-                            Transport.WriteCounter(slot, frame(3))
-                            Transport.SetWeight(slot, frame(2))
+                            _rmxStore.WriteCounter(slot, frame(3))
+                            _rmxStore.SetWeight(slot, frame(2))
                         End If
                         SendFrame(frame)
                     Case &H28
-                        slot = Transport.GetParentLink(frame(1))
+                        slot = _rmxStore.GetParentLink(frame(1))
                         If slot > 0 Then
                             Threading.Interlocked.Exchange(_channels(slot).Flags1, frame(2))
                             Threading.Interlocked.Exchange(_channels(slot).Flags2, frame(3))
                             Threading.Interlocked.Exchange(_channels(slot).Flags3, frame(4))
-                            Transport.SetPriority(slot, frame(2))
-                            Transport.SetCount(slot, frame(3))
-                            Transport.SetOffset(slot, frame(4))
+                            _rmxStore.SetPriority(slot, frame(2))
+                            _rmxStore.SetCount(slot, frame(3))
+                            _rmxStore.SetOffset(slot, frame(4))
                         End If
                         SendFrame(frame)
                     Case &HC0
@@ -351,11 +351,11 @@ Partial Module DeviceModule
                         End Select
                         SendFrame(New Byte() {&HC0, frame(1), frame(2), frame(3), If(done, frame(4), frame(4) Or &H80), value})
                     Case Else
-                        ForwardByteEventA(255)
+                        SendRefusal(255)
                 End Select
             Catch ex As Exception
                 _logger.LogText(ex.ToString)
-                ForwardByteEventA(255)
+                SendRefusal(255)
             End Try
         End Sub
         ''' <summary>
@@ -374,7 +374,7 @@ Partial Module DeviceModule
                 Next
             Else
                 For slot = 0 To 111
-                    SendFrame(New Byte() {6, 1, CByte(slot), _coilMatrix(slot, 1)})
+                    SendFrame(New Byte() {6, 1, CByte(slot), _sxValues(slot, 1)})
                 Next
             End If
         End Sub
@@ -382,13 +382,13 @@ Partial Module DeviceModule
         ''' The status answer: the central's status byte, with bit 10 telling this interface's
         ''' watchdog.
         ''' </summary>
-        Private Sub ForwardPollRefresh(ByVal state As Object)
-            SendFrame(New Byte() {4, CByte((Transport.ReadGlobalCounter() And &HEF) Or If(_watchdogEnabled, &H10, 0))})
+        Private Sub SendStatus(ByVal state As Object)
+            SendFrame(New Byte() {4, CByte((_rmxStore.ReadGlobalCounter() And &HEF) Or If(_watchdogEnabled, &H10, 0))})
         End Sub
         ''' <summary>
         ''' Refuses a request with code 1 and the reason: 15 for a bad checksum, 255 otherwise.
         ''' </summary>
-        Private Sub ForwardByteEventA(ByVal reason As Byte)
+        Private Sub SendRefusal(ByVal reason As Byte)
             SendFrame(New Byte() {1, reason})
         End Sub
         ''' <summary>
@@ -412,7 +412,7 @@ Partial Module DeviceModule
         ''' <summary>
         ''' When the central connects, this interface follows if VRMXAutoConnect is set.
         ''' </summary>
-        Private Sub AutoConnect(ByRef connected As Boolean) Handles Transport.[Error]
+        Private Sub AutoConnect(ByRef connected As Boolean) Handles _rmxStore.[Error]
             If connected AndAlso My.Settings.VRMXAutoConnect Then Connect()
         End Sub
     End Class

@@ -521,10 +521,10 @@ Partial Friend Module DeviceModule
 
     Partial Friend NotInheritable Class DeviceChannel
 
-        Private WithEvents Transport As Commands = AppState.GetRmxStore()
-        Private WithEvents Protocol As BitStore = New BitStore()
+        Private WithEvents _rmxStore As Commands = AppState.GetRmxStore()
+        Private WithEvents _sxStore As BitStore = New BitStore()
         Private WithEvents SerialPort As System.IO.Ports.SerialPort = New System.IO.Ports.SerialPort()
-        Private WithEvents Settings As PortSettings = New PortSettings()
+        Private WithEvents _portSettings As PortSettings = New PortSettings()
         Private _isActive As Boolean
         Private _logger As LogModule.SizedDumpLogger = New LogModule.SizedDumpLogger()
         Private _readerThread As Thread
@@ -533,10 +533,10 @@ Partial Friend Module DeviceModule
         Private _channels(9999) As ChannelState
         Private _counters(127) As Integer
         Private _currentAddress As Byte = 0
-        Private _coilMatrix(127, 1) As Byte
+        Private _sxValues(127, 1) As Byte
         Private _channelEnabled(1) As Boolean
         Private _isBusy As Boolean
-        Private _dataReceiving As Boolean
+        Private _eventDriven As Boolean
         Private _lastActivity As Date
         Private _watchdogEnabled As Boolean = False
         Private _syncLock As Object = New Object

@@ -51,7 +51,7 @@ Partial Module DeviceModule
             _serialPort.DiscardInBuffer()
             _serialPort.DiscardOutBuffer()
         End Sub
-        Private Sub UpdateRelayState(ByRef state As Byte) Handles _transceiver.ModeChanged
+        Private Sub UpdateRelayState(ByRef state As Byte) Handles _rmxStore.ModeChanged
             Dim frame(1) As Byte
             Interlocked.Exchange(_relayStates(127, 0), state And 128)
             If _dualChannel Then
@@ -70,8 +70,8 @@ Partial Module DeviceModule
                 End SyncLock
             End If
         End Sub
-        Private Sub ResumeIfIdle(ByRef busy As Boolean) Handles _transceiver.[Error]
-            If _transceiver.GetReadyFlag() AndAlso Not busy Then
+        Private Sub CloseOnDisconnect(ByRef connected As Boolean) Handles _rmxStore.[Error]
+            If _rmxStore.GetReadyFlag() AndAlso Not connected Then
                 ClosePort()
             End If
         End Sub
@@ -86,14 +86,14 @@ Partial Module DeviceModule
     Friend NotInheritable Class BitStore
         Public Shared Event StateChanged As ChannelChangedHandler
         Public Shared Event StateNotified As ChannelNotifyHandler
-        Private Shared _stateCounts(127, 16) As Integer
+        Private Shared _states(127, 16) As Integer
         Public Sub New()
         End Sub
         Public Function ReadState(channel As Byte, index As Byte) As Byte
-            Return CByte(Interlocked.Read(_stateCounts(channel, index)))
+            Return CByte(Interlocked.Read(_states(channel, index)))
         End Function
         Public Sub SetState(channel As Byte, index As Byte, value As Byte)
-            If Interlocked.Exchange(_stateCounts(channel, index), value) <> value Then
+            If Interlocked.Exchange(_states(channel, index), value) <> value Then
                 Dim data() As Byte
                 If channel = 127 Then
                     Select Case value
@@ -109,7 +109,7 @@ Partial Module DeviceModule
             End If
         End Sub
         Public Function ReadStateSnapshot(channel As Byte, index As Byte) As Byte
-            Return CByte(Interlocked.Read(_stateCounts(channel, index)))
+            Return CByte(Interlocked.Read(_states(channel, index)))
         End Function
         Public Sub SetStateSwapped(channel As Byte, value As Byte, index As Byte)
             SetState(channel, index, value)

@@ -32,8 +32,8 @@ Partial Module DeviceModule
         ''' Relays states between the control station and a serial bus interface for one or two
         ''' buses. Columns 0/1 of the state table correspond to the bus ids in _busIds.
         ''' </summary>
-        Private WithEvents _driver As BitStore
-        Private WithEvents _transceiver As Commands
+        Private WithEvents _sxStore As BitStore
+        Private WithEvents _rmxStore As Commands
         Private WithEvents _sink As PortSettings
         Private _logger As LogModule.RawDumpLogger
         Private _busIds() As Byte
@@ -54,8 +54,8 @@ Partial Module DeviceModule
         Private _syncLock As Object
 
         Public Sub New()
-            _driver = New BitStore
-            _transceiver = AppState.GetRmxStore()
+            _sxStore = New BitStore
+            _rmxStore = AppState.GetRmxStore()
             _sink = New PortSettings
             _logger = New LogModule.RawDumpLogger
             _busIds = New Byte(1) {}
@@ -69,7 +69,7 @@ Partial Module DeviceModule
         End Sub
 
         Public Function OpenPort() As Boolean
-            If _transceiver.GetConnectedFlag() Then
+            If _rmxStore.GetConnectedFlag() Then
                 If Not _isRunning Then
                     _serialPort.PortName = My.Settings.VSXPort
                     _serialPort.BaudRate = My.Settings.VSXBaudRate
@@ -125,16 +125,16 @@ Partial Module DeviceModule
                     ' filled from the global counter below.
                     Dim address As Byte = 0
                     Do
-                        Interlocked.Exchange(_relayStates(address, 0), _driver.ReadState(address, _busIds(0)))
-                        Interlocked.Exchange(_relayStates(address, 1), _driver.ReadState(address, _busIds(1)))
+                        Interlocked.Exchange(_relayStates(address, 0), _sxStore.ReadState(address, _busIds(0)))
+                        Interlocked.Exchange(_relayStates(address, 1), _sxStore.ReadState(address, _busIds(1)))
                         address += 1
                     Loop Until address = 112
                     ' Only bit 7 of the counter is kept as the global bit.
-                    Interlocked.Exchange(_relayStates(127, 0), CByte(_transceiver.ReadGlobalCounter() And &H80))
-                    Interlocked.Exchange(_relayStates(127, 1), CByte(_transceiver.ReadGlobalCounter() And &H80))
+                    Interlocked.Exchange(_relayStates(127, 0), CByte(_rmxStore.ReadGlobalCounter() And &H80))
+                    Interlocked.Exchange(_relayStates(127, 1), CByte(_rmxStore.ReadGlobalCounter() And &H80))
                     ' The table is filled before the ready flag, dispatcher and reader start, so
                     ' the first query already gets current states.
-                    _transceiver.SetReadyFlag(True)
+                    _rmxStore.SetReadyFlag(True)
                     _dispatcher.Start()
                     ' Event-driven reception is used only in expert mode. Otherwise a dedicated
                     ' thread polls the port.
@@ -173,7 +173,7 @@ Partial Module DeviceModule
                         _logger.LogText(ex.ToString)
                     End Try
                 End SyncLock
-                _transceiver.SetReadyFlag(False)
+                _rmxStore.SetReadyFlag(False)
                 _blockMode = False
                 _outputEnabled = False
                 _channelEnabled(0) = False
@@ -526,14 +526,14 @@ Partial Module DeviceModule
         End Sub
 
         Private Sub ApplyStateUpdate(ByVal data() As Byte)
-            _driver.SetState(data(0), data(2), data(1))
+            _sxStore.SetState(data(0), data(2), data(1))
         End Sub
 
         ''' <summary>
         ''' A bus id maps to column 0 and/or 1, and a frame is sent only in block mode when the
         ''' stored value actually changed. The frame carries the column index, not the bus id.
         ''' </summary>
-        Private Sub UpdateBusState(ByVal address As Byte, ByVal value As Byte, ByVal bus As Byte) Handles _driver.StateNotified
+        Private Sub UpdateBusState(ByVal address As Byte, ByVal value As Byte, ByVal bus As Byte) Handles _sxStore.StateNotified
             Dim busIndex, lastBus As Byte
             If _dualChannel Then
                 lastBus = 1
