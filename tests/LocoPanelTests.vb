@@ -145,10 +145,10 @@ Public Class LocoPanelTests
         AddHandler DeviceModule.Commands.StatusChanged, AddressOf OnWeight
         Try
             channel.SetDownRate(1)
-            channel.SetRunning(True)
+            channel.SetStopped(True)
             Assert.True(MainFormTests.Pump(Function() _store.GetWeight(203) = 0))
             channel.SetUpRate(1)
-            channel.SetRunning(False)
+            channel.SetStopped(False)
             Assert.True(MainFormTests.Pump(Function() _store.GetWeight(203) = 3))
             Threading.Thread.Sleep(300)
         Finally

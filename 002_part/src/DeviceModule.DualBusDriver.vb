@@ -131,7 +131,7 @@ Partial Module DeviceModule
         Inherits SxDriverBase
         Private WithEvents ComPort As New IO.Ports.SerialPort
         Private _frameCodec As New LogModule.PlainDumpLogger
-        Private _currentRelay As Byte = 0
+        Private _selectedBus As Byte = 0
         Private _writeLock As Object = New Object
         Private _scheduler As New ContextQueueHelpers.ContextQueueWorker
         Private _readerThread As Thread
@@ -154,7 +154,7 @@ Partial Module DeviceModule
                         _frameCodec.LogBytes(New Byte() {255, 0})
                         cmd.Opcode = 113
                         cmd.Flag = 0
-                        cmd.Relay = 0
+                        cmd.Bus = 0
                         cmd.Param1 = 0
                         cmd.Param2 = 0
                         cmd.Length = 1
@@ -168,7 +168,7 @@ Partial Module DeviceModule
                             If Enabled(Deviceindex) Then
                                 cmd.Opcode = 113
                                 cmd.Flag = 4
-                                cmd.Relay = Deviceindex
+                                cmd.Bus = Deviceindex
                                 cmd.Param1 = 0
                                 cmd.Param2 = 111
                                 cmd.Length = 3
@@ -177,7 +177,7 @@ Partial Module DeviceModule
                         Next
                         cmd.Opcode = 126
                         cmd.Flag = 0
-                        cmd.Relay = 0
+                        cmd.Bus = 0
                         cmd.Param1 = 0
                         cmd.Param2 = 0
                         cmd.Length = 1
@@ -207,7 +207,7 @@ Partial Module DeviceModule
                 SendCommand(cmd)
                 _readerThread.Join()
                 _readerThread = Nothing
-                Interlocked.Exchange(_currentRelay, 0)
+                Interlocked.Exchange(_selectedBus, 0)
                 If ComPort.IsOpen Then
                     ComPort.Close()
                 End If
@@ -247,35 +247,35 @@ Partial Module DeviceModule
             End If
         End Function
         Private Sub SendCommand(cmd As CommandPacket)
-            Dim TempByte1(3) As Byte
+            Dim frame(3) As Byte
             Dim SerialOutBuffer(1) As Byte
             Select Case cmd.Opcode
                 Case 112 To 114
-                    TempByte1(0) = cmd.Opcode
-                    TempByte1(1) = cmd.Flag
-                    TempByte1(2) = cmd.Param1
-                    TempByte1(3) = cmd.Param2
+                    frame(0) = cmd.Opcode
+                    frame(1) = cmd.Flag
+                    frame(2) = cmd.Param1
+                    frame(3) = cmd.Param2
                 Case Else
-                    TempByte1(0) = cmd.Opcode + 128
-                    TempByte1(1) = cmd.Flag
-                    TempByte1(2) = cmd.Param1
-                    TempByte1(3) = cmd.Param2
+                    frame(0) = cmd.Opcode + 128
+                    frame(1) = cmd.Flag
+                    frame(2) = cmd.Param1
+                    frame(3) = cmd.Param2
             End Select
             SyncLock _writeLock
                 Try
                     If cmd.Opcode = 126 Then
-                        Interlocked.Exchange(_currentRelay, cmd.Opcode And &H3)
+                        Interlocked.Exchange(_selectedBus, cmd.Opcode And &H3)
                     Else
-                        If Interlocked.Exchange(_currentRelay, cmd.Relay) <> cmd.Relay Then
+                        If Interlocked.Exchange(_selectedBus, cmd.Bus) <> cmd.Bus Then
                             SerialOutBuffer(0) = &HFE
-                            SerialOutBuffer(1) = cmd.Relay
+                            SerialOutBuffer(1) = cmd.Bus
                             _frameCodec.LogBytes(SerialOutBuffer)
                             ComPort.Write(SerialOutBuffer, 0, 2)
                         End If
                     End If
-                    ReDim Preserve TempByte1(cmd.Length)
-                    _frameCodec.LogBytes(TempByte1)
-                    ComPort.Write(TempByte1, 0, cmd.Length + 1)
+                    ReDim Preserve frame(cmd.Length)
+                    _frameCodec.LogBytes(frame)
+                    ComPort.Write(frame, 0, cmd.Length + 1)
                 Catch ex As Exception
                     _frameCodec.LogText(ex.ToString())
                 End Try
@@ -316,7 +316,7 @@ Partial Module DeviceModule
             If Interlocked.Exchange(Levels(ControllerID, Index), Level) <> Level Then
                 cmd.Opcode = ControllerID
                 cmd.Flag = Level
-                cmd.Relay = Index
+                cmd.Bus = Index
                 cmd.Param1 = 0
                 cmd.Param2 = 0
                 cmd.Length = 1
@@ -326,7 +326,7 @@ Partial Module DeviceModule
         Friend Structure CommandPacket
             Dim Opcode As Byte
             Dim Flag As Byte
-            Dim Relay As Byte
+            Dim Bus As Byte
             Dim Param1 As Byte
             Dim Param2 As Byte
             Dim Length As Byte
@@ -400,7 +400,7 @@ Partial Module DeviceModule
             ComPort.WriteTimeout = 1000
             Try
                 ComPort.Open()
-            Catch exseption As Exception
+            Catch ex As Exception
                 Return False
             End Try
             Dim CommandID As Byte
@@ -413,7 +413,7 @@ Partial Module DeviceModule
                 ComPort.Read(ComByteIn, 0, 1)
                 _codec.LogRawBytes(ComByteIn)
                 CommandID = ComByteIn(0) And &H80
-            Catch exseption As Exception
+            Catch ex As Exception
                 ComPort.Close()
                 Return False
             End Try
@@ -426,11 +426,11 @@ Partial Module DeviceModule
             End If
         End Function
         Private Sub PollLoop()
-            Dim FinalMessage As Byte
+            Dim value As Byte
             Dim ReadByte() As Byte
             Dim ok As Boolean
             Do
-                For ControllerIDVar As Byte = 0 To 111
+                For address As Byte = 0 To 111
                     If CBool(Interlocked.Read(_stopRequested)) Then
                         Exit Sub
                     End If
@@ -438,18 +438,18 @@ Partial Module DeviceModule
                         SendFrame(ReadByte(0), ReadByte(1))
                     End While
                     SyncLock _writeLock
-                        ok = TryQueryCell(ControllerIDVar, FinalMessage)
+                        ok = TryQueryCell(address, value)
                     End SyncLock
-                    If ok AndAlso Interlocked.Exchange(Levels(ControllerIDVar, 0), FinalMessage) <> FinalMessage Then
-                        RaiseValueChanged(ControllerIDVar, FinalMessage, 0)
+                    If ok AndAlso Interlocked.Exchange(Levels(address, 0), value) <> value Then
+                        RaiseValueChanged(address, value, 0)
                     End If
                     Thread.Sleep(1)
                 Next
                 SyncLock _writeLock
-                    ok = TryQueryCell(127, FinalMessage)
+                    ok = TryQueryCell(127, value)
                 End SyncLock
-                If ok AndAlso Interlocked.Exchange(Levels(127, 0), FinalMessage) <> FinalMessage Then
-                    RaiseValueChanged(127, FinalMessage, 0)
+                If ok AndAlso Interlocked.Exchange(Levels(127, 0), value) <> value Then
+                    RaiseValueChanged(127, value, 0)
                 End If
                 Thread.Sleep(1)
             Loop While Interlocked.Read(_stopRequested) <> -1

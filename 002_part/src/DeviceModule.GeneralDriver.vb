@@ -69,7 +69,7 @@ Partial Module DeviceModule
                 update.Channel = index
                 update.Value = value
                 update.Index = channel
-                _diagnosticSession.Enqueue(AddressOf SendUpdate, update)
+                _sendQueue.Enqueue(AddressOf SendUpdate, update)
             End If
         End Sub
 
@@ -82,7 +82,7 @@ Partial Module DeviceModule
 
     Friend NotInheritable Class ReadAdapter
 
-        Public Function ReadAnalog(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
+        Public Function WriteValue(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
             If useTimeout Then
                 ' With a timeout requested, a timeout of 0 fails at once without calling the central
                 ' proxy.
@@ -94,7 +94,7 @@ Partial Module DeviceModule
             Return CentralProxy.TryWriteData(index, value, False, False, 0)
         End Function
 
-        Public Function ReadDigital(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
+        Public Function ReadValue(ByVal index As Integer, ByRef value As Byte, ByVal channel As Byte, ByVal useTimeout As Boolean, ByVal timeout As Integer) As Boolean
             If useTimeout Then
                 If timeout = 0 Then
                     Return False
@@ -112,7 +112,7 @@ Partial Module DeviceModule
         Private _readerThread As Thread
         Private _isStopping As Boolean = False
         Private _syncRoot As Object = New Object()
-        Private _currentChannel As Byte = 0
+        Private _selectedBank As Byte = 0
         Private _pendingWrites As System.Collections.Concurrent.ConcurrentQueue(Of Byte()) = New System.Collections.Concurrent.ConcurrentQueue(Of Byte())()
         Private _codec As LogModule.PlainDumpLogger = New LogModule.PlainDumpLogger()
 
@@ -131,8 +131,8 @@ Partial Module DeviceModule
                 ComPort.RtsEnable = False
                 ComPort.DtrEnable = False
                 If Not portName = String.Empty And Not baudRate = 0 Then
-                    If TryOpenPort(portName, baudRate) Then
-                        ' TryOpenPort closes the port after probing, so it is reopened here for
+                    If ProbePort(portName, baudRate) Then
+                        ' ProbePort closes the port after probing, so it is reopened here for
                         ' the session.
                         ComPort.Open()
                         _codec.LogBytes(New Byte() {255, 0})
@@ -171,7 +171,7 @@ Partial Module DeviceModule
                 End Try
                 ' With this reset, the next session sends no select for bank 0 and sends one for
                 ' any other bank.
-                Interlocked.Exchange(_currentChannel, 0)
+                Interlocked.Exchange(_selectedBank, 0)
                 Try
                     ComPort.Close()
                 Catch ex As Exception
@@ -179,7 +179,7 @@ Partial Module DeviceModule
             End If
         End Sub
 
-        Public Function TryOpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public Function ProbePort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
             Dim request(1) As Byte
             Dim response(0) As Byte
             request(0) = 127
@@ -269,7 +269,7 @@ Partial Module DeviceModule
                 Try
                     ' The select frame {254, channel} goes out only when the bank differs from the
                     ' last one sent.
-                    If Interlocked.Exchange(_currentChannel, channel) <> channel Then
+                    If Interlocked.Exchange(_selectedBank, channel) <> channel Then
                         selectCommand(0) = 254
                         selectCommand(1) = channel
                         _codec.LogBytes(selectCommand)
@@ -318,9 +318,9 @@ Partial Module DeviceModule
                     ' A bank select goes out as its own frame, so no extra {254, channel} frame is
                     ' sent ahead of it.
                     If index = 126 Then
-                        Interlocked.Exchange(_currentChannel, value And 3)
+                        Interlocked.Exchange(_selectedBank, value And 3)
                     Else
-                        If Interlocked.Exchange(_currentChannel, channel) <> channel Then
+                        If Interlocked.Exchange(_selectedBank, channel) <> channel Then
                             selectCommand(0) = 254
                             selectCommand(1) = channel
                             _codec.LogBytes(selectCommand)
@@ -338,10 +338,10 @@ Partial Module DeviceModule
 
     Friend MustInherit Class SxDriverBase
         ''' <summary>
-        ''' 128 indexes by 3 banks; Enabled and Scratch are sized to the same 3 banks.
+        ''' 128 indexes by 3 banks; Enabled and BusMap are sized to the same 3 banks.
         ''' </summary>
         Friend Levels(127, 2) As Byte
-        Public Scratch(2) As Byte
+        Public BusMap(2) As Byte
         Public Enabled(2) As Boolean
         Friend IsRunning As Boolean
 
@@ -401,7 +401,7 @@ Partial Module DeviceModule
                 ComPort.Handshake = Handshake.None
                 ComPort.RtsEnable = True
                 If Not portName = String.Empty And Not baudRate = 0 Then
-                    If TryOpenPort(portName, baudRate) Then
+                    If ProbePort(portName, baudRate) Then
                         ComPort.Open()
                         _codec.LogBytes(New Byte() {255, 0})
                         ComPort.Write(New Byte() {255, 0}, 0, 2)
@@ -457,7 +457,7 @@ Partial Module DeviceModule
             End If
         End Sub
 
-        Public Function TryOpenPort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
+        Public Function ProbePort(ByVal portName As String, ByVal baudRate As Integer) As Boolean
             Dim request(1) As Byte
             Dim response(0) As Byte
             request(0) = 127

@@ -9,7 +9,7 @@ Partial Friend Module DeviceModule
         Private _bitGroupLowState As Integer
         Private _bitGroupMidState As Integer
         Private _bitGroupHighState As Integer
-        Private _currentValue As Integer
+        Private _reportedMode As Integer
         Private _index As Integer
         Private _fastCount As Integer
         Private _downRate As Integer
@@ -30,7 +30,7 @@ Partial Friend Module DeviceModule
         ''' </summary>
         Private Shared _currentValues As Integer() = New Integer(22) {}
         Private Shared _storedValues As Integer() = New Integer(22) {}
-        Private Shared _bitStates As Boolean() = New Boolean(22) {}
+        Private Shared _isDriving As Boolean() = New Boolean(22) {}
         Private WithEvents _fastTimer As New Timers.Timer
         Private WithEvents _slowTimer As New Timers.Timer
         Private WithEvents _source As Commands = AppState.GetRmxStore()
@@ -41,15 +41,15 @@ Partial Friend Module DeviceModule
         ''' is started and the stored value left as it is; with rate 0 the stored value is set at
         ''' once, recorded in _history and queued to the source.
         ''' </summary>
-        Public Sub SetRunning(ByVal running As Boolean)
-            Interlocked.Exchange(_isEnabled, running)
+        Public Sub SetStopped(ByVal stopped As Boolean)
+            Interlocked.Exchange(_isEnabled, stopped)
             Dim runHandler As RunStateChangedHandler = _runStateChanged
             If runHandler IsNot Nothing Then
-                runHandler.Invoke(_channel, running)
+                runHandler.Invoke(_channel, stopped)
             End If
             Dim valueHandler As ChannelValueHandler
             Dim countHandler As CountChangedHandler
-            If running Then
+            If stopped Then
                 _fastTimer.Stop()
                 _slowTimer.Stop()
                 Interlocked.Exchange(_isTimerActive, False)
@@ -152,7 +152,7 @@ Partial Friend Module DeviceModule
         ''' <summary>
         ''' Every value queued to the source is also enqueued in _history, so an incoming count is
         ''' compared with the oldest queued value, or with the stored value when the queue is empty.
-        ''' A differing value while _bitStates is False is adopted as is: timers stop, stored and
+        ''' A differing value while _isDriving is False is adopted as is: timers stop, stored and
         ''' current values take it, and the mode and run state are reset.
         ''' </summary>
         Private Sub OnCountInput(ByRef channel As Integer, ByRef value As Integer) Handles _source.DisplayValueChanged
@@ -165,12 +165,12 @@ Partial Friend Module DeviceModule
                     Interlocked.Exchange(count, _storedValues(_index))
                 End If
                 If value <> Interlocked.Read(count) Then
-                    If Interlocked.Read(_bitStates(_index)) = False Then
+                    If Interlocked.Read(_isDriving(_index)) = False Then
                         _fastTimer.Stop()
                         _slowTimer.Stop()
                         Interlocked.Exchange(_currentValues(_index), value)
                         Interlocked.Exchange(_storedValues(_index), value)
-                        Interlocked.Exchange(_currentMode, _currentValue)
+                        Interlocked.Exchange(_currentMode, _reportedMode)
                         Interlocked.Exchange(_isRunning, False)
                         Interlocked.Exchange(_isEnabled, False)
                         countHandler = _countChanged
@@ -197,7 +197,7 @@ Partial Friend Module DeviceModule
         ''' </summary>
         Private Sub OnModeInput(ByRef channel As Integer, ByRef value As Integer) Handles _source.Reloaded
             If channel = _channel Then
-                If value <> Interlocked.Exchange(_currentValue, value) Then
+                If value <> Interlocked.Exchange(_reportedMode, value) Then
                     _fastTimer.Stop()
                     _slowTimer.Stop()
                     Interlocked.Exchange(_currentMode, value)
@@ -217,7 +217,7 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' Steps the stored value by one up to _maxCount and sets the current value to _maxCount.
-        ''' Setting _bitStates True makes OnCountInput skip its adopt branch for this channel. The
+        ''' Setting _isDriving True makes OnCountInput skip its adopt branch for this channel. The
         ''' fast timer is restarted even when the limit is already reached. A channel of 0 or less
         ''' does nothing.
         ''' </summary>
@@ -230,7 +230,7 @@ Partial Friend Module DeviceModule
                     Interlocked.Exchange(_storedValues(_index), count)
                     _history.Enqueue(count)
                     _source.QueueRowValue(_channel, count)
-                    Interlocked.Exchange(_bitStates(_index), True)
+                    Interlocked.Exchange(_isDriving(_index), True)
                     Interlocked.Exchange(_currentValues(_index), _maxCount)
                     Dim valueHandler As ChannelValueHandler = _channelValueChanged
                     If valueHandler IsNot Nothing Then
@@ -255,7 +255,7 @@ Partial Friend Module DeviceModule
                     Interlocked.Exchange(_storedValues(_index), count)
                     _history.Enqueue(count)
                     _source.QueueRowValue(_channel, count)
-                    Interlocked.Exchange(_bitStates(_index), True)
+                    Interlocked.Exchange(_isDriving(_index), True)
                     Interlocked.Exchange(_currentValues(_index), 0)
                     Dim valueHandler As ChannelValueHandler = _channelValueChanged
                     If valueHandler IsNot Nothing Then
@@ -268,13 +268,13 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' Clearing _bitStates lets OnCountInput adopt differing inputs again.
+        ''' Clearing _isDriving lets OnCountInput adopt differing inputs again.
         ''' </summary>
         Public Sub ClearChannel()
             _fastTimer.Stop()
             _slowTimer.Stop()
             Interlocked.Exchange(_currentValues(_index), _storedValues(_index))
-            Interlocked.Exchange(_bitStates(_index), False)
+            Interlocked.Exchange(_isDriving(_index), False)
         End Sub
 
         ''' <summary>
@@ -378,7 +378,7 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' A tick of either timer: one step of the stored value toward the current value, recorded
-        ''' in _history and queued to the source as SetRunning does at rate 0. The timer stops once
+        ''' in _history and queued to the source as SetStopped does at rate 0. The timer stops once
         ''' the two are equal.
         ''' </summary>
         Private Sub OnTimerElapsed(ByVal sender As Object, ByVal e As Timers.ElapsedEventArgs) Handles _fastTimer.Elapsed, _slowTimer.Elapsed
@@ -541,11 +541,11 @@ Partial Friend Module DeviceModule
                 If LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.ICM Then
                     RMX.SetErrorFlag(True)
                 Else
-                    ' Scratch is set before OpenPort because SetupBusEvents reads it when the driver
+                    ' BusMap is set before OpenPort because SetupBusEvents reads it when the driver
                     ' reports its running state, to map each driver bus to a store bus.
-                    SXDriver.Scratch(0) = CByte(My.Settings.HSXBus0)
-                    SXDriver.Scratch(1) = CByte(My.Settings.HSXBus1)
-                    SXDriver.Scratch(2) = CByte(My.Settings.HSXBus2)
+                    SXDriver.BusMap(0) = CByte(My.Settings.HSXBus0)
+                    SXDriver.BusMap(1) = CByte(My.Settings.HSXBus1)
+                    SXDriver.BusMap(2) = CByte(My.Settings.HSXBus2)
                     RMX.SetErrorFlag(SXDriver.OpenPort(My.Settings.HSXPort, My.Settings.HSXBaudRate))
                     ' A failed open is reported through Started (the SX tile shows its error state).
                     If Not RMX.GetErrorFlag() Then RMX.RaiseStarted()
@@ -636,7 +636,7 @@ Partial Friend Module DeviceModule
                     If SXDriver.Enabled(bus) Then
                         Dim channel As Integer = 0
                         Do
-                            SXDriver.SetLevel(CByte(channel), SX.ReadState(CByte(channel), SXDriver.Scratch(bus)), CByte(bus))
+                            SXDriver.SetLevel(CByte(channel), SX.ReadState(CByte(channel), SXDriver.BusMap(bus)), CByte(bus))
                             channel = channel + 1
                         Loop While channel <= 111
                     End If
@@ -653,14 +653,14 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' Channels above 110 are not relayed. One store bus can feed several driver buses when
-        ''' their Scratch entries are equal.
+        ''' their BusMap entries are equal.
         ''' </summary>
         Private Sub RelayBusValue(ByVal channel As Byte, ByVal value As Byte, ByVal bus As Byte)
             Select Case channel
                 Case 0 To 110
                     Dim index As Integer = 0
                     Do
-                        If SXDriver.Enabled(index) AndAlso SXDriver.Scratch(index) = bus Then
+                        If SXDriver.Enabled(index) AndAlso SXDriver.BusMap(index) = bus Then
                             SXDriver.SetLevel(channel, value, CByte(index))
                         End If
                         index = index + 1
@@ -686,16 +686,16 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' Here bus is the driver's bus index and is mapped through Scratch to the store's bus;
+        ''' Here bus is the driver's bus index and is mapped through BusMap to the store's bus;
         ''' RelayBusValue receives a store bus and maps the other way.
         ''' </summary>
         Private Sub HandleBusCommand(ByVal channel As Byte, ByVal value As Byte, ByVal bus As Byte)
             Select Case channel
                 ' Channels 112 to 126 are ignored, and channel 127 never reaches the store.
                 Case 0 To 108, 110, 111
-                    SX.SetState(channel, SXDriver.Scratch(bus), value)
+                    SX.SetState(channel, SXDriver.BusMap(bus), value)
                 Case 109
-                    SX.SetState(channel, SXDriver.Scratch(bus), value)
+                    SX.SetState(channel, SXDriver.BusMap(bus), value)
                     ' Only an HsxControllerBox interface also takes the flag from channel 109; for every
                     ' type, channel 127 on bus 0 sets it from bit 7.
                     If _interfaceType = ProtocolTypes.InterfaceType.HsxControllerBox Then
@@ -748,7 +748,7 @@ Partial Friend Module DeviceModule
         Private _codec As LogModule.PlainDumpLogger
         Private _bitHelper As AddressMapper
         Private _syncLock As Object
-        Private _diagnosticSession As ContextQueueHelpers.ContextQueueWorker
+        Private _sendQueue As ContextQueueHelpers.ContextQueueWorker
         Private _pollThread As Thread
 
         Public Sub New()
@@ -756,7 +756,7 @@ Partial Friend Module DeviceModule
             _codec = New LogModule.PlainDumpLogger()
             _bitHelper = New AddressMapper()
             _syncLock = New Object()
-            _diagnosticSession = New ContextQueueHelpers.ContextQueueWorker()
+            _sendQueue = New ContextQueueHelpers.ContextQueueWorker()
         End Sub
 
         Public Overrides Function SupportedBaudRates() As Object()
@@ -792,10 +792,10 @@ Partial Friend Module DeviceModule
                         ' IsRunning is set before StateChanged is raised, and the receive thread
                         ' is started last.
                         Interlocked.Exchange(IsRunning, True)
-                        _diagnosticSession.Start()
+                        _sendQueue.Start()
                         RaiseStateChanged(True)
                         update.Value = 144
-                        _diagnosticSession.Enqueue(AddressOf SendUpdate, update)
+                        _sendQueue.Enqueue(AddressOf SendUpdate, update)
                         _pollThread = New Thread(AddressOf ReceiveLoop)
                         _pollThread.Start()
                     Else
@@ -817,7 +817,7 @@ Partial Friend Module DeviceModule
         Public Overrides Sub ClosePort()
             Dim update As ChannelUpdate
             If Interlocked.Read(IsRunning) = True Then
-                _diagnosticSession.Stop()
+                _sendQueue.Stop()
                 update.Channel = 126
                 update.Value = 80
                 update.Index = 0

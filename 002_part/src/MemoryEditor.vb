@@ -172,7 +172,7 @@ Public NotInheritable Class DecoderProgrammer
         ' The status is repainted before the device call, which runs on the UI thread and blocks
         ' painting.
         Me.Refresh()
-        If DispositivoG.ReadDigital(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) = True Then
+        If DispositivoG.ReadValue(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) = True Then
             'Mostrar na tela
             IndexNumeric.Value = ListaPababras_C
             ByteNumeric.Value = CInt(Dados_T(ListaPababras_C))
@@ -186,7 +186,7 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub GravarLinh()
         StatusTextBox.Text = "Gravando a linha: " & ListaPababras_C & "..."
         Me.Refresh()
-        If DispositivoG.ReadAnalog(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) Then
+        If DispositivoG.WriteValue(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) Then
             'Mostrar na tela
             IndexNumeric.Value = ListaPababras_C
             ByteNumeric.Value = Dados_T(ListaPababras_C)
@@ -200,8 +200,8 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub LerSet()
         StatusTextBox.Text = "Lendo parâmetros..."
         Me.Refresh()
-        If DispositivoG.ReadDigital(1, Dados_T(1), 0, False, 0) = True Then
-            If DispositivoG.ReadDigital(2, Dados_T(2), 0, False, 0) Then
+        If DispositivoG.ReadValue(1, Dados_T(1), 0, False, 0) = True Then
+            If DispositivoG.ReadValue(2, Dados_T(2), 0, False, 0) Then
                 StatusTextBox.Text = "Parâmetros carregados com sucesso"
             Else
                 StatusTextBox.Text = "Falha na leitura"
@@ -222,8 +222,8 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub GravarSet()
         StatusTextBox.Text = "Gravando parâmetros..."
         Me.Refresh()
-        If DispositivoG.ReadAnalog(1, Dados_T(1), 0, False, 0) = True Then
-            If DispositivoG.ReadAnalog(2, Dados_T(2), 0, False, 0) Then
+        If DispositivoG.WriteValue(1, Dados_T(1), 0, False, 0) = True Then
+            If DispositivoG.WriteValue(2, Dados_T(2), 0, False, 0) Then
                 ' The bytes are only joined back into a preset when both are valid base-100
                 ' digits. Otherwise the preset shows 0.
                 If Dados_T(1) < 100 AndAlso Dados_T(2) < 100 Then

@@ -110,7 +110,7 @@ Friend NotInheritable Class MonthlyScheduleControl
     End Sub
 
     Private Sub OnStopChanged(ByVal sender As Object, ByVal e As EventArgs) Handles StopBox.CheckedChanged
-        If Not _showing Then _throttle.SetRunning(StopBox.Checked)
+        If Not _showing Then _throttle.SetStopped(StopBox.Checked)
     End Sub
 
     Private Sub OnModeBoxChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ModeBox.ValueChanged
