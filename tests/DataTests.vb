@@ -1,17 +1,17 @@
-' Each test works on its own database in a new temporary folder (AppState._fullPath).
+' Each test works on its own database in a new temporary folder (AppState._connectionString).
 Public Class DataTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-    Private ReadOnly _fullPath As String = AppState._fullPath
+    Private ReadOnly _connectionString As String = AppState._connectionString
 
     Public Sub New()
-        AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
+        AppState._connectionString = "Data Source=" & _folder & "\RMX\MAIN.dbm"
         IO.Directory.CreateDirectory(_folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        AppState._fullPath = _fullPath
+        AppState._connectionString = _connectionString
         IO.Directory.Delete(_folder, True)
     End Sub
 
@@ -29,7 +29,7 @@ Public Class DataTests
     Private Shared Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
         Dim command As New System.Data.SqlServerCe.SqlCeCommand()
         command.Connection = New System.Data.SqlServerCe.SqlCeConnection()
-        command.Connection.ConnectionString = AppState._fullPath
+        command.Connection.ConnectionString = AppState._connectionString
         DataServices.LocalDatabase.Prepare(command.Connection)
         command.CommandText = "INSERT INTO [" & table & "] VALUES (" & String.Join(", ", values.Select(Function(v, i) "@p" & i)) & ")"
         For i As Integer = 0 To values.Length - 1

@@ -1,24 +1,24 @@
 ''' <summary>
 ''' The loco panels and the CounterChannel each one drives its loco through. Each test works on its
-''' own database (AppState._fullPath), whose table of codes gives kind 28 the code 28: 28 speed
+''' own database (AppState._connectionString), whose table of codes gives kind 28 the code 28: 28 speed
 ''' steps, the limit of a loco of that kind.
 ''' </summary>
 Public Class LocoPanelTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-    Private ReadOnly _fullPath As String = AppState._fullPath
+    Private ReadOnly _connectionString As String = AppState._connectionString
     Private ReadOnly _store As DeviceModule.Commands = AppState.GetRmxStore()
     Private ReadOnly _weights As New List(Of Integer)
 
     Public Sub New()
-        AppState._fullPath = "Data Source=" & _folder & "\RMX\MAIN.dbm"
+        AppState._connectionString = "Data Source=" & _folder & "\RMX\MAIN.dbm"
         AppState._dataCache.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         AppState._dataCache.Stop()
-        AppState._fullPath = _fullPath
+        AppState._connectionString = _connectionString
         IO.Directory.Delete(_folder, True)
     End Sub
 

@@ -20,7 +20,7 @@ Public Class ScreenTests
 
     <Fact>
     Public Sub PickedNumberAddsOneSwitcherAndRowThatItsDeleteRemoves()
-        AppState._fullPath = "Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), "screens-" & Guid.NewGuid().ToString("N") & ".dbm")
+        AppState._connectionString = "Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), "screens-" & Guid.NewGuid().ToString("N") & ".dbm")
         Dim view As New CentralHeaderView
         Dim grid As DataGridView = CType(view.BusMonitor1.Controls(0), DataGridView)
         Using Shown(view)

@@ -12,8 +12,8 @@ Friend Module AppState
     ''' Must stay declared after _documentsFolder, because module fields are initialised in
     ''' declaration order.
     ''' </summary>
-    Friend _fullPath As String = "Data Source=" & _documentsFolder & "\MAIN.dbm"
-    Friend _isEnabled As Boolean = False
+    Friend _connectionString As String = "Data Source=" & _documentsFolder & "\MAIN.dbm"
+    Friend _loggingEnabled As Boolean = False
 
 
 #Region "KryptonManager1"
@@ -22,7 +22,7 @@ Friend Module AppState
 
 #End Region
 
-    Friend _profileStore As New DataServices.LocalDatabase
+    Friend _database As New DataServices.LocalDatabase
     Friend _dataCache As New ContextQueueHelpers.ContextQueueWorker
     Friend _isLoaded As Boolean = False
     Friend _label As String = ""
@@ -30,12 +30,12 @@ Friend Module AppState
     ''' Upper bound 15 gives sixteen bytes, indices 0 through 15.
     ''' </summary>
     Friend _keyBuffer(15) As Byte
-    Friend _values() As String = IO.Ports.SerialPort.GetPortNames()
+    Friend _portNames() As String = IO.Ports.SerialPort.GetPortNames()
     Friend _locoStore As New DeviceModule.Commands
-    Friend WithEvents wRMX As New DeviceModule.Commands
+    Friend WithEvents _rmxStore As New DeviceModule.Commands
 
     Friend Function GetRmxStore() As DeviceModule.Commands
-        Return wRMX
+        Return _rmxStore
     End Function
 
     Friend Function GetManager() As KryptonManager

@@ -92,7 +92,7 @@ Friend NotInheritable Class CentralHeaderView
 
     Private Sub CentralHeaderView_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' The connection string must be set before Fill.
-        SwitchBoardTableAdapter.Connection.ConnectionString = AppState._fullPath
+        SwitchBoardTableAdapter.Connection.ConnectionString = AppState._connectionString
         SwitchBoardTableAdapter.Fill(RMXDataDataSet.SwitchBoard)
         For Each row As DataRow In SwitchBoardTableAdapter.GetData()
             ' Columns are read by position: LocoID first, LocoTheme second.

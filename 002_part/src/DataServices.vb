@@ -1,7 +1,7 @@
 Namespace DataServices
 
     ''' <summary>
-    ''' The database named by AppState._fullPath. Prepare makes its folder, its file and the
+    ''' The database named by AppState._connectionString. Prepare makes its folder, its file and the
     ''' tables of Schema.sql that are missing, once per database and run.
     ''' </summary>
     Public NotInheritable Class LocalDatabase
@@ -35,7 +35,7 @@ Namespace DataServices
             Dim adapter As New SqlCeDataAdapter()
             adapter.SelectCommand = New SqlCeCommand()
             adapter.SelectCommand.Connection = New SqlCeConnection()
-            adapter.SelectCommand.Connection.ConnectionString = AppState._fullPath
+            adapter.SelectCommand.Connection.ConnectionString = AppState._connectionString
             adapter.SelectCommand.CommandText = sql
             For i As Integer = 0 To values.Length - 1
                 adapter.SelectCommand.Parameters.Add(New SqlCeParameter("@p" & i, SqlDbType.Variant, 0, ParameterDirection.Input, True, 0, 0, Nothing, DataRowVersion.Current, values(i)))
@@ -220,7 +220,7 @@ Namespace DataServices
                 target(3) = row(3)
                 target(17) = row(17)
                 ' The loco's code is the one its tag has, as the store's SetTag looks it up.
-                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(row(17)))
+                Dim code As String = AppState._database.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(row(17)))
                 If code IsNot Nothing Then
                     target(2) = CInt(code)
                 End If

@@ -244,7 +244,7 @@ Partial Module DeviceModule
         ''' zero.
         ''' </summary>
         Public Sub LoadRecords()
-            _dataGateway.ddm().ConnectionString = AppState._fullPath
+            _dataGateway.ddm().ConnectionString = AppState._connectionString
             _records = New Record(9999) {}
             _parentLinks = New Integer(103) {}
             _categoryIds = New List(Of Integer)(12) {}
@@ -567,12 +567,12 @@ Partial Module DeviceModule
         End Function
 
         ''' <summary>
-        ''' A changed tag looks up its code in the profile store, keyed by the tag as text. When no
+        ''' A changed tag looks up its code in the database, keyed by the tag as text. When no
         ''' entry exists the code keeps its old value, and a non-numeric entry makes CInt throw.
         ''' </summary>
         Public Sub SetTag(ByVal index As Integer, ByVal value As Integer)
             If Interlocked.Exchange(_records(index).Tag, value) <> value Then
-                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
+                Dim code As String = AppState._database.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
                 If code IsNot Nothing Then
                     _records(index).Code = CInt(code)
                 End If

@@ -76,7 +76,7 @@ Partial Module DeviceModule
             End If
         End Sub
         Public Shared Function GetPortNames() As String()
-            Return AppState._values
+            Return AppState._portNames
         End Function
         Public Shared Function GetBaudRates() As Object()
             Return New Object() {115200, 57600, 38400, 28800, 19200, 14400, 9600, 4800, 2400}

@@ -354,7 +354,7 @@ Partial Module DeviceModule
         Public MustOverride Function SupportedBaudRates() As Object()
 
         Public Shared Function PortNames() As String()
-            Return AppState._values
+            Return AppState._portNames
         End Function
 
         Public Function GetIsRunning() As Object

@@ -16,7 +16,7 @@ Module LogModule
     Public NotInheritable Class RawDumpLogger
 
         Public Sub LogBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846703)
                 ' UBound of an empty array is -1, so an empty array logs only the prefix. Each
                 ' byte is written in decimal after a separator, e.g. {1, 255} gives prefix, sep
@@ -29,7 +29,7 @@ Module LogModule
         End Sub
 
         Public Sub LogRawBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846597)
                 For num As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(num))
@@ -58,7 +58,7 @@ Module LogModule
     Public NotInheritable Class SizedDumpLogger
 
         Public Sub LogSizedBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846539)
                 ' t(1) is taken as the count of leading bytes to dump, e.g. t(1) = 4 logs t(0) to
                 ' t(3). The array must hold at least two bytes and at least t(1) bytes.
@@ -70,7 +70,7 @@ Module LogModule
         End Sub
 
         Public Sub LogBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846561)
                 For num As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(num))
@@ -99,7 +99,7 @@ Module LogModule
     Public NotInheritable Class PlainDumpLogger
 
         Public Sub LogBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846771)
                 For num As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(num))
@@ -109,7 +109,7 @@ Module LogModule
         End Sub
 
         Public Sub LogRawBytes(ByVal t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846761)
                 For num As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(num))
@@ -309,7 +309,7 @@ Module LogModule
     Public NotInheritable Class PacketDecoder
 
         Public Sub LogSizedBytes(ByRef t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846485)
                 For num As Integer = 0 To t(1) - 1
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(num))
@@ -319,7 +319,7 @@ Module LogModule
         End Sub
 
         Public Sub DecodePacket(ByRef t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846515)
                 For n As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(n))
@@ -348,7 +348,7 @@ Module LogModule
 
                     Case &H0
 
-                        If AppState._isEnabled Then
+                        If AppState._loggingEnabled Then
                             ls = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846505) + CStr(t(3))
                             LogWriter.Enqueue(ls)
                         End If
@@ -379,7 +379,7 @@ Module LogModule
         End Sub
 
         Public Sub LogBytes(ByRef t As Byte())
-            If AppState._isEnabled AndAlso t IsNot Nothing Then
+            If AppState._loggingEnabled AndAlso t IsNot Nothing Then
                 Dim ls As String = FormatTimestamp(Now) + StringDecoder.DecodeString(2001846319)
                 For n As Integer = 0 To UBound(t)
                     ls = ls + StringDecoder.DecodeString(2001846475) + CStr(t(n))

@@ -469,7 +469,7 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
         ' Mirrors the check box into the shared flag on every change.
-        AppState._isEnabled = GetSaveCheckBox().Checked
+        AppState._loggingEnabled = GetSaveCheckBox().Checked
     End Sub
 
     Private Sub ShowTopMostNotice(sender As Object, e As EventArgs) Handles ChangeTimeSpanToolStripMenuItem.Click

@@ -52,7 +52,7 @@ Public NotInheritable Class DecoderProgrammer
 
     Private Sub CarregarListas()
         'Carregar lista em conju
-        Dim LinhasTdtc As String(,) = AppState._profileStore.QueryTable("ID_SMD=1", New String() {"BIT_OFF_LINE", "ID_SM", "DESCRICAO", "N_LINES"})
+        Dim LinhasTdtc As String(,) = AppState._database.QueryTable("ID_SMD=1", New String() {"BIT_OFF_LINE", "ID_SM", "DESCRICAO", "N_LINES"})
         ' Получаем верхнюю границу первого индекса
         Dim Ub1 As Integer = UBound(LinhasTdtc, 1)
         ' Очищаем список комбоксов

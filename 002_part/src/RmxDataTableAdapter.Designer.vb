@@ -144,7 +144,7 @@ Public NotInheritable Class RmxDataTableAdapter
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub InitConnection()
         Me._connection = New Global.System.Data.SqlServerCe.SqlCeConnection()
-        Me._connection.ConnectionString = If(My.MySettings.Default.RMXDataConnectionString = "", AppState._fullPath, My.MySettings.Default.RMXDataConnectionString)
+        Me._connection.ConnectionString = If(My.MySettings.Default.RMXDataConnectionString = "", AppState._connectionString, My.MySettings.Default.RMXDataConnectionString)
         DataServices.LocalDatabase.Prepare(Me._connection)
     End Sub
 

@@ -42,7 +42,7 @@ Partial Module Solvers
 
         Public Sub RunPass() Handles RMX.Initialized
             ClearChanged()
-            ta.Connection.ConnectionString = AppState._fullPath
+            ta.Connection.ConnectionString = AppState._connectionString
             ' Every pass reshapes the arrays to slots 0 to 8, which drops the previous link table.
             ReDim CurTone(103, 8)
             ReDim LinkedA(103, 8)

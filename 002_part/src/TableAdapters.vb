@@ -1,5 +1,5 @@
 ''' <summary>
-''' What the program's table adapters share: a SqlCeDataAdapter on AppState._fullPath that fills
+''' What the program's table adapters share: a SqlCeDataAdapter on AppState._connectionString that fills
 ''' one typed table from the database table of the same name and writes its changes back.
 ''' </summary>
 Public MustInherit Class TableAdapterBase(Of TTable As {DataTable, New})
@@ -10,7 +10,7 @@ Public MustInherit Class TableAdapterBase(Of TTable As {DataTable, New})
     Protected Sub New()
         _adapter.SelectCommand = New SqlCeCommand()
         _adapter.SelectCommand.Connection = New SqlCeConnection()
-        Connection.ConnectionString = AppState._fullPath
+        Connection.ConnectionString = AppState._connectionString
         ClearBeforeFill = True
     End Sub
 
