@@ -40,10 +40,10 @@ Public Class DeviceLinkTests
         Next
         _link.SetActive(True)
         Assert.True(pair.WaitFor("< 7D 06 03 00 80 F8"))
-        Assert.True(WaitUntil(Function() _store.ReadGlobalCounter() = &HE0))
+        Assert.True(WaitUntil(Function() _store.ReadCentralStatus() = &HE0))
         _link.SetActive(False)
         Assert.True(pair.WaitFor("< 7D 06 03 00 40 38"))
-        Assert.True(WaitUntil(Function() _store.ReadGlobalCounter() = &H60))
+        Assert.True(WaitUntil(Function() _store.ReadCentralStatus() = &H60))
         AddHandler DeviceModule.BitStore.StateNotified, handler
         pair.Type("sx 1 5 42")
         Assert.True(seen.WaitOne(3000))
@@ -59,7 +59,7 @@ Public Class DeviceLinkTests
     Public Sub LocoCommandGoesOutAndItsEchoIsAccepted()
         Dim pair As StandInPair = Connect(False)
         _link.SetActive(True)
-        Assert.True(WaitUntil(Function() _store.ReadGlobalCounter() = &HE0))
+        Assert.True(WaitUntil(Function() _store.ReadCentralStatus() = &HE0))
         Assert.True(DeviceModule.CentralProxy.TryHandleCommand(1234, 1, 28, "", False))
         _store.SetWeight(1234, 10)
         Assert.True(pair.WaitFor("> 7D 09 20 04 D2 01 1C 1C 83"))

@@ -27,7 +27,7 @@ Public Class VirtualInterfaceTests
     ' Record 4321 (10 E1) on address 9, named Test; SX bus 1 channel 5 holds 42.
     <Fact>
     Public Sub CentralClientGetsTheStoreAndWritesIntoIt()
-        _store.WriteGlobalCounter(&HE0)
+        _store.WriteCentralStatus(&HE0)
         _store.SetLink(4321, 9)
         _store.SetTagName(4321, "Test")
         _bits.SetState(5, 1, 42)
@@ -89,7 +89,7 @@ Public Class VirtualInterfaceTests
     ' the second bus) and its global bit.
     <Fact>
     Public Sub SxClientGetsTheGlobalBitOfBothBusesInBlockMode()
-        _store.WriteGlobalCounter(&HE0)
+        _store.WriteCentralStatus(&HE0)
         OpenSx(True)
         _pair.Type("FE 80")
         Assert.True(_pair.WaitFor("FF 80"))

@@ -19,7 +19,7 @@ Partial Module DeviceModule
         Private Shared _connected As ConnectedHandler
         Private Shared _busyChangedHandler As BusyChangedHandler
         Private Shared _errorChangedHandler As ErrorChangedHandler
-        Private Shared _globalCounter As Integer
+        Private Shared _centralStatus As Integer
         Private Shared _connectedFlag As Boolean
         Private Shared _isBusy As Boolean
         Private Shared _busyFlag As Boolean
@@ -114,14 +114,14 @@ Partial Module DeviceModule
             End If
         End Sub
 
-        Public Function ReadGlobalCounter() As Integer
-            Return CInt(Interlocked.Read(_globalCounter))
+        Public Function ReadCentralStatus() As Integer
+            Return CInt(Interlocked.Read(_centralStatus))
         End Function
 
-        Public Sub WriteGlobalCounter(ByVal value As Integer)
+        Public Sub WriteCentralStatus(ByVal value As Integer)
             ' Same pattern as WriteCounter: the value handler runs immediately, the
             ' counter-changed handler is queued, and repeat writes of an equal value are silent.
-            If Interlocked.Exchange(_globalCounter, value) <> value Then
+            If Interlocked.Exchange(_centralStatus, value) <> value Then
                 Dim handler As GlobalValueChangedHandler = _globalValueChangedHandler
                 If handler IsNot Nothing Then
                     handler.Invoke(value)

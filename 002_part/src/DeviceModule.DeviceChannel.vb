@@ -383,7 +383,7 @@ Partial Module DeviceModule
         ''' watchdog.
         ''' </summary>
         Private Sub SendStatus(ByVal state As Object)
-            SendFrame(New Byte() {4, CByte((_rmxStore.ReadGlobalCounter() And &HEF) Or If(_watchdogEnabled, &H10, 0))})
+            SendFrame(New Byte() {4, CByte((_rmxStore.ReadCentralStatus() And &HEF) Or If(_watchdogEnabled, &H10, 0))})
         End Sub
         ''' <summary>
         ''' Refuses a request with code 1 and the reason: 15 for a bad checksum, 255 otherwise.

@@ -242,7 +242,7 @@ Partial Friend Module DeviceModule
             Select Case frame(0)
                 Case 4
                     Interlocked.Exchange(Me._lastStatus, frame(1))
-                    Me._rmxStore.WriteGlobalCounter(frame(1))
+                    Me._rmxStore.WriteCentralStatus(frame(1))
                 Case 6
                     ' Only entries with frame(1) = 1 are stored, so this writes column 1 of
                     ' _sxValues only.

@@ -122,16 +122,16 @@ Partial Module DeviceModule
                     _awaitingSeparator = False
                     _isRunning = True
                     ' Only addresses 0..111 are preloaded. Rows 112..126 stay zero, and row 127 is
-                    ' filled from the global counter below.
+                    ' filled from the central status below.
                     Dim address As Byte = 0
                     Do
                         Interlocked.Exchange(_relayStates(address, 0), _sxStore.ReadState(address, _busIds(0)))
                         Interlocked.Exchange(_relayStates(address, 1), _sxStore.ReadState(address, _busIds(1)))
                         address += 1
                     Loop Until address = 112
-                    ' Only bit 7 of the counter is kept as the global bit.
-                    Interlocked.Exchange(_relayStates(127, 0), CByte(_rmxStore.ReadGlobalCounter() And &H80))
-                    Interlocked.Exchange(_relayStates(127, 1), CByte(_rmxStore.ReadGlobalCounter() And &H80))
+                    ' Only bit 7 of the central status is kept as the global bit.
+                    Interlocked.Exchange(_relayStates(127, 0), CByte(_rmxStore.ReadCentralStatus() And &H80))
+                    Interlocked.Exchange(_relayStates(127, 1), CByte(_rmxStore.ReadCentralStatus() And &H80))
                     ' The table is filled before the ready flag, dispatcher and reader start, so
                     ' the first query already gets current states.
                     _rmxStore.SetReadyFlag(True)

@@ -625,7 +625,7 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' On True, every enabled bus first receives the store's state of channels 0 to 111, then
-        ''' changes are relayed both ways, and channel 127 gets bit 7 of the global counter. Each
+        ''' changes are relayed both ways, and channel 127 gets bit 7 of the central status. Each
         ''' AddHandler adds another subscription, so True and False calls must alternate or every
         ''' value is handled twice.
         ''' </summary>
@@ -644,7 +644,7 @@ Partial Friend Module DeviceModule
                 Loop While bus <= 2
                 AddHandler BitStore.StateNotified, AddressOf RelayBusValue
                 AddHandler SXDriver.ValueChanged, AddressOf HandleBusCommand
-                SXDriver.SetLevel(127, CByte(RMX.ReadGlobalCounter() And 128), 0)
+                SXDriver.SetLevel(127, CByte(RMX.ReadCentralStatus() And 128), 0)
             Else
                 RemoveHandler BitStore.StateNotified, AddressOf RelayBusValue
                 RemoveHandler SXDriver.ValueChanged, AddressOf HandleBusCommand
@@ -669,12 +669,12 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' Keeps channel 127 on bus 0 in step with bit 7 of the global counter, only while the
+        ''' Keeps channel 127 on bus 0 in step with bit 7 of the central status, only while the
         ''' driver runs.
         ''' </summary>
         Private Sub RefreshBusState() Handles RMX.ModeChanged
             If SXDriver.GetIsRunning() = True Then
-                SXDriver.SetLevel(127, CByte(RMX.ReadGlobalCounter() And 128), 0)
+                SXDriver.SetLevel(127, CByte(RMX.ReadCentralStatus() And 128), 0)
             End If
         End Sub
 
