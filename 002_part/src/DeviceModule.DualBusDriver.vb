@@ -87,8 +87,6 @@ Partial Module DeviceModule
         Public Shared Event StateChanged As ChannelChangedHandler
         Public Shared Event StateNotified As ChannelNotifyHandler
         Private Shared _states(127, 16) As Integer
-        Public Sub New()
-        End Sub
         Public Function ReadState(channel As Byte, index As Byte) As Byte
             Return CByte(Interlocked.Read(_states(channel, index)))
         End Function
@@ -135,8 +133,6 @@ Partial Module DeviceModule
         Private _writeLock As Object = New Object
         Private _scheduler As New ContextQueueHelpers.ContextQueueWorker
         Private _readerThread As Thread
-        Public Sub New()
-        End Sub
         Public Overrides Function SupportedBaudRates() As Object()
             Return New Object() {38400, 28800, 19200, 14400, 9600, 4800, 2400}
         End Function
@@ -342,8 +338,6 @@ Partial Module DeviceModule
         Private _pendingFrames As New System.Collections.Concurrent.ConcurrentQueue(Of Byte())
         Private _codec As New LogModule.PlainDumpLogger
 
-        Public Sub New()
-        End Sub
         Public Overrides Function SupportedBaudRates() As Object()
             Return New Object() {19200, 9600, 4800, 2400}
         End Function

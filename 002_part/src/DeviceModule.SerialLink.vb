@@ -23,7 +23,6 @@ Partial Module DeviceModule
             Dim rsp As Byte() = New Byte(0) {}
             Dim timeout As DateTime
             Dim TO_Val As Integer = 1000
-            Dim ex1 As Exception
 
             ' Send Control port Address byte
             cmd(0) = address
@@ -55,7 +54,6 @@ Partial Module DeviceModule
                 data_byte = rsp(0)
 
             Catch ex As Exception
-                ex1 = ex
                 data_byte = 0
                 Return False
             End Try
@@ -73,9 +71,7 @@ Partial Module DeviceModule
             If Instance = 0 Then
                 If System.Threading.Interlocked.Exchange(Levels(address, 0), data_byte) <> data_byte Then
 
-                    Dim tmpQ = _pendingFrames
-                    Dim tmpmsg As Byte() = {address, data_byte}
-                    tmpQ.Enqueue(tmpmsg)
+                    _pendingFrames.Enqueue(New Byte() {address, data_byte})
                 End If
             End If
         End Sub
@@ -86,7 +82,6 @@ Partial Module DeviceModule
         ''' </summary>
         Private Sub SendFrame(ByVal address As Byte, ByVal data_byte As Byte)
             Dim SB_Comm_byte(1) As Byte
-            Dim ex1 As Exception
 
             ' form command message from address & data byte pair
             SB_Comm_byte(0) = address + 128
@@ -99,7 +94,6 @@ Partial Module DeviceModule
                 ComPort.Write(SB_Comm_byte, 0, 2)
 
             Catch ex As Exception
-                ex1 = ex
                 _codec.LogText(ex.ToString())
             End Try
 
@@ -199,7 +193,6 @@ Partial Module DeviceModule
         ''' timeout of about 1000 ms if the device stops answering.
         ''' </summary>
         Public Overrides Sub ClosePort()
-            Dim ex1 As Exception
 
             If System.Threading.Interlocked.Read(IsRunning) = -1 Then
 
@@ -216,7 +209,6 @@ Partial Module DeviceModule
                     ' closed port.
                     ComPort.Close()
                 Catch exq As Exception
-                    ex1 = exq
 
                 End Try
                 System.Threading.Interlocked.Exchange(IsRunning, False)
@@ -362,7 +354,6 @@ Terminate:
             Dim rsp As Byte() = New Byte(0) {}
             Dim timeout As DateTime
             Dim TO_Val As Integer = 1000
-            Dim ex1 As Exception
 
             ' Send Control port Address byte
             cmd(0) = address
@@ -393,7 +384,6 @@ Terminate:
                 data_byte = rsp(0)
 
             Catch ex As Exception
-                ex1 = ex
                 data_byte = 0
                 Return False
             End Try
@@ -411,9 +401,7 @@ Terminate:
             If Instance = 0 Then
                 If System.Threading.Interlocked.Exchange(Levels(address, 0), data_byte) <> data_byte Then
 
-                    Dim tmpQ = _pendingWrites
-                    Dim tmpmsg As Byte() = {address, data_byte}
-                    tmpQ.Enqueue(tmpmsg)
+                    _pendingWrites.Enqueue(New Byte() {address, data_byte})
                 End If
             End If
         End Sub
@@ -424,7 +412,6 @@ Terminate:
         ''' </summary>
         Private Sub SendFrameSafely(ByVal address As Byte, ByVal data_byte As Byte)
             Dim SB_Comm_byte(1) As Byte
-            Dim ex1 As Exception
 
             ' form command message from address & data byte pair
             SB_Comm_byte(0) = address + 128
@@ -436,7 +423,6 @@ Terminate:
                 ComPort.Write(SB_Comm_byte, 0, 2)
 
             Catch ex As Exception
-                ex1 = ex
                 _codec.LogText(ex.ToString())
             End Try
 
