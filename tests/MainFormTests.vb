@@ -93,20 +93,20 @@ Public Class MainFormTests
         Dim panel As New ScrollPanel
         Dim updater As Threading.Thread = Nothing
         AddHandler panel.KryptonButton4.EnabledChanged, Sub() updater = Threading.Thread.CurrentThread
-        store.SetReadyFlag(True)
+        store.SetVsxFlag(True)
         Using host As New Form
             Try
                 host.Controls.Add(panel)
                 host.Show()
                 Assert.False(panel.KryptonButton4.Enabled)
                 panel.Hide()
-                Dim link As New Threading.Thread(Sub() store.SetReadyFlag(False))
+                Dim link As New Threading.Thread(Sub() store.SetVsxFlag(False))
                 link.Start()
                 Assert.True(Pump(Function() Not link.IsAlive))
                 Assert.True(panel.KryptonButton4.Enabled)
                 Assert.Same(Threading.Thread.CurrentThread, updater)
             Finally
-                store.SetReadyFlag(False)
+                store.SetVsxFlag(False)
             End Try
         End Using
     End Sub

@@ -21,7 +21,7 @@ Public Class SxInterfaceTests
         _store.SetConnectedFlag(True)
         DeviceModule.ErrorWatcher.SetInterfaceType(kind)
         DeviceModule.ErrorWatcher.ConnectDriver()
-        Assert.True(_store.GetErrorFlag())
+        Assert.True(_store.GetHsxFlag())
     End Sub
 
     Private Shared Function WaitUntil(ByVal condition As Func(Of Boolean)) As Boolean
@@ -41,7 +41,7 @@ Public Class SxInterfaceTests
         _bits.SetState(6, 3, 17)
         Assert.True(_pair.WaitFor("< 86 11"))
         DeviceModule.ErrorWatcher.Disconnect()
-        Assert.False(_store.GetErrorFlag())
+        Assert.False(_store.GetHsxFlag())
     End Sub
 
     ' The store's value for the driver's second bus goes out on that bus (FE 01 selects it) before
@@ -58,7 +58,7 @@ Public Class SxInterfaceTests
         _bits.SetState(6, 4, 17)
         Assert.True(_pair.WaitFor("< 86 11"))
         DeviceModule.ErrorWatcher.Disconnect()
-        Assert.False(_store.GetErrorFlag())
+        Assert.False(_store.GetHsxFlag())
     End Sub
 
     <Fact>
@@ -72,7 +72,7 @@ Public Class SxInterfaceTests
         _bits.SetState(10, 3, 55)
         Assert.True(_pair.WaitFor("< 8A 37"))
         DeviceModule.ErrorWatcher.Disconnect()
-        Assert.False(_store.GetErrorFlag())
+        Assert.False(_store.GetHsxFlag())
     End Sub
 
     ' A burst of store changes queues writes while the poll thread sends them: none is lost.
@@ -102,7 +102,7 @@ Public Class SxInterfaceTests
         _pair.Dispose()
         Threading.Thread.Sleep(500)
         DeviceModule.ErrorWatcher.Disconnect()
-        Assert.False(_store.GetErrorFlag())
+        Assert.False(_store.GetHsxFlag())
         _pair = New StandInPair(mode)
         My.Settings.HSXPort = _pair.PortName
         DeviceModule.ErrorWatcher.ConnectDriver()
@@ -141,7 +141,7 @@ Public Class SxInterfaceTests
         DeviceModule.Commands.AddStarted(handler)
         DeviceModule.ErrorWatcher.ConnectDriver()
         DeviceModule.Commands.RemoveStarted(handler)
-        Assert.False(_store.GetErrorFlag())
+        Assert.False(_store.GetHsxFlag())
         Assert.True(reported)
     End Sub
 

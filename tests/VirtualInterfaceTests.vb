@@ -34,7 +34,7 @@ Public Class VirtualInterfaceTests
         _pair = New StandInPair("central-client")
         My.Settings.VRMXPort = _pair.PortName
         Assert.True(DeviceModule.BusyWatcher.Connect())
-        Assert.True(_store.GetBusyFlag())
+        Assert.True(_store.GetVrmxFlag())
         _pair.Type("04 00")
         Assert.True(_pair.WaitFor("< 7D 05 04 E0 9C"))
         _pair.Type("06 01 05")
@@ -49,7 +49,7 @@ Public Class VirtualInterfaceTests
         Assert.Equal(12, _store.GetWeight(4321))
         Assert.Equal(1, _store.ReadCounter(4321))
         DeviceModule.BusyWatcher.Disconnect()
-        Assert.False(_store.GetBusyFlag())
+        Assert.False(_store.GetVrmxFlag())
     End Sub
 
     ' Byte mode: a read is two bytes and gets the bare value. Block mode (FE 90: on, output off):
@@ -62,7 +62,7 @@ Public Class VirtualInterfaceTests
         My.Settings.VSXSecondBus = False
         My.Settings.VSXExpertMode = False
         Assert.True(DeviceModule.ReadyWatcher.OpenPort())
-        Assert.True(_store.GetReadyFlag())
+        Assert.True(_store.GetVsxFlag())
         _pair.Type("05 00")
         Assert.True(_pair.WaitFor("< 2A"))
         _pair.Type("86 11")
@@ -74,7 +74,7 @@ Public Class VirtualInterfaceTests
         _pair.Type("07")
         Assert.True(_pair.WaitFor("< 07 2B"))
         DeviceModule.ReadyWatcher.ClosePort()
-        Assert.False(_store.GetReadyFlag())
+        Assert.False(_store.GetVsxFlag())
     End Sub
 
     Private Sub OpenSx(ByVal secondBus As Boolean)
@@ -120,7 +120,7 @@ Public Class VirtualInterfaceTests
             OpenSx(False)
             _pair.Dispose()
         End Using
-        Assert.True(WaitUntil(Function() Not _store.GetBusyFlag()))
+        Assert.True(WaitUntil(Function() Not _store.GetVrmxFlag()))
         DeviceModule.ReadyWatcher.ClosePort()
         OpenSx(False)
         _pair.Type("08 00")

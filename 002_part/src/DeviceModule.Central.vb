@@ -21,9 +21,9 @@ Partial Module DeviceModule
         Private Shared _errorChangedHandler As ErrorChangedHandler
         Private Shared _centralStatus As Integer
         Private Shared _connectedFlag As Boolean
-        Private Shared _isBusy As Boolean
-        Private Shared _busyFlag As Boolean
-        Private Shared _errorFlag As Boolean
+        Private Shared _vsxFlag As Boolean
+        Private Shared _vrmxFlag As Boolean
+        Private Shared _hsxFlag As Boolean
 
         Public Function GetTagName(ByVal index As Integer) As String
             ' Interlocked.Exchange of the field with itself is used as an atomic read of the title
@@ -161,39 +161,39 @@ Partial Module DeviceModule
             End If
         End Sub
 
-        Friend Function GetReadyFlag() As Boolean
-            Return CBool(Interlocked.Read(_isBusy))
+        Friend Function GetVsxFlag() As Boolean
+            Return CBool(Interlocked.Read(_vsxFlag))
         End Function
 
         ''' <summary>
-        ''' The value is stored in _isBusy and reported through the _connected handler.
+        ''' The value is stored in _vsxFlag and reported through the _connected handler.
         ''' </summary>
-        Friend Sub SetReadyFlag(ByVal Value As Boolean)
-            Interlocked.Exchange(_isBusy, Value)
+        Friend Sub SetVsxFlag(ByVal Value As Boolean)
+            Interlocked.Exchange(_vsxFlag, Value)
             Dim handler As ConnectedHandler = _connected
             If handler IsNot Nothing Then
                 handler.Invoke(Value)
             End If
         End Sub
 
-        Friend Function GetBusyFlag() As Boolean
-            Return CBool(Interlocked.Read(_busyFlag))
+        Friend Function GetVrmxFlag() As Boolean
+            Return CBool(Interlocked.Read(_vrmxFlag))
         End Function
 
-        Friend Sub SetBusyFlag(ByVal Value As Boolean)
-            Interlocked.Exchange(_busyFlag, Value)
+        Friend Sub SetVrmxFlag(ByVal Value As Boolean)
+            Interlocked.Exchange(_vrmxFlag, Value)
             Dim handler As BusyChangedHandler = _busyChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(Value)
             End If
         End Sub
 
-        Friend Function GetErrorFlag() As Boolean
-            Return CBool(Interlocked.Read(_errorFlag))
+        Friend Function GetHsxFlag() As Boolean
+            Return CBool(Interlocked.Read(_hsxFlag))
         End Function
 
-        Friend Sub SetErrorFlag(ByVal Value As Boolean)
-            Interlocked.Exchange(_errorFlag, Value)
+        Friend Sub SetHsxFlag(ByVal Value As Boolean)
+            Interlocked.Exchange(_hsxFlag, Value)
             Dim handler As ErrorChangedHandler = _errorChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(Value)

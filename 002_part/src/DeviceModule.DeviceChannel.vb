@@ -38,7 +38,7 @@ Partial Module DeviceModule
                 ' as _isActive is False.
                 Threading.Interlocked.Exchange(_isActive, True)
                 SetRunning(True)
-                _rmxStore.SetBusyFlag(True)
+                _rmxStore.SetVrmxFlag(True)
                 Threading.Interlocked.Exchange(_watchdogEnabled, False)
 
                 WatchdogTimer.Start()
@@ -74,7 +74,7 @@ Partial Module DeviceModule
 
             _channelEnabled(0) = False
             _channelEnabled(1) = False
-            ' Close errors are only logged, so the busy flag below is still cleared.
+            ' Close errors are only logged, so the VRMX flag below is still cleared.
             Try
                 SerialPort.Close()
             Catch ex As Exception
@@ -82,7 +82,7 @@ Partial Module DeviceModule
             End Try
 
             _logger.LogText(SerialPort.PortName + StringDecoder.DecodeString(2001847488))
-            _rmxStore.SetBusyFlag(False)
+            _rmxStore.SetVrmxFlag(False)
         End Sub
         Function IsConnected() As Boolean
             Return Threading.Interlocked.Read(_isActive)

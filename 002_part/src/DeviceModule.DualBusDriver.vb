@@ -71,7 +71,7 @@ Partial Module DeviceModule
             End If
         End Sub
         Private Sub CloseOnDisconnect(ByRef connected As Boolean) Handles _rmxStore.[Error]
-            If _rmxStore.GetReadyFlag() AndAlso Not connected Then
+            If _rmxStore.GetVsxFlag() AndAlso Not connected Then
                 ClosePort()
             End If
         End Sub

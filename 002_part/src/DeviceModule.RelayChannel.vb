@@ -132,9 +132,9 @@ Partial Module DeviceModule
                     ' Only bit 7 of the central status is kept as the global bit.
                     Interlocked.Exchange(_relayStates(127, 0), CByte(_rmxStore.ReadCentralStatus() And &H80))
                     Interlocked.Exchange(_relayStates(127, 1), CByte(_rmxStore.ReadCentralStatus() And &H80))
-                    ' The table is filled before the ready flag, dispatcher and reader start, so
+                    ' The table is filled before the VSX flag, dispatcher and reader start, so
                     ' the first query already gets current states.
-                    _rmxStore.SetReadyFlag(True)
+                    _rmxStore.SetVsxFlag(True)
                     _dispatcher.Start()
                     ' Event-driven reception is used only in expert mode. Otherwise a dedicated
                     ' thread polls the port.
@@ -173,7 +173,7 @@ Partial Module DeviceModule
                         _logger.LogText(ex.ToString)
                     End Try
                 End SyncLock
-                _rmxStore.SetReadyFlag(False)
+                _rmxStore.SetVsxFlag(False)
                 _blockMode = False
                 _outputEnabled = False
                 _channelEnabled(0) = False

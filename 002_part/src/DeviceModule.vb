@@ -506,7 +506,7 @@ Partial Friend Module DeviceModule
 
     ''' <summary>
     ''' The virtual central interface, the virtual SX interface and the SX interface the program
-    ''' drives; each pairs with the busy, ready and error flag in that order.
+    ''' drives; each pairs with the VRMX, VSX and HSX flag in that order.
     ''' </summary>
     Friend BusyWatcher As New DeviceChannel
     Friend ReadyWatcher As New RelayChannel
@@ -534,21 +534,21 @@ Partial Friend Module DeviceModule
 
         ''' <summary>
         ''' Nothing happens unless the RMX connected flag is set. With the ICM licence kind the
-        ''' error flag is set without opening a port.
+        ''' HSX flag is set without opening a port.
         ''' </summary>
         Public Sub ConnectDriver()
             If RMX.GetConnectedFlag() Then
                 If LicenseModule.ActiveLicenseKind = LicenseModule.LicenseKind.ICM Then
-                    RMX.SetErrorFlag(True)
+                    RMX.SetHsxFlag(True)
                 Else
                     ' BusMap is set before OpenPort because SetupBusEvents reads it when the driver
                     ' reports its running state, to map each driver bus to a store bus.
                     SXDriver.BusMap(0) = CByte(My.Settings.HSXBus0)
                     SXDriver.BusMap(1) = CByte(My.Settings.HSXBus1)
                     SXDriver.BusMap(2) = CByte(My.Settings.HSXBus2)
-                    RMX.SetErrorFlag(SXDriver.OpenPort(My.Settings.HSXPort, My.Settings.HSXBaudRate))
+                    RMX.SetHsxFlag(SXDriver.OpenPort(My.Settings.HSXPort, My.Settings.HSXBaudRate))
                     ' A failed open is reported through Started (the SX tile shows its error state).
-                    If Not RMX.GetErrorFlag() Then RMX.RaiseStarted()
+                    If Not RMX.GetHsxFlag() Then RMX.RaiseStarted()
                 End If
             End If
         End Sub
@@ -559,13 +559,13 @@ Partial Friend Module DeviceModule
         End Function
 
         ''' <summary>
-        ''' The driver is replaced only while the RMX error flag is clear; ConnectDriver sets it to
+        ''' The driver is replaced only while the store's HSX flag is clear; ConnectDriver sets it to
         ''' the OpenPort result and Disconnect clears it. An interface type not listed below leaves
         ''' SXDriver Nothing. Each driver has three bus slots, and slots a type lacks are disabled.
         ''' </summary>
         Public Sub SetInterfaceType(ByVal value As ProtocolTypes.InterfaceType)
             'Сменя ли ако е програмно изключена
-            If Not RMX.GetErrorFlag() Then
+            If Not RMX.GetHsxFlag() Then
                 SXDriver = Nothing
                 _interfaceType = value
                 Select Case value
@@ -614,13 +614,13 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' The error flag is cleared even when the driver was not running.
+        ''' The HSX flag is cleared even when the driver was not running.
         ''' </summary>
         Public Sub Disconnect()
             If SXDriver.GetIsRunning() = True Then
                 SXDriver.ClosePort()
             End If
-            RMX.SetErrorFlag(False)
+            RMX.SetHsxFlag(False)
         End Sub
 
         ''' <summary>

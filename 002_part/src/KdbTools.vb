@@ -39,15 +39,15 @@ Partial Public NotInheritable Class KdbTools
         Me.DBButtonGroup.Enabled = False
         Me.DBCloseButton.Enabled = False
         wasOutputEnabled = DeviceModule.CentralProxy.GetOutputEnabled()
-        wasBusy = RMX.GetBusyFlag()
-        wasReady = RMX.GetReadyFlag()
-        wasError = RMX.GetErrorFlag()
+        wasBusy = RMX.GetVrmxFlag()
+        wasReady = RMX.GetVsxFlag()
+        wasError = RMX.GetHsxFlag()
         DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         ' Each watcher is disconnected only when its matching flag is set.
-        If (RMX.GetBusyFlag()) Then DeviceModule.BusyWatcher.Disconnect()
-        If (RMX.GetReadyFlag()) Then DeviceModule.ReadyWatcher.ClosePort()
-        If (RMX.GetErrorFlag()) Then DeviceModule.ErrorWatcher.Disconnect()
+        If (RMX.GetVrmxFlag()) Then DeviceModule.BusyWatcher.Disconnect()
+        If (RMX.GetVsxFlag()) Then DeviceModule.ReadyWatcher.ClosePort()
+        If (RMX.GetHsxFlag()) Then DeviceModule.ErrorWatcher.Disconnect()
 
         Me.Refresh()
     End Sub

@@ -19,7 +19,7 @@ Public Class KsxControl
 	End Sub
 
 	Private Sub setTransferButton()
-		If Not RMX.GetErrorFlag() Then
+		If Not RMX.GetHsxFlag() Then
 			Me.KryptonButton4.Enabled = RMX.GetConnectedFlag()
 			Me.KryptonButton4.Text = "&Transfer"
 			Me.LbLed5.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Off
@@ -39,7 +39,7 @@ Public Class KsxControl
 	End Sub
 
 	Private Sub KryptonButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
-		If Not RMX.GetErrorFlag() Then
+		If Not RMX.GetHsxFlag() Then
 			_Rmx_Sps.ConnectSxInterface(0)
 		Else
 			Me.KryptonButton4.Enabled = False

@@ -325,15 +325,15 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateFirstButtonEnabled()
-        GetZoomOutMenuItem().Enabled = Not GetLocoManager().GetBusyFlag()
+        GetZoomOutMenuItem().Enabled = Not GetLocoManager().GetVrmxFlag()
     End Sub
 
     Private Sub UpdateSecondButtonEnabled()
-        GetZoomResetMenuItem().Enabled = Not GetLocoManager().GetReadyFlag()
+        GetZoomResetMenuItem().Enabled = Not GetLocoManager().GetVsxFlag()
     End Sub
 
     Private Sub UpdateThirdButtonEnabled()
-        GetZoomInMenuItem().Enabled = Not GetLocoManager().GetErrorFlag()
+        GetZoomInMenuItem().Enabled = Not GetLocoManager().GetHsxFlag()
     End Sub
 
     Private Sub RefreshToggleButtonSafe()

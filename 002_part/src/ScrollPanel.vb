@@ -114,15 +114,15 @@ Public NotInheritable Class ScrollPanel
     End Sub
 
     Private Sub UpdateUIHandleLines()
-        KryptonButton3.Enabled = Not RMX.GetBusyFlag()
+        KryptonButton3.Enabled = Not RMX.GetVrmxFlag()
     End Sub
 
     Private Sub UpdateUIHandleEquipment()
-        KryptonButton4.Enabled = Not RMX.GetReadyFlag()
+        KryptonButton4.Enabled = Not RMX.GetVsxFlag()
     End Sub
 
     Private Sub UpdateUIHandleParts()
-        KryptonButton2.Enabled = Not RMX.GetErrorFlag()
+        KryptonButton2.Enabled = Not RMX.GetHsxFlag()
     End Sub
 
 #End Region

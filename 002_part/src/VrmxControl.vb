@@ -1,5 +1,5 @@
 ''' <summary>
-''' The virtual central interface's tile (DeviceChannel); its flag is the busy flag.
+''' The virtual central interface's tile (DeviceChannel); its flag is the VRMX flag.
 ''' </summary>
 Friend NotInheritable Class VrmxControl
     Inherits InterfaceTile
@@ -9,7 +9,7 @@ Friend NotInheritable Class VrmxControl
     End Sub
 
     Protected Overrides Function IsConnected() As Boolean
-        Return RMX.GetBusyFlag()
+        Return RMX.GetVrmxFlag()
     End Function
 
     Protected Overrides Sub SetConnected(ByVal value As Boolean)

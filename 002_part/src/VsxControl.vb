@@ -1,5 +1,5 @@
 ''' <summary>
-''' The virtual SX interface's tile (RelayChannel); its flag is the ready flag.
+''' The virtual SX interface's tile (RelayChannel); its flag is the VSX flag.
 ''' </summary>
 Friend NotInheritable Class VsxControl
     Inherits InterfaceTile
@@ -9,7 +9,7 @@ Friend NotInheritable Class VsxControl
     End Sub
 
     Protected Overrides Function IsConnected() As Boolean
-        Return RMX.GetReadyFlag()
+        Return RMX.GetVsxFlag()
     End Function
 
     Protected Overrides Sub SetConnected(ByVal value As Boolean)
