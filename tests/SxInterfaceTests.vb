@@ -1,5 +1,5 @@
 ''' <summary>
-''' The SX interface (ErrorWatcher, the program's HsxController) against the device stand-in's SX
+''' The SX interface (HsxInterface, the program's HsxController) against the device stand-in's SX
 ''' interface modes, one test per protocol family. Each begins behind the licence check: the
 ''' connected flag is set as a central connection sets it. Driver bus b maps to store bus 3 + b.
 ''' </summary>
@@ -19,8 +19,8 @@ Public Class SxInterfaceTests
         My.Settings.HSXBus0Enabled = True
         My.Settings.HSXBus1Enabled = True
         _store.SetConnectedFlag(True)
-        DeviceModule.ErrorWatcher.SetInterfaceType(kind)
-        DeviceModule.ErrorWatcher.ConnectDriver()
+        DeviceModule.HsxInterface.SetInterfaceType(kind)
+        DeviceModule.HsxInterface.ConnectDriver()
         Assert.True(_store.GetHsxFlag())
     End Sub
 
@@ -40,7 +40,7 @@ Public Class SxInterfaceTests
         Assert.True(WaitUntil(Function() _bits.ReadState(5, 4) = 42))
         _bits.SetState(6, 3, 17)
         Assert.True(_pair.WaitFor("< 86 11"))
-        DeviceModule.ErrorWatcher.Disconnect()
+        DeviceModule.HsxInterface.Disconnect()
         Assert.False(_store.GetHsxFlag())
     End Sub
 
@@ -57,7 +57,7 @@ Public Class SxInterfaceTests
         Assert.Equal(33, _bits.ReadState(9, 4))
         _bits.SetState(6, 4, 17)
         Assert.True(_pair.WaitFor("< 86 11"))
-        DeviceModule.ErrorWatcher.Disconnect()
+        DeviceModule.HsxInterface.Disconnect()
         Assert.False(_store.GetHsxFlag())
     End Sub
 
@@ -71,7 +71,7 @@ Public Class SxInterfaceTests
         Assert.Equal(42, _bits.ReadState(9, 4))
         _bits.SetState(10, 3, 55)
         Assert.True(_pair.WaitFor("< 8A 37"))
-        DeviceModule.ErrorWatcher.Disconnect()
+        DeviceModule.HsxInterface.Disconnect()
         Assert.False(_store.GetHsxFlag())
     End Sub
 
@@ -101,11 +101,11 @@ Public Class SxInterfaceTests
         Connect(mode, CType(kind, ProtocolTypes.InterfaceType))
         _pair.Dispose()
         Threading.Thread.Sleep(500)
-        DeviceModule.ErrorWatcher.Disconnect()
+        DeviceModule.HsxInterface.Disconnect()
         Assert.False(_store.GetHsxFlag())
         _pair = New StandInPair(mode)
         My.Settings.HSXPort = _pair.PortName
-        DeviceModule.ErrorWatcher.ConnectDriver()
+        DeviceModule.HsxInterface.ConnectDriver()
         _pair.Type("0 8 77")
         Assert.True(WaitUntil(Function() _bits.ReadState(8, 3) = 77))
     End Sub
@@ -125,7 +125,7 @@ Public Class SxInterfaceTests
             ' the dialog's port list was read before the pair was made
             My.Settings.HSXPort = _pair.PortName
             _store.SetConnectedFlag(True)
-            DeviceModule.ErrorWatcher.ConnectDriver()
+            DeviceModule.HsxInterface.ConnectDriver()
             Assert.True(_pair.WaitFor("< FE 01"))
         Finally
             My.Settings.Reset()
@@ -139,7 +139,7 @@ Public Class SxInterfaceTests
         My.Settings.HSXPort = "/dev/ttyUSB-missing"
         _store.SetConnectedFlag(True)
         DeviceModule.Commands.AddStarted(handler)
-        DeviceModule.ErrorWatcher.ConnectDriver()
+        DeviceModule.HsxInterface.ConnectDriver()
         DeviceModule.Commands.RemoveStarted(handler)
         Assert.False(_store.GetHsxFlag())
         Assert.True(reported)
@@ -147,7 +147,7 @@ Public Class SxInterfaceTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
-            DeviceModule.ErrorWatcher.Disconnect()
+            DeviceModule.HsxInterface.Disconnect()
             _store.SetConnectedFlag(False)
         Finally
             If _pair IsNot Nothing Then _pair.Dispose()

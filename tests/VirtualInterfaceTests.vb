@@ -1,5 +1,5 @@
 ''' <summary>
-''' The program's virtual interfaces (BusyWatcher, the virtual central, and ReadyWatcher, the
+''' The program's virtual interfaces (VirtualCentral, the virtual central, and VirtualSxInterface, the
 ''' virtual SX interface) against the device stand-in's client modes. Each begins behind the
 ''' licence check with the connected flag set as a central connection sets it.
 ''' </summary>
@@ -33,7 +33,7 @@ Public Class VirtualInterfaceTests
         _bits.SetState(5, 1, 42)
         _pair = New StandInPair("central-client")
         My.Settings.VRMXPort = _pair.PortName
-        Assert.True(DeviceModule.BusyWatcher.Connect())
+        Assert.True(DeviceModule.VirtualCentral.Connect())
         Assert.True(_store.GetVrmxFlag())
         _pair.Type("04 00")
         Assert.True(_pair.WaitFor("< 7D 05 04 E0 9C"))
@@ -48,7 +48,7 @@ Public Class VirtualInterfaceTests
         Assert.True(_pair.WaitFor("< 7D 07 24 09 0C 01 5A"))
         Assert.Equal(12, _store.GetWeight(4321))
         Assert.Equal(1, _store.ReadCounter(4321))
-        DeviceModule.BusyWatcher.Disconnect()
+        DeviceModule.VirtualCentral.Disconnect()
         Assert.False(_store.GetVrmxFlag())
     End Sub
 
@@ -61,7 +61,7 @@ Public Class VirtualInterfaceTests
         My.Settings.VSXPort = _pair.PortName
         My.Settings.VSXSecondBus = False
         My.Settings.VSXExpertMode = False
-        Assert.True(DeviceModule.ReadyWatcher.OpenPort())
+        Assert.True(DeviceModule.VirtualSxInterface.OpenPort())
         Assert.True(_store.GetVsxFlag())
         _pair.Type("05 00")
         Assert.True(_pair.WaitFor("< 2A"))
@@ -73,7 +73,7 @@ Public Class VirtualInterfaceTests
         Assert.True(WaitUntil(Function() _bits.ReadState(7, 0) = 43))
         _pair.Type("07")
         Assert.True(_pair.WaitFor("< 07 2B"))
-        DeviceModule.ReadyWatcher.ClosePort()
+        DeviceModule.VirtualSxInterface.ClosePort()
         Assert.False(_store.GetVsxFlag())
     End Sub
 
@@ -82,7 +82,7 @@ Public Class VirtualInterfaceTests
         My.Settings.VSXPort = _pair.PortName
         My.Settings.VSXSecondBus = secondBus
         My.Settings.VSXExpertMode = False
-        Assert.True(DeviceModule.ReadyWatcher.OpenPort())
+        Assert.True(DeviceModule.VirtualSxInterface.OpenPort())
     End Sub
 
     ' With two buses, block mode on (FE 80) sends both buses; each ends with address 127 (FF on
@@ -116,12 +116,12 @@ Public Class VirtualInterfaceTests
         _bits.SetState(8, 0, 45)
         Using central As New StandInPair("central-client")
             My.Settings.VRMXPort = central.PortName
-            Assert.True(DeviceModule.BusyWatcher.Connect())
+            Assert.True(DeviceModule.VirtualCentral.Connect())
             OpenSx(False)
             _pair.Dispose()
         End Using
         Assert.True(WaitUntil(Function() Not _store.GetVrmxFlag()))
-        DeviceModule.ReadyWatcher.ClosePort()
+        DeviceModule.VirtualSxInterface.ClosePort()
         OpenSx(False)
         _pair.Type("08 00")
         Assert.True(_pair.WaitFor("< 2D"))
@@ -129,8 +129,8 @@ Public Class VirtualInterfaceTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
-            DeviceModule.BusyWatcher.Disconnect()
-            DeviceModule.ReadyWatcher.ClosePort()
+            DeviceModule.VirtualCentral.Disconnect()
+            DeviceModule.VirtualSxInterface.ClosePort()
             _store.SetConnectedFlag(False)
         Finally
             If _pair IsNot Nothing Then _pair.Dispose()

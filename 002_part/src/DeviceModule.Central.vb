@@ -392,11 +392,11 @@ Partial Module DeviceModule
         End Sub
 
         Public Sub ConnectSxInterface(ByVal mode As Integer)
-            ErrorWatcher.ConnectDriver()
+            HsxInterface.ConnectDriver()
         End Sub
 
         Public Sub DisconnectSxInterface(ByVal mode As Integer)
-            ErrorWatcher.Disconnect()
+            HsxInterface.Disconnect()
         End Sub
 
     End Class

@@ -508,9 +508,9 @@ Partial Friend Module DeviceModule
     ''' The virtual central interface, the virtual SX interface and the SX interface the program
     ''' drives; each pairs with the VRMX, VSX and HSX flag in that order.
     ''' </summary>
-    Friend BusyWatcher As New DeviceChannel
-    Friend ReadyWatcher As New RelayChannel
-    Friend ErrorWatcher As New HsxController
+    Friend VirtualCentral As New DeviceChannel
+    Friend VirtualSxInterface As New RelayChannel
+    Friend HsxInterface As New HsxController
 
     Friend NotInheritable Class HsxController
         Private WithEvents RMX As Commands

@@ -24,7 +24,7 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         SaveSettings()
-        DeviceModule.ErrorWatcher.SetInterfaceType(DeviceModule.ErrorWatcher.GetInterfaceType())
+        DeviceModule.HsxInterface.SetInterfaceType(DeviceModule.HsxInterface.GetInterfaceType())
         Me.Close()
     End Sub
 
@@ -35,9 +35,9 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub InterfaceType7RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType7RadioButton.CheckedChanged
         If InterfaceType7RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.DmpNano)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.DmpNano)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -46,9 +46,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType5RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType5RadioButton.CheckedChanged
         If InterfaceType5RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial115k)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.Serial115k)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -60,9 +60,9 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub InterfaceType6RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType6RadioButton.CheckedChanged
         If InterfaceType6RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.HsxControllerBox)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.HsxControllerBox)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -71,9 +71,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType0RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType0RadioButton.CheckedChanged
         If InterfaceType0RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.SerialUsb)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.SerialUsb)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -87,7 +87,7 @@ Partial Class HsxSettingsForm
     ''' An interface type not listed here checks no button, so no handler runs.
     ''' </summary>
     Private Sub Refreshsettings()
-        Select Case DeviceModule.ErrorWatcher.GetInterfaceType()
+        Select Case DeviceModule.HsxInterface.GetInterfaceType()
             Case ProtocolTypes.InterfaceType.DmpNano
                 InterfaceType7RadioButton.Checked = True
             Case ProtocolTypes.InterfaceType.Serial115k
@@ -107,13 +107,13 @@ Partial Class HsxSettingsForm
         End Select
 
         PortComboBox.Items.Clear()
-        PortComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverNames()))
+        PortComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverNames()))
         PortComboBox.Text = My.Settings.HSXPort
 
         BaudRateComboBox.Items.Clear()
         ' Each handler has already filled this list. It is refilled here so the saved rate can be
         ' put back after the handler chose item 0.
-        BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+        BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
         BaudRateComboBox.Text = My.Settings.HSXBaudRate
 
         AutoConnectCheckBox.Checked = My.Settings.HSXAutoConnect
@@ -131,9 +131,9 @@ Partial Class HsxSettingsForm
     End Sub
 
     Private Sub SaveSettings()
-        ' The interface is read back from ErrorWatcher, not from the radio buttons, because each
+        ' The interface is read back from HsxInterface, not from the radio buttons, because each
         ' handler has already passed the choice to SetInterfaceType.
-        My.Settings.HSXIType = DeviceModule.ErrorWatcher.GetInterfaceType()
+        My.Settings.HSXIType = DeviceModule.HsxInterface.GetInterfaceType()
         ' A stored port or baud rate that is not in its list shows no item and is kept as stored.
         If PortComboBox.SelectedIndex >= 0 Then My.Settings.HSXPort = PortComboBox.Text
         If BaudRateComboBox.SelectedIndex >= 0 Then My.Settings.HSXBaudRate = BaudRateComboBox.Text
@@ -153,9 +153,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType1RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType1RadioButton.CheckedChanged
         If InterfaceType1RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.ParallelPort)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.ParallelPort)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -164,9 +164,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType4RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType4RadioButton.CheckedChanged
         If InterfaceType4RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial57600)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.Serial57600)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -178,9 +178,9 @@ Partial Class HsxSettingsForm
     ''' </summary>
     Private Sub InterfaceType2RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType2RadioButton.CheckedChanged
         If InterfaceType2RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.AutoHsxController)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.AutoHsxController)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If
@@ -188,9 +188,9 @@ Partial Class HsxSettingsForm
 
     Private Sub InterfaceType3RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterfaceType3RadioButton.CheckedChanged
         If InterfaceType3RadioButton.Checked Then
-            DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.MidiTimingFix)
+            DeviceModule.HsxInterface.SetInterfaceType(ProtocolTypes.InterfaceType.MidiTimingFix)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange((DeviceModule.HsxInterface.GetDriverBaudRates()))
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If

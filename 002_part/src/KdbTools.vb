@@ -45,9 +45,9 @@ Partial Public NotInheritable Class KdbTools
         DeviceModule.CentralProxy.SetOutputEnabled(False)
 
         ' Each watcher is disconnected only when its matching flag is set.
-        If (RMX.GetVrmxFlag()) Then DeviceModule.BusyWatcher.Disconnect()
-        If (RMX.GetVsxFlag()) Then DeviceModule.ReadyWatcher.ClosePort()
-        If (RMX.GetHsxFlag()) Then DeviceModule.ErrorWatcher.Disconnect()
+        If (RMX.GetVrmxFlag()) Then DeviceModule.VirtualCentral.Disconnect()
+        If (RMX.GetVsxFlag()) Then DeviceModule.VirtualSxInterface.ClosePort()
+        If (RMX.GetHsxFlag()) Then DeviceModule.HsxInterface.Disconnect()
 
         Me.Refresh()
     End Sub
@@ -58,9 +58,9 @@ Partial Public NotInheritable Class KdbTools
         Me.DBButtonGroup.Enabled = True
         Me.DBCloseButton.Enabled = True
         If wasOutputEnabled Then DeviceModule.CentralProxy.SetOutputEnabled(True)
-        If wasBusy Then DeviceModule.BusyWatcher.Connect()
-        If wasReady Then DeviceModule.ReadyWatcher.OpenPort()
-        If wasError Then DeviceModule.ErrorWatcher.ConnectDriver()
+        If wasBusy Then DeviceModule.VirtualCentral.Connect()
+        If wasReady Then DeviceModule.VirtualSxInterface.OpenPort()
+        If wasError Then DeviceModule.HsxInterface.ConnectDriver()
         Me.Refresh()
     End Sub
 

@@ -14,9 +14,9 @@ Friend NotInheritable Class VrmxControl
 
     Protected Overrides Sub SetConnected(ByVal value As Boolean)
         If value Then
-            DeviceModule.BusyWatcher.Connect()
+            DeviceModule.VirtualCentral.Connect()
         Else
-            DeviceModule.BusyWatcher.Disconnect()
+            DeviceModule.VirtualCentral.Disconnect()
         End If
     End Sub
 

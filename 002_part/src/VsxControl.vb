@@ -14,9 +14,9 @@ Friend NotInheritable Class VsxControl
 
     Protected Overrides Sub SetConnected(ByVal value As Boolean)
         If value Then
-            DeviceModule.ReadyWatcher.OpenPort()
+            DeviceModule.VirtualSxInterface.OpenPort()
         Else
-            DeviceModule.ReadyWatcher.ClosePort()
+            DeviceModule.VirtualSxInterface.ClosePort()
         End If
     End Sub
 
