@@ -16,9 +16,9 @@ Partial Module DeviceModule
         Private Shared _globalCounterChangedHandler As GlobalCounterChangedHandler
         Private Shared _globalValueChangedHandler As GlobalValueChangedHandler
         Private Shared _connectedChangedHandler As ConnectedChangedHandler
-        Private Shared _connected As ConnectedHandler
-        Private Shared _busyChangedHandler As BusyChangedHandler
-        Private Shared _errorChangedHandler As ErrorChangedHandler
+        Private Shared _vsxFlagChangedHandler As ConnectedHandler
+        Private Shared _vrmxFlagChangedHandler As BusyChangedHandler
+        Private Shared _hsxFlagChangedHandler As ErrorChangedHandler
         Private Shared _centralStatus As Integer
         Private Shared _connectedFlag As Boolean
         Private Shared _vsxFlag As Boolean
@@ -166,11 +166,11 @@ Partial Module DeviceModule
         End Function
 
         ''' <summary>
-        ''' The value is stored in _vsxFlag and reported through the _connected handler.
+        ''' The value is stored in _vsxFlag and reported through _vsxFlagChangedHandler.
         ''' </summary>
         Friend Sub SetVsxFlag(ByVal Value As Boolean)
             Interlocked.Exchange(_vsxFlag, Value)
-            Dim handler As ConnectedHandler = _connected
+            Dim handler As ConnectedHandler = _vsxFlagChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(Value)
             End If
@@ -182,7 +182,7 @@ Partial Module DeviceModule
 
         Friend Sub SetVrmxFlag(ByVal Value As Boolean)
             Interlocked.Exchange(_vrmxFlag, Value)
-            Dim handler As BusyChangedHandler = _busyChangedHandler
+            Dim handler As BusyChangedHandler = _vrmxFlagChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(Value)
             End If
@@ -194,7 +194,7 @@ Partial Module DeviceModule
 
         Friend Sub SetHsxFlag(ByVal Value As Boolean)
             Interlocked.Exchange(_hsxFlag, Value)
-            Dim handler As ErrorChangedHandler = _errorChangedHandler
+            Dim handler As ErrorChangedHandler = _hsxFlagChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(Value)
             End If

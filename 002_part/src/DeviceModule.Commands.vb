@@ -70,7 +70,7 @@ Partial Module DeviceModule
                 If _globalValueChangedHandler IsNot Nothing Then _globalValueChangedHandler.Invoke(value)
             End RaiseEvent
         End Event
-        Public Shared Custom Event [Error] As ConnectedChangedHandler
+        Public Shared Custom Event ConnectedChanged As ConnectedChangedHandler
             AddHandler(ByVal value As ConnectedChangedHandler)
                 _connectedChangedHandler = [Delegate].Combine(_connectedChangedHandler, value)
             End AddHandler
@@ -87,37 +87,37 @@ Partial Module DeviceModule
         Public Shared Event Started As ResumeHandler
         Public Shared Event Stopped As StopHandler
         Public Shared Event Completed As CompleteHandler
-        Public Shared Custom Event Connected As ConnectedHandler
+        Public Shared Custom Event VsxFlagChanged As ConnectedHandler
             AddHandler(ByVal value As ConnectedHandler)
-                _connected = [Delegate].Combine(_connected, value)
+                _vsxFlagChangedHandler = [Delegate].Combine(_vsxFlagChangedHandler, value)
             End AddHandler
             RemoveHandler(ByVal value As ConnectedHandler)
-                _connected = [Delegate].Remove(_connected, value)
+                _vsxFlagChangedHandler = [Delegate].Remove(_vsxFlagChangedHandler, value)
             End RemoveHandler
             RaiseEvent(ByRef Value As Boolean)
-                If _connected IsNot Nothing Then _connected.Invoke(Value)
+                If _vsxFlagChangedHandler IsNot Nothing Then _vsxFlagChangedHandler.Invoke(Value)
             End RaiseEvent
         End Event
-        Public Shared Custom Event Disconnected As BusyChangedHandler
+        Public Shared Custom Event VrmxFlagChanged As BusyChangedHandler
             AddHandler(ByVal value As BusyChangedHandler)
-                _busyChangedHandler = [Delegate].Combine(_busyChangedHandler, value)
+                _vrmxFlagChangedHandler = [Delegate].Combine(_vrmxFlagChangedHandler, value)
             End AddHandler
             RemoveHandler(ByVal value As BusyChangedHandler)
-                _busyChangedHandler = [Delegate].Remove(_busyChangedHandler, value)
+                _vrmxFlagChangedHandler = [Delegate].Remove(_vrmxFlagChangedHandler, value)
             End RemoveHandler
             RaiseEvent(ByRef Value As Boolean)
-                If _busyChangedHandler IsNot Nothing Then _busyChangedHandler.Invoke(Value)
+                If _vrmxFlagChangedHandler IsNot Nothing Then _vrmxFlagChangedHandler.Invoke(Value)
             End RaiseEvent
         End Event
-        Public Shared Custom Event TimedOut As ErrorChangedHandler
+        Public Shared Custom Event HsxFlagChanged As ErrorChangedHandler
             AddHandler(ByVal value As ErrorChangedHandler)
-                _errorChangedHandler = [Delegate].Combine(_errorChangedHandler, value)
+                _hsxFlagChangedHandler = [Delegate].Combine(_hsxFlagChangedHandler, value)
             End AddHandler
             RemoveHandler(ByVal value As ErrorChangedHandler)
-                _errorChangedHandler = [Delegate].Remove(_errorChangedHandler, value)
+                _hsxFlagChangedHandler = [Delegate].Remove(_hsxFlagChangedHandler, value)
             End RemoveHandler
             RaiseEvent(ByRef Value As Boolean)
-                If _errorChangedHandler IsNot Nothing Then _errorChangedHandler.Invoke(Value)
+                If _hsxFlagChangedHandler IsNot Nothing Then _hsxFlagChangedHandler.Invoke(Value)
             End RaiseEvent
         End Event
         Public Shared Event Closing As ClosingHandler
@@ -129,36 +129,36 @@ Partial Module DeviceModule
         Public Shared Event CategoryChanged As CategoryChangedHandler
 #End Region
 
-        Public Shared Sub AddError(ByVal handler As ConnectedChangedHandler)
-            AddHandler [Error], handler
+        Public Shared Sub AddConnectedChanged(ByVal handler As ConnectedChangedHandler)
+            AddHandler ConnectedChanged, handler
         End Sub
 
-        Public Shared Sub RemoveError(ByVal handler As ConnectedChangedHandler)
-            RemoveHandler [Error], handler
+        Public Shared Sub RemoveConnectedChanged(ByVal handler As ConnectedChangedHandler)
+            RemoveHandler ConnectedChanged, handler
         End Sub
 
-        Public Shared Sub AddTimedOut(ByVal handler As ErrorChangedHandler)
-            AddHandler TimedOut, handler
+        Public Shared Sub AddHsxFlagChanged(ByVal handler As ErrorChangedHandler)
+            AddHandler HsxFlagChanged, handler
         End Sub
 
-        Public Shared Sub RemoveTimedOut(ByVal handler As ErrorChangedHandler)
-            RemoveHandler TimedOut, handler
+        Public Shared Sub RemoveHsxFlagChanged(ByVal handler As ErrorChangedHandler)
+            RemoveHandler HsxFlagChanged, handler
         End Sub
 
-        Public Shared Sub AddDisconnected(ByVal handler As BusyChangedHandler)
-            AddHandler Disconnected, handler
+        Public Shared Sub AddVrmxFlagChanged(ByVal handler As BusyChangedHandler)
+            AddHandler VrmxFlagChanged, handler
         End Sub
 
-        Public Shared Sub RemoveDisconnected(ByVal handler As BusyChangedHandler)
-            RemoveHandler Disconnected, handler
+        Public Shared Sub RemoveVrmxFlagChanged(ByVal handler As BusyChangedHandler)
+            RemoveHandler VrmxFlagChanged, handler
         End Sub
 
-        Public Shared Sub AddConnected(ByVal handler As ConnectedHandler)
-            AddHandler Connected, handler
+        Public Shared Sub AddVsxFlagChanged(ByVal handler As ConnectedHandler)
+            AddHandler VsxFlagChanged, handler
         End Sub
 
-        Public Shared Sub RemoveConnected(ByVal handler As ConnectedHandler)
-            RemoveHandler Connected, handler
+        Public Shared Sub RemoveVsxFlagChanged(ByVal handler As ConnectedHandler)
+            RemoveHandler VsxFlagChanged, handler
         End Sub
 
         Public Shared Sub AddReset(ByVal handler As GlobalCounterChangedHandler)

@@ -412,7 +412,7 @@ Partial Module DeviceModule
         ''' <summary>
         ''' When the central connects, this interface follows if VRMXAutoConnect is set.
         ''' </summary>
-        Private Sub AutoConnect(ByRef connected As Boolean) Handles _rmxStore.[Error]
+        Private Sub AutoConnect(ByRef connected As Boolean) Handles _rmxStore.ConnectedChanged
             If connected AndAlso My.Settings.VRMXAutoConnect Then Connect()
         End Sub
     End Class

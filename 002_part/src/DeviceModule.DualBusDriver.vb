@@ -70,7 +70,7 @@ Partial Module DeviceModule
                 End SyncLock
             End If
         End Sub
-        Private Sub CloseOnDisconnect(ByRef connected As Boolean) Handles _rmxStore.[Error]
+        Private Sub CloseOnDisconnect(ByRef connected As Boolean) Handles _rmxStore.ConnectedChanged
             If _rmxStore.GetVsxFlag() AndAlso Not connected Then
                 ClosePort()
             End If

@@ -681,7 +681,7 @@ Partial Friend Module DeviceModule
         ''' <summary>
         ''' When the central connects, the SX interface follows if HSXAutoConnect is set.
         ''' </summary>
-        Private Sub AutoConnect(ByRef connected As Boolean) Handles RMX.[Error]
+        Private Sub AutoConnect(ByRef connected As Boolean) Handles RMX.ConnectedChanged
             If connected AndAlso My.Settings.HSXAutoConnect Then ConnectDriver()
         End Sub
 

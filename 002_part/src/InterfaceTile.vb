@@ -63,20 +63,20 @@ Friend MustInherit Class InterfaceTile
     End Sub
 
     Private Sub Tile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.AddDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.AddConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.AddVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.AddVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf FlagChanged))
         AddHandler Application.ThreadExit, AddressOf Tile_Unload
         ShowState()
     End Sub
 
     Private Sub Tile_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         RemoveHandler Application.ThreadExit, AddressOf Tile_Unload
-        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf FlagChanged))
-        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.RemoveVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf FlagChanged))
+        DeviceModule.Commands.RemoveVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf FlagChanged))
     End Sub
 
     Private Sub TileButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileButton.Click

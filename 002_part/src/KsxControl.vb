@@ -6,16 +6,16 @@ Public Class KsxControl
 	End Sub
 
 	Private Sub ds_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-		DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
+		DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
 		DeviceModule.Commands.AddStarted(New DeviceModule.Commands.ResumeHandler(AddressOf ErrorAvailable))
-		DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
+		DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
 		AddHandler Application.ThreadExit, AddressOf ds_Unload
 	End Sub
 	Private Sub ds_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
 		RemoveHandler Application.ThreadExit, AddressOf ds_Unload
-		DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
+		DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
 		DeviceModule.Commands.RemoveStarted(New DeviceModule.Commands.ResumeHandler(AddressOf ErrorAvailable))
-		DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
+		DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
 	End Sub
 
 	Private Sub setTransferButton()

@@ -255,7 +255,7 @@ Module LogModule
             End If
 
         End Sub
-        Private Shared Sub UpdateWorkerState() Handles ActiveHub.[Error]
+        Private Shared Sub UpdateWorkerState() Handles ActiveHub.ConnectedChanged
             Dim stAM As Boolean = True
             Dim STEnum As Boolean = ActiveHub.GetConnectedFlag()
             ' On disconnect the worker is not joined; it leaves its loop at its next flag check.

@@ -64,10 +64,10 @@ Partial Friend NotInheritable Class MainForm
         End If
         ' These subscriptions are made on the shared Commands type rather than on an instance, so
         ' each one needs a matching removal when the form closes.
-        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.AddDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.AddConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
+        DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
+        DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
+        DeviceModule.Commands.AddVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
+        DeviceModule.Commands.AddVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
         DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
         DeviceModule.Commands.AddRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
     End Sub
@@ -132,10 +132,10 @@ Partial Friend NotInheritable Class MainForm
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
         DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
-        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
+        DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
+        DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
+        DeviceModule.Commands.RemoveVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
+        DeviceModule.Commands.RemoveVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
         ' Settings are saved only after the device handlers are removed.
         Call New AppState.LocoNumberPersister().SaveLocoNumbers()
         SaveSettingsOnClose()

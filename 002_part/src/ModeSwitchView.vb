@@ -38,7 +38,7 @@ Public Class ModeSwitchView
         End Try
     End Sub
 
-    Private Sub UpDateTI() Handles RMX.Error
+    Private Sub UpDateTI() Handles RMX.ConnectedChanged
         ' Error may be raised off the UI thread, so it is marshalled with Invoke before controls
         ' are touched.
         If Me.InvokeRequired Then

@@ -5,7 +5,7 @@ Friend NotInheritable Class RemoteControlPanel
 
 
     Private Sub ControlCarcaza_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf MupanHandlerModoMantenimientoRMX))
+        DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf MupanHandlerModoMantenimientoRMX))
         DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf MupanHandlerHabilitadorMarchaChanged))
         ' Applies the current connection state once, so lamps and button are right before any
         ' event arrives.

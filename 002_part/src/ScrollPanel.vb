@@ -133,10 +133,10 @@ Public NotInheritable Class ScrollPanel
     ''' </summary>
     Private Sub ScrollPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'event handles - threading
-        DeviceModule.Commands.AddError(AddressOf ThreadingUpdateUIHandleRMX)
-        DeviceModule.Commands.AddTimedOut(AddressOf ThreadingUpdateUIHandleParts)
-        DeviceModule.Commands.AddDisconnected(AddressOf ThreadingUpdateUIHandleLines)
-        DeviceModule.Commands.AddConnected(AddressOf ThreadingUpdateUIHandleEquipment)
+        DeviceModule.Commands.AddConnectedChanged(AddressOf ThreadingUpdateUIHandleRMX)
+        DeviceModule.Commands.AddHsxFlagChanged(AddressOf ThreadingUpdateUIHandleParts)
+        DeviceModule.Commands.AddVrmxFlagChanged(AddressOf ThreadingUpdateUIHandleLines)
+        DeviceModule.Commands.AddVsxFlagChanged(AddressOf ThreadingUpdateUIHandleEquipment)
         ' The panel loads when first shown, perhaps after a connect: the buttons start from the
         ' flags as they are now.
         UpdateUIHandleRMX()
