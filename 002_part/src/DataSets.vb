@@ -125,7 +125,7 @@ Namespace RMXPCZ
     End Class
 
     ''' <summary>
-    ''' Signal types for OptionsPanel and SignalMonitorForm: groups (2001810711), their signals
+    ''' Signal types for OptionsPanel and PreferencesDialog: groups (2001810711), their signals
     ''' (2001811109, relation 2001811222) and each signal's code mappings (relation 2001811401).
     ''' </summary>
     Public Class SignalDataSet

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb,
+''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.Controls.vb,
 ''' and the load that fills the view's tables.
 ''' </summary>
 Partial Friend NotInheritable Class LocoEditor

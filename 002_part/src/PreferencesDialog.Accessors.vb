@@ -1,7 +1,8 @@
 ''' <summary>
-''' The accessors, settings type and button handlers the programming run of SignalMonitorForm.2.vb
-''' uses. GetLabel1/2 and GetNumericUpDown1/2 are the status and address controls the run reports
-''' to (the two address labels and boxes stand side by side in the designer).
+''' The accessors, settings type and button handlers the programming run of
+''' PreferencesDialog.SignalRun.vb uses. GetLabel1/2 and GetNumericUpDown1/2 are the status and
+''' address controls the run reports to (the two address labels and boxes stand side by side in
+''' the designer).
 ''' </summary>
 Partial Friend NotInheritable Class PreferencesDialog
 
