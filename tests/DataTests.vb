@@ -80,8 +80,8 @@ Public Class DataTests
         Dim database As New DataServices.LocalDatabase()
         Assert.Equal(New String(,) {{"4", "four", "True", "a/b"}}, database.QueryTable("ID_SMD=1", New String() {"BIT_OFF_LINE", "ID_SM", "DESCRICAO", "N_LINES"}))
         Assert.Equal(-1, UBound(database.QueryTable("ID_SMD=2", New String() {"ID_SM"}), 1))
-        Assert.Equal("42", database.bij("2001828078", "2001828078", "2001829413", "9"))
-        Assert.Null(database.bij("2001828078", "2001828078", "2001829413", "8"))
+        Assert.Equal("42", database.LookUpValue("2001828078", "2001828078", "2001829413", "9"))
+        Assert.Null(database.LookUpValue("2001828078", "2001828078", "2001829413", "8"))
     End Sub
 
     ' The database manager as the program opens it; Finish clicks a button, answers the file dialog
@@ -118,7 +118,7 @@ Public Class DataTests
     <Fact>
     Public Sub DbSaveWritesTheListThatDbDeleteEmpties()
         Dim adapter As ComponentBundle = AddLocos()
-        Dim saved As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
+        Dim saved As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().GetDataById()
         Dim file As String = IO.Path.Combine(_folder, "list.msd")
         Using dialog As MainDialog = Manager()
             Finish(dialog, dialog.KdbTools1.DBSaveButton, dialog.KdbTools1.DBSaveFileDialog, file)
@@ -172,7 +172,7 @@ Public Class DataTests
             Dim dialog As MainDialog = ManagerOnStandIn(pair, New Object() {1234, 1, 28, "Railcar"})
             Try
                 Finish(dialog, dialog.KdbTools1.SyncButton)
-                Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().__n8eea5b487790a16a5d883652()
+                Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = New DataGateway().GetDataById()
                 Assert.Equal(New Object() {1234, 1, 28, "Railcar"}, database.Rows.Find(1234).ItemArray.Take(4))
                 Assert.Equal(28, database.Rows.Find(1234)(17))
                 Dim file As String = IO.Path.Combine(_folder, "central.msd")

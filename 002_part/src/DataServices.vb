@@ -66,7 +66,7 @@ Namespace DataServices
         ''' The value of column in the first row of table whose keyColumn holds key, as text, or
         ''' Nothing when no row does.
         ''' </summary>
-        Public Function bij(ByVal table As String, ByVal column As String, ByVal keyColumn As String, ByVal key As String) As String
+        Public Function LookUpValue(ByVal table As String, ByVal column As String, ByVal keyColumn As String, ByVal key As String) As String
             Dim rows As DataTable = Query("SELECT [" & column & "] FROM [" & table & "] WHERE [" & keyColumn & "] = @p0", key)
             If rows.Rows.Count = 0 Then
                 Return Nothing
@@ -174,9 +174,9 @@ Namespace DataServices
                         DeviceModule.SystemFlags.ClearAllChannels()
                         _worker.ReportProgress(100, String.Empty)
                     Case Job.DbSave
-                        WriteList(gateway.__n8eea5b487790a16a5d883652(), _path)
+                        WriteList(gateway.GetDataById(), _path)
                     Case Job.DbDelete
-                        Dim list As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.__n8eea5b487790a16a5d883652()
+                        Dim list As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.GetDataById()
                         For Each row As DataRow In list.ToArray()
                             Report(list.Rows.IndexOf(row), list.Rows.Count, CStr(row(3)))
                             row.Delete()
@@ -194,7 +194,7 @@ Namespace DataServices
         ''' </summary>
         Private Sub Sync(ByVal gateway As DataGateway, ByVal e As System.ComponentModel.DoWorkEventArgs)
             Dim central As RMXPCZ.RMXDataDataSet.RecordCollection = ReadCentral()
-            Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.__n8eea5b487790a16a5d883652()
+            Dim database As RMXPCZ.RMXDataDataSet.RecordCollection = gateway.GetDataById()
             Dim total As Integer = database.Rows.Count + central.Rows.Count
             Dim done As Integer = 0
             For Each row As DataRow In database
@@ -220,7 +220,7 @@ Namespace DataServices
                 target(3) = row(3)
                 target(17) = row(17)
                 ' The loco's code is the one its tag has, as the store's SetTag looks it up.
-                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(row(17)))
+                Dim code As String = AppState._profileStore.LookUpValue(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(row(17)))
                 If code IsNot Nothing Then
                     target(2) = CInt(code)
                 End If

@@ -27,7 +27,7 @@ Namespace RMXPCZ
             End Get
         End Property
 
-        Public Function frk() As RecordCollection
+        Public Function GetLocoRecords() As RecordCollection
             Return CType(Tables("2001827872"), RecordCollection)
         End Function
 

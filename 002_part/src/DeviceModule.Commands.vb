@@ -244,7 +244,7 @@ Partial Module DeviceModule
         ''' zero.
         ''' </summary>
         Public Sub LoadRecords()
-            _dataGateway.ddm().ConnectionString = AppState._fullPath
+            _dataGateway.GetConnection().ConnectionString = AppState._fullPath
             _records = New Record(9999) {}
             _parentLinks = New Integer(103) {}
             _categoryIds = New List(Of Integer)(12) {}
@@ -260,11 +260,11 @@ Partial Module DeviceModule
             ' The setting only picks which query runs; the lists take the row order that query
             ' returns.
             If My.Settings.LocoAlphaSorting Then
-                _dataGateway.__nd1341948588b4fd6d92eee5c(_dataSet.frk())
-                records = _dataGateway.__n9aef08351d67b9ed760a3495()
+                _dataGateway.FillByName(_dataSet.GetLocoRecords())
+                records = _dataGateway.GetDataByName()
             Else
-                _dataGateway.__nad4dae3dfce060c3052ea627(_dataSet.frk())
-                records = _dataGateway.__n8eea5b487790a16a5d883652()
+                _dataGateway.FillById(_dataSet.GetLocoRecords())
+                records = _dataGateway.GetDataById()
             End If
 
             Dim id As Integer
@@ -572,7 +572,7 @@ Partial Module DeviceModule
         ''' </summary>
         Public Sub SetTag(ByVal index As Integer, ByVal value As Integer)
             If Interlocked.Exchange(_records(index).Groups, value) <> value Then
-                Dim code As String = AppState._profileStore.bij(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
+                Dim code As String = AppState._profileStore.LookUpValue(StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001828078), StringDecoder.DecodeString(2001829413), CStr(value))
                 If code IsNot Nothing Then
                     _records(index).Index = CInt(code)
                 End If

@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class LocoEditor
     ''' The grid's loco list and the combo's names come from the two adapters of the designer.
     ''' </summary>
     Private Sub LocoEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        GetComponentBundle().Fill(GetDataSet().frk())
+        GetComponentBundle().Fill(GetDataSet().GetLocoRecords())
         GetBindingHost().Fill(GetDataSet().Tables(StringDecoder.DecodeString(2001829871)))
     End Sub
 

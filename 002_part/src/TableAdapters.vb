@@ -137,23 +137,23 @@ Public NotInheritable Class DataGateway
     Private Const ByName As String = " ORDER BY [2001815365]"
     Private Const ById As String = " ORDER BY [2001815437]"
 
-    Public Function ddm() As SqlCeConnection
+    Public Function GetConnection() As SqlCeConnection
         Return Connection
     End Function
 
-    Public Function __nd1341948588b4fd6d92eee5c(ByVal table As RMXPCZ.RMXDataDataSet.RecordCollection) As Integer
+    Public Function FillByName(ByVal table As RMXPCZ.RMXDataDataSet.RecordCollection) As Integer
         Return FillBy(table, ByName)
     End Function
 
-    Public Function __n9aef08351d67b9ed760a3495() As RMXPCZ.RMXDataDataSet.RecordCollection
+    Public Function GetDataByName() As RMXPCZ.RMXDataDataSet.RecordCollection
         Return GetDataBy(ByName)
     End Function
 
-    Public Function __nad4dae3dfce060c3052ea627(ByVal table As RMXPCZ.RMXDataDataSet.RecordCollection) As Integer
+    Public Function FillById(ByVal table As RMXPCZ.RMXDataDataSet.RecordCollection) As Integer
         Return FillBy(table, ById)
     End Function
 
-    Public Function __n8eea5b487790a16a5d883652() As RMXPCZ.RMXDataDataSet.RecordCollection
+    Public Function GetDataById() As RMXPCZ.RMXDataDataSet.RecordCollection
         Return GetDataBy(ById)
     End Function
 
