@@ -18,8 +18,8 @@ Partial Module Solvers
         Private DelayTA(9999) As Byte
         Private DelayMe(9999) As Byte
         Private DelayCut(9999) As Byte
-        Private lockDelayEx As New Object
-        Private InDelayAC As Boolean
+        Private _cacheLock As New Object
+        Private _sendingEnabled As Boolean
 
 #End Region
 
@@ -31,7 +31,7 @@ Partial Module Solvers
         ''' cleared cache and are not flagged as changes.
         ''' </summary>
         Public Sub RunPass() Handles RMX.Initialized
-            ClearChanged()
+            DisableSending()
             ReDim DelayAC(127)
             ReDim DelayT(9999)
             ReDim DelayTA(9999)
@@ -42,33 +42,33 @@ Partial Module Solvers
 
             For n = 1 To 103
                 value = CByte(RMX.GetWeight(n))
-                Call Set0J(n, value)
+                Call OnWeightChanged(n, value)
                 RMX.SetWeight(n, value)
                 value = CByte(RMX.ReadCounter(n))
-                Call Set0A(n, value)
+                Call OnCounterChanged(n, value)
                 RMX.WriteCounter(n, value)
                 value = CByte(RMX.GetPriority(n))
-                Call Set45(n, value)
+                Call OnPriorityChanged(n, value)
                 RMX.SetPriority(n, value)
             Next
 
             ' Sending resumes only when the device reports a connection.
-            If RMX.GetConnectedFlag() Then Call MarkChanged()
+            If RMX.GetConnectedFlag() Then Call EnableSending()
         End Sub
 
-        Public Sub MarkChanged()
-            Interlocked.Exchange(InDelayAC, True)
+        Public Sub EnableSending()
+            Interlocked.Exchange(_sendingEnabled, True)
         End Sub
 
-        Public Sub ClearChanged()
-            Interlocked.Exchange(InDelayAC, False)
+        Public Sub DisableSending()
+            Interlocked.Exchange(_sendingEnabled, False)
         End Sub
 
-        Private Sub Set00(ByVal PCZ As Byte, ByVal int As Byte, ByVal pre As Byte) Handles SX.StateNotified
+        Private Sub OnSlotChanged(ByVal PCZ As Byte, ByVal int As Byte, ByVal pre As Byte) Handles SX.StateNotified
             Dim _DataChanged As Boolean = False
             Dim cx, cy, cz, xS, TX As Byte
             If pre = 9 Then
-                SyncLock lockDelayEx
+                SyncLock _cacheLock
                     ' The exchange runs first, so the cache takes the new byte even for channels
                     ' the rest of the test rejects. A repeated byte, such as an echo of this
                     ' solver's own write, stops here.
@@ -100,7 +100,7 @@ Partial Module Solvers
 
                 ' Device writes happen after the lock is released, and only while sending is
                 ' enabled.
-                If _DataChanged And Interlocked.Read(InDelayAC) Then
+                If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                     RMX.WriteCounter(PCZ, cx)
                     RMX.SetWeight(PCZ, cy)
                     RMX.SetPriority(PCZ, cz)
@@ -108,10 +108,10 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub Set0J(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.StatusChanged
+        Private Sub OnWeightChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.StatusChanged
             Dim _DataChanged As Boolean = False
             Dim cx, xS As Byte
-            SyncLock lockDelayEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(DelayT(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     Select Case RMX.GetCode(PCZ)
@@ -133,15 +133,15 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InDelayAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 9, cx)
             End If
         End Sub
 
-        Private Sub Set0A(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.SessionChanged
+        Private Sub OnCounterChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.SessionChanged
             Dim _DataChanged As Boolean = False
             Dim cx As Byte
-            SyncLock lockDelayEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(DelayTA(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' The counter occupies bit 5 alone, so a value of 0 or 1 leaves the other
@@ -151,15 +151,15 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InDelayAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 9, cx)
             End If
         End Sub
 
-        Private Sub Set45(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.IndexChanged
+        Private Sub OnPriorityChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.IndexChanged
             Dim _DataChanged As Boolean = False
             Dim cx As Byte
-            SyncLock lockDelayEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(DelayMe(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' Only priority bits 0-1 are carried. The remaining bits exist on the device
@@ -169,7 +169,7 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InDelayAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 9, cx)
             End If
         End Sub
@@ -179,9 +179,9 @@ Partial Module Solvers
         ''' </summary>
         Private Sub RMX_Error(ByRef e As Boolean) Handles RMX.[Error]
             If e Then
-                MarkChanged()
+                EnableSending()
             Else
-                ClearChanged()
+                DisableSending()
             End If
         End Sub
 #End Region

@@ -36,12 +36,12 @@ Partial Module Solvers
         ''' One lock guards all caches. Each merge reads a byte and writes it back in separate
         ''' calls, so the lock stops two handlers from losing each other's bits.
         ''' </summary>
-        Private LockRTOneEx As New Object
-        Private InRTONEAC As Boolean
+        Private _cacheLock As New Object
+        Private _sendingEnabled As Boolean
 #End Region
 
         Public Sub RunPass() Handles RMX.Initialized
-            ClearChanged()
+            DisableSending()
             ta.Connection.ConnectionString = AppState._fullPath
             ' Every pass reshapes the arrays to slots 0 to 8, which drops the previous link table.
             ReDim CurTone(103, 8)
@@ -93,42 +93,42 @@ Partial Module Solvers
                 ' the pass, so this only fills the caches and slot bytes.
                 If _RData Then
                     value = CByte(RMX.GetWeight(RCode))
-                    Call RSet0F(RCode, value)
+                    Call OnWeightChanged(RCode, value)
                     RMX.SetWeight(RCode, value)
                     value = CByte(RMX.ReadCounter(RCode))
-                    Call RSet0G(RCode, value)
+                    Call OnCounterChanged(RCode, value)
                     RMX.WriteCounter(RCode, value)
                     value = CByte(RMX.GetPriority(RCode))
-                    Call RSet0H(RCode, value)
+                    Call OnPriorityChanged(RCode, value)
                     RMX.SetPriority(RCode, value)
                     value = CByte(RMX.GetCount(RCode))
-                    Call RSet0I(RCode, value)
+                    Call OnCountChanged(RCode, value)
                     RMX.SetCount(RCode, value)
                 End If
             Next
 
             ' Sending resumes only when the device reports a connection.
             If RMX.GetConnectedFlag() Then
-                Call MarkChanged()
+                Call EnableSending()
             End If
         End Sub
 
-        Public Sub MarkChanged()
-            Interlocked.Exchange(InRTONEAC, True)
+        Public Sub EnableSending()
+            Interlocked.Exchange(_sendingEnabled, True)
         End Sub
 
-        Public Sub ClearChanged()
-            Interlocked.Exchange(InRTONEAC, False)
+        Public Sub DisableSending()
+            Interlocked.Exchange(_sendingEnabled, False)
         End Sub
 
-        Private Sub RSet0E(ByVal TON As Byte, ByVal SV As Byte, ByVal slot As Byte) Handles SX.StateNotified
+        Private Sub OnSlotChanged(ByVal TON As Byte, ByVal SV As Byte, ByVal slot As Byte) Handles SX.StateNotified
             Dim _XData, _AData, _BData As Boolean
             Dim AP, AC, BO, BC, XP, XC, XW, xT As Byte
             Dim _S, _A, _B As Integer
             ' Slots above 8 have no link table entries.
             If slot <= 8 Then
                 Dim xl As Byte
-                SyncLock LockRTOneEx
+                SyncLock _cacheLock
                     ' The exchange runs first, so a repeated byte stops here, including an echo of
                     ' a SetState below.
                     If Interlocked.Exchange(InitialTONEEx(TON, slot), SV) <> SV AndAlso TON > 0 AndAlso TON < 104 Then
@@ -181,7 +181,7 @@ Partial Module Solvers
                 End SyncLock
                 ' The flags are set only inside the changed branch, so a repeated byte sends
                 ' nothing.
-                If Interlocked.Read(InRTONEAC) Then
+                If Interlocked.Read(_sendingEnabled) Then
                     If _XData Then
                         RMX.WriteCounter(_S, XC)
                         RMX.SetWeight(_S, XW)
@@ -199,13 +199,13 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0F(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.StatusChanged
+        Private Sub OnWeightChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.StatusChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
             Dim xT As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 ' Each slot's tone from TonEQ must fall within 1 to 103 before a write. Zero means
                 ' the code is not assigned in that slot.
                 If Interlocked.Exchange(InitialTONE(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
@@ -233,7 +233,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -242,12 +242,12 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0G(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.SessionChanged
+        Private Sub OnCounterChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.SessionChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(TonCut(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
@@ -261,7 +261,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -270,14 +270,14 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0H(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.IndexChanged
+        Private Sub OnPriorityChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.IndexChanged
             Dim _XData(8) As Boolean
             Dim _NData(8) As Boolean
             Dim NextValue(8), SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim NextTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(TonRelatedA(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
@@ -298,7 +298,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -310,14 +310,14 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0I(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.CountChanged
+        Private Sub OnCountChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.CountChanged
             Dim _XData(8) As Boolean
             Dim _NData(8) As Boolean
             Dim NextValue(8), SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim NextTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(TonRelatedA2(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Count starts one tone above the code, so LinkedA or LinkedB must name
@@ -341,7 +341,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -353,12 +353,12 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0J(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.LevelChanged
+        Private Sub OnOffsetChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.LevelChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 If Interlocked.Exchange(TongRelated(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Offset bits 0-1 fill bits 6-7 of the tone two above, and only when it is
@@ -372,7 +372,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -386,9 +386,9 @@ Partial Module Solvers
         ''' </summary>
         Private Sub RMX_Error(ByRef e As Boolean) Handles RMX.[Error]
             If e Then
-                MarkChanged()
+                EnableSending()
             Else
-                ClearChanged()
+                DisableSending()
             End If
         End Sub
 

@@ -24,15 +24,15 @@ Partial Module Solvers
         Private InitialTONEA(9999) As Byte
         Private InitialTOneCut(9999) As Byte
 
-        Private lockTofN As New Object
-        Private InTONEAC As Boolean
+        Private _cacheLock As New Object
+        Private _sendingEnabled As Boolean
 
 #End Region
 
 #Region "File +++ TONE"
 
         Public Sub RunPass() Handles RMX.Initialized
-            ClearChanged()
+            DisableSending()
             ReDim InitialTONEEx(127)
             ReDim InitialSTONE(9999)
             ReDim InitialTONE(9999)
@@ -52,13 +52,13 @@ Partial Module Solvers
                 If RMX.GetTag(n) > 0 AndAlso RMX.GetTag(n) <> &H1F Then
 
                     value = CByte(RMX.GetWeight(n))
-                    Call Set0B(n, value)
+                    Call OnWeightChanged(n, value)
                     RMX.SetWeight(n, value)
                     value = CByte(RMX.ReadCounter(n))
-                    Call Set0C(n, value)
+                    Call OnCounterChanged(n, value)
                     RMX.WriteCounter(n, value)
                     value = CByte(RMX.GetPriority(n))
-                    Call Set0D(n, value)
+                    Call OnPriorityChanged(n, value)
                     RMX.SetPriority(n, value)
 
                 Else
@@ -73,25 +73,25 @@ Partial Module Solvers
 
             Next
             ' Sending resumes only when the device reports a connection.
-            If RMX.GetConnectedFlag() Then Call MarkChanged()
+            If RMX.GetConnectedFlag() Then Call EnableSending()
         End Sub
 
-        Public Sub MarkChanged()
-            Interlocked.Exchange(InTONEAC, True)
+        Public Sub EnableSending()
+            Interlocked.Exchange(_sendingEnabled, True)
         End Sub
 
-        Public Sub ClearChanged()
-            Interlocked.Exchange(InTONEAC, False)
+        Public Sub DisableSending()
+            Interlocked.Exchange(_sendingEnabled, False)
         End Sub
 
-        Private Sub Set01(ByVal PCZ As Byte, ByVal int As Byte, ByVal pre As Byte) Handles SX.StateNotified
+        Private Sub OnSlotChanged(ByVal PCZ As Byte, ByVal int As Byte, ByVal pre As Byte) Handles SX.StateNotified
             Dim _DataChanged As Boolean = False
             Dim ISMonitor As Boolean
             Dim AB, CD, EF, xl, xS, XT As Byte
 
             Select Case pre
                 Case 0
-                    SyncLock lockTofN
+                    SyncLock _cacheLock
                         ' The cache is updated before the channel test, so both branches below
                         ' compare against the same stored byte.
                         If Interlocked.Exchange(InitialTONEEx(PCZ), int) <> int Then
@@ -100,10 +100,9 @@ Partial Module Solvers
                             If PCZ > 0 AndAlso PCZ < 104 AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F Then
                                 ISMonitor = True
                                 xl = int And &H1F
-                                ' &HE and &H1C are the 14 and 28 modes that Set0B writes in
-                                ' decimal. Mode 14 halves and rounds up, so 5 gives 3. Mode 28
-                                ' caps at 28, &H1F passes through, and &H7E and &H7F multiply by
-                                ' 4.
+                                ' &HE and &H1C are the 14 and 28 modes that OnWeightChanged writes
+                                ' in decimal. Mode 14 halves and rounds up, so 5 gives 3. Mode 28
+                                ' caps at 28, &H1F passes through, and &H7E and &H7F multiply by 4.
                                 Select Case RMX.GetCode(PCZ)
                                     Case &HE
                                         If xl <= 28 Then xS = Math.Ceiling(xl / 2) Else xS = 14
@@ -128,7 +127,7 @@ Partial Module Solvers
                     End SyncLock
 
                     ' Sends happen outside the lock and only while sending is enabled.
-                    If _DataChanged And Interlocked.Read(InTONEAC) Then
+                    If _DataChanged And Interlocked.Read(_sendingEnabled) Then
 
                         If ISMonitor Then
                             RMX.WriteCounter(PCZ, AB)
@@ -143,7 +142,7 @@ Partial Module Solvers
 
                 Case 1
 
-                    SyncLock lockTofN
+                    SyncLock _cacheLock
 
                         ' Slot 1 is acted on only for mirrored channels. For device-backed
                         ' channels, slot 0 is the source.
@@ -156,18 +155,18 @@ Partial Module Solvers
 
                     End SyncLock
 
-                    If _DataChanged And Interlocked.Read(InTONEAC) Then
+                    If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                         SX.SetState(PCZ, 0, XT)
                     End If
 
             End Select
         End Sub
 
-        Private Sub Set0B(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.StatusChanged
+        Private Sub OnWeightChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.StatusChanged
             Dim _DataChanged As Boolean = False
             Dim XT, xS As Byte
 
-            SyncLock lockTofN
+            SyncLock _cacheLock
                 If Interlocked.Exchange(InitialSTONE(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     Select Case RMX.GetCode(PCZ)
@@ -188,16 +187,16 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InTONEAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 0, XT)
             End If
         End Sub
 
-        Private Sub Set0C(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.SessionChanged
+        Private Sub OnCounterChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.SessionChanged
             Dim _DataChanged As Boolean = False
             Dim XT As Byte
 
-            SyncLock lockTofN
+            SyncLock _cacheLock
                 If Interlocked.Exchange(InitialTONE(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' The counter occupies bit 5 alone, so a value of 0 or 1 leaves the other
@@ -207,16 +206,16 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InTONEAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 0, XT)
             End If
         End Sub
 
-        Private Sub Set0D(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.IndexChanged
+        Private Sub OnPriorityChanged(ByRef PCZ As Integer, ByRef int As Byte) Handles RMX.IndexChanged
             Dim _DataChanged As Boolean = False
             Dim XT As Byte
 
-            SyncLock lockTofN
+            SyncLock _cacheLock
                 If Interlocked.Exchange(InitialTONEA(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' Only the low two priority bits fit in slot bits 6-7.
@@ -225,7 +224,7 @@ Partial Module Solvers
                 End If
             End SyncLock
 
-            If _DataChanged And Interlocked.Read(InTONEAC) Then
+            If _DataChanged And Interlocked.Read(_sendingEnabled) Then
                 SX.SetState(PCZ, 0, XT)
             End If
         End Sub
@@ -235,9 +234,9 @@ Partial Module Solvers
         ''' </summary>
         Private Sub RMX_Error(ByRef e As Boolean) Handles RMX.[Error]
             If e Then
-                MarkChanged()
+                EnableSending()
             Else
-                ClearChanged()
+                DisableSending()
             End If
         End Sub
 #End Region
