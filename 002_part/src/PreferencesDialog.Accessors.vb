@@ -108,7 +108,7 @@ Partial Friend NotInheritable Class PreferencesDialog
     ''' Button6 shows while RunSequence waits at progress 1; it gives the go signal that wait reads.
     ''' </summary>
     Private Sub HandleContinueClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click
-        _cancelRequested = True
+        _continueRequested = True
     End Sub
 
 End Class

@@ -114,12 +114,12 @@ Partial Class PreferencesDialog
 
         Else
 
-            ' On failure all counters are cleared, so _progressCount is 0 and GetButton11 below
+            ' On failure all counters are cleared, so _recordedStepCount is 0 and GetButton11 below
             ' stays disabled.
             GetListBox1().Items.Clear()
 
 
-            System.Threading.Interlocked.Exchange(_progressCount, 0)
+            System.Threading.Interlocked.Exchange(_recordedStepCount, 0)
             System.Threading.Interlocked.Exchange(_rowSum, 0)
             System.Threading.Interlocked.Exchange(_columnSum, 0)
             System.Threading.Interlocked.Exchange(_currentSignalIndex, 0)
@@ -135,7 +135,7 @@ Partial Class PreferencesDialog
         End If
 
         ' Enabled only when at least one step was recorded and no step was flagged.
-        GetButton11().Enabled = Not ((_currentStep > 0) Or (_progressCount = 0))
+        GetButton11().Enabled = Not ((_flaggedSteps > 0) Or (_recordedStepCount = 0))
 
         GetButton1().Enabled = True
 
@@ -232,14 +232,14 @@ Partial Class PreferencesDialog
             System.Threading.Interlocked.Exchange(_buffer(index), 0)
         Next
 
-        System.Threading.Interlocked.Exchange(_progressCount, 0)
+        System.Threading.Interlocked.Exchange(_recordedStepCount, 0)
         System.Threading.Interlocked.Exchange(_rowSum, 0)
         System.Threading.Interlocked.Exchange(_columnSum, 0)
         System.Threading.Interlocked.Exchange(_currentSignalIndex, 0)
         System.Threading.Interlocked.Exchange(_extendedOperationActive, False)
-        System.Threading.Interlocked.Exchange(_cancelRequested, False)
+        System.Threading.Interlocked.Exchange(_continueRequested, False)
 
-        System.Threading.Interlocked.Exchange(_currentStep, 0)
+        System.Threading.Interlocked.Exchange(_flaggedSteps, 0)
 
         ' The run addresses the device at the address read at the end of the previous successful
         ' run.
@@ -278,10 +278,10 @@ Partial Class PreferencesDialog
 
         Dim deadline As Date = Now.AddMinutes(5)
 
-        ' Waits up to five minutes for _cancelRequested to become True, which VB compares equal to
+        ' Waits up to five minutes for _continueRequested to become True, which VB compares equal to
         ' -1. Here that flag is the go signal. A pending cancellation or the deadline ends the run
         ' with False.
-        Do Until System.Threading.Interlocked.Read(_cancelRequested) = -1
+        Do Until System.Threading.Interlocked.Read(_continueRequested) = -1
 
             If worker.CancellationPending = False Then
 
@@ -289,7 +289,7 @@ Partial Class PreferencesDialog
 
                     worker.ReportProgress(100, StringDecoder.DecodeString(2001809826)) ' chybova hodnota
 
-                    System.Threading.Interlocked.Exchange(_cancelRequested, False) : Return False
+                    System.Threading.Interlocked.Exchange(_continueRequested, False) : Return False
 
                 End If
                 Threading.Thread.Sleep(1)
@@ -297,14 +297,14 @@ Partial Class PreferencesDialog
 
                 worker.ReportProgress(100, StringDecoder.DecodeString(2001807008))
 
-                System.Threading.Interlocked.Exchange(_cancelRequested, False)
+                System.Threading.Interlocked.Exchange(_continueRequested, False)
 
                 Return False
 
             End If
         Loop
 
-        System.Threading.Interlocked.Exchange(_cancelRequested, False)
+        System.Threading.Interlocked.Exchange(_continueRequested, False)
 
         worker.ReportProgress(5, StringDecoder.DecodeString(2001806941))
 
@@ -348,8 +348,8 @@ Partial Class PreferencesDialog
 
                 ' A zero reading sets isExtended for the rest of the run, because nothing resets
                 ' it. Every later step then skips lookup, checks and recording. Recorded steps are
-                ' therefore always steps 1 to _progressCount, so _buffer(_progressCount - 1) is
-                ' the previous step's entry.
+                ' therefore always steps 1 to _recordedStepCount, so _buffer(_recordedStepCount - 1)
+                ' is the previous step's entry.
                 If readValue = 0 Then System.Threading.Interlocked.Exchange(isExtended, True)
 
 
@@ -389,11 +389,11 @@ Partial Class PreferencesDialog
                             ' Cleared for each step, so only this step's order sets it.
                             System.Threading.Interlocked.Exchange(conflict, False)
 
-                            If System.Threading.Interlocked.Read(_progressCount) = 0 Then
+                            If System.Threading.Interlocked.Read(_recordedStepCount) = 0 Then
 
                                 System.Threading.Interlocked.Exchange(conflict, True)
 
-                            ElseIf _channelSettings(_buffer(_progressCount - 1))._enabled = False Then
+                            ElseIf _channelSettings(_buffer(_recordedStepCount - 1))._enabled = False Then
 
                                 System.Threading.Interlocked.Exchange(conflict, True)
 
@@ -401,10 +401,10 @@ Partial Class PreferencesDialog
 
                             If System.Threading.Interlocked.Read(conflict) = True Then
 
-                                ' Each broken rule sets bit stepIndex - 1 of _currentStep; step 3,
+                                ' Each broken rule sets bit stepIndex - 1 of _flaggedSteps; step 3,
                                 ' for example, sets 4. Any nonzero mask selects the error message
                                 ' at the end and keeps GetButton11 disabled.
-                                System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                                System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
                                 worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001807355), stepIndex))
 
                                 ' Keeps the rule message on the label long enough to read before
@@ -414,9 +414,9 @@ Partial Class PreferencesDialog
                             End If
                         End If
 
-                        If _channelSettings(signalIndex)._eraseFirst = False AndAlso _progressCount > 0 AndAlso _channelSettings(_buffer(_progressCount - 1))._resetAfter = True Then
+                        If _channelSettings(signalIndex)._eraseFirst = False AndAlso _recordedStepCount > 0 AndAlso _channelSettings(_buffer(_recordedStepCount - 1))._resetAfter = True Then
 
-                            System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                            System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
                             worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001807285), stepIndex))
 
                             Threading.Thread.Sleep(2000)
@@ -437,7 +437,7 @@ Partial Class PreferencesDialog
 
                                 Else
 
-                                    System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                                    System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
                                     worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001807222), stepIndex))
 
                                     Threading.Thread.Sleep(2000)
@@ -446,7 +446,7 @@ Partial Class PreferencesDialog
 
                             Else
 
-                                System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                                System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
                                 worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001807162), stepIndex))
 
                                 Threading.Thread.Sleep(2000)
@@ -454,7 +454,7 @@ Partial Class PreferencesDialog
                             End If
                         Else
 
-                            System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                            System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
 
                             worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001852665), stepIndex))
 
@@ -465,7 +465,7 @@ Partial Class PreferencesDialog
 
                     Else
 
-                        System.Threading.Interlocked.Exchange(_currentStep, _currentStep Or 2 ^ (stepIndex - 1))
+                        System.Threading.Interlocked.Exchange(_flaggedSteps, _flaggedSteps Or 2 ^ (stepIndex - 1))
 
                         worker.ReportProgress(((stepIndex * 10) - 1), String.Format(StringDecoder.DecodeString(2001852596), stepIndex))
 
@@ -477,7 +477,7 @@ Partial Class PreferencesDialog
                     ' next step see them as the previous entry.
                     System.Threading.Interlocked.Exchange(_buffer(stepIndex - 1), signalIndex) 'zoskladanie barev - poradie farieb bude potrebne pre dalsie kontroly
 
-                    System.Threading.Interlocked.Increment(_progressCount)
+                    System.Threading.Interlocked.Increment(_recordedStepCount)
 
                     ' Extended mode follows the running column sum: 9 or more turns it on, 8 or
                     ' less turns it off.
@@ -503,7 +503,7 @@ Partial Class PreferencesDialog
 
                 worker.ReportProgress(100, StringDecoder.DecodeString(2001807008))
 
-                System.Threading.Interlocked.Exchange(_cancelRequested, False)
+                System.Threading.Interlocked.Exchange(_continueRequested, False)
 
                 Return False
 
@@ -541,7 +541,7 @@ Partial Class PreferencesDialog
 
                 worker.ReportProgress(100, StringDecoder.DecodeString(2001807008))
 
-                System.Threading.Interlocked.Exchange(_cancelRequested, False)
+                System.Threading.Interlocked.Exchange(_continueRequested, False)
 
                 Return False
 
@@ -586,7 +586,7 @@ Partial Class PreferencesDialog
 
                 worker.ReportProgress(100, StringDecoder.DecodeString(2001807008))
 
-                System.Threading.Interlocked.Exchange(_cancelRequested, False)
+                System.Threading.Interlocked.Exchange(_continueRequested, False)
 
                 Return False
 
@@ -627,7 +627,7 @@ Partial Class PreferencesDialog
 
                 worker.ReportProgress(100, StringDecoder.DecodeString(2001807008))
 
-                System.Threading.Interlocked.Exchange(_cancelRequested, False)
+                System.Threading.Interlocked.Exchange(_continueRequested, False)
 
                 Return False
 
@@ -655,7 +655,7 @@ Partial Class PreferencesDialog
         Threading.Thread.Sleep(250)
 
         ' A flagged step takes priority over the extended and _lastValue outcome.
-        If System.Threading.Interlocked.Read(_currentStep) > 0 Then
+        If System.Threading.Interlocked.Read(_flaggedSteps) > 0 Then
 
             worker.ReportProgress(100, StringDecoder.DecodeString(2001852816)) ' chybova hodnota
 

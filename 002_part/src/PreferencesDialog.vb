@@ -111,7 +111,7 @@ Partial Friend NotInheritable Class PreferencesDialog
     ''' one.
     ''' </summary>
     Friend WithEvents SX As New DeviceModule.BitStore
-    Private _cancelRequested As Boolean
+    Private _continueRequested As Boolean
     Private _chipController As New DisplayController
     ''' <summary>
     ''' Nothing until assigned, so it must be created before the first Add. A VB Collection is
@@ -138,9 +138,9 @@ Partial Friend NotInheritable Class PreferencesDialog
     Private _columnSum As Integer
     Private _rowSum As Integer
 
-    Private _progressCount As Integer
+    Private _recordedStepCount As Integer
 
-    Private _currentStep As Byte
+    Private _flaggedSteps As Byte
     Private _hasChanges As Boolean
     ''' <summary>
     ''' Starts at 1, not 0. Code that resets the bank index must restore 1 to match the state of a
