@@ -14,10 +14,10 @@ Public NotInheritable Class DecoderProgrammer
     ''' The current line number. It is set only by IndexNumeric_ValueChanged, and the read, write
     ''' and byte handlers all act on it.
     ''' </summary>
-    Private ListaPababras_C As Integer
+    Private _currentLine As Integer
     Private Dados_T(1024) As Byte
 
-    Private Sub CFGO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DecoderProgrammer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'CARREGAR LISTA SM
         CarregarListas()
     End Sub
@@ -29,7 +29,7 @@ Public NotInheritable Class DecoderProgrammer
         ByteNumeric.Enabled = Marcador
 
         ' Reading stays disabled while the current line is marked as locked.
-        ReadButton.Enabled = Not (BloqueioOFF(ListaPababras_C))
+        ReadButton.Enabled = Not (BloqueioOFF(_currentLine))
     End Sub
 
     Private Sub PresetRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetRadio.CheckedChanged
@@ -93,8 +93,8 @@ Public NotInheritable Class DecoderProgrammer
 
     Private Sub IndexNumeric_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexNumeric.ValueChanged
         Dim VS As Integer = System.Convert.ToInt32(IndexNumeric.Value)
-        ListaPababras_C = VS
-        ByteNumeric.Value = Dados_T(ListaPababras_C)
+        _currentLine = VS
+        ByteNumeric.Value = Dados_T(_currentLine)
         If LISTAS.Contains(VS) = True Then
             ' This sets IndexNumeric back to the same value, so NumericUpDown raises no further
             ' ValueChanged and the two handlers do not loop.
@@ -159,7 +159,7 @@ Public NotInheritable Class DecoderProgrammer
     End Sub
 
     Private Sub ResetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton.Click
-        ReconfigurarLog()
+        ResetForm()
         StatusTextBox.Text = "...Aguardando"
     End Sub
 
@@ -168,15 +168,15 @@ Public NotInheritable Class DecoderProgrammer
 
     'Ler Linha
     Private Sub LerLinh()
-        StatusTextBox.Text = "Lendo a linha: " & ListaPababras_C & "..."
+        StatusTextBox.Text = "Lendo a linha: " & _currentLine & "..."
         ' The status is repainted before the device call, which runs on the UI thread and blocks
         ' painting.
         Me.Refresh()
-        If DispositivoG.ReadDigital(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) = True Then
+        If DispositivoG.ReadDigital(_currentLine, Dados_T(_currentLine), 0, False, 0) = True Then
             'Mostrar na tela
-            IndexNumeric.Value = ListaPababras_C
-            ByteNumeric.Value = CInt(Dados_T(ListaPababras_C))
-            StatusTextBox.Text = "Dados da linha " & ListaPababras_C & " lidos com sucesso"
+            IndexNumeric.Value = _currentLine
+            ByteNumeric.Value = CInt(Dados_T(_currentLine))
+            StatusTextBox.Text = "Dados da linha " & _currentLine & " lidos com sucesso"
         Else
             StatusTextBox.Text = "Falha na leitura"
         End If
@@ -184,13 +184,13 @@ Public NotInheritable Class DecoderProgrammer
 
     'Gravar Linha
     Private Sub GravarLinh()
-        StatusTextBox.Text = "Gravando a linha: " & ListaPababras_C & "..."
+        StatusTextBox.Text = "Gravando a linha: " & _currentLine & "..."
         Me.Refresh()
-        If DispositivoG.ReadAnalog(ListaPababras_C, Dados_T(ListaPababras_C), 0, False, 0) Then
+        If DispositivoG.ReadAnalog(_currentLine, Dados_T(_currentLine), 0, False, 0) Then
             'Mostrar na tela
-            IndexNumeric.Value = ListaPababras_C
-            ByteNumeric.Value = Dados_T(ListaPababras_C)
-            StatusTextBox.Text = "Dados da linha " & ListaPababras_C & " configurados com sucesso"
+            IndexNumeric.Value = _currentLine
+            ByteNumeric.Value = Dados_T(_currentLine)
+            StatusTextBox.Text = "Dados da linha " & _currentLine & " configurados com sucesso"
         Else
             StatusTextBox.Text = "Falha - Técnico em configuração"
         End If
@@ -242,7 +242,7 @@ Public NotInheritable Class DecoderProgrammer
     End Sub
 
 
-    Private Sub ReconfigurarLog()
+    Private Sub ResetForm()
         ' Both radios share ConfigGroup, so this also unchecks PresetRadio and runs its handler.
         EnableRadio.Checked = True
         EntryCombo.SelectedIndex = 0
@@ -257,7 +257,7 @@ Public NotInheritable Class DecoderProgrammer
     Private Sub ByteNumeric_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ByteNumeric.ValueChanged
         ' Edits go only to the cache for the current line. Nothing reaches the device until a
         ' write.
-        Dados_T(ListaPababras_C) = System.Convert.ToByte(ByteNumeric.Value)
+        Dados_T(_currentLine) = System.Convert.ToByte(ByteNumeric.Value)
     End Sub
 
 #End Region
