@@ -256,11 +256,10 @@ Module LogModule
 
         End Sub
         Private Shared Sub UpdateWorkerState() Handles ActiveHub.[Error]
-            Dim stAM As Boolean = True
-            Dim STEnum As Boolean = ActiveHub.GetConnectedFlag()
+            Dim isConnected As Boolean = ActiveHub.GetConnectedFlag()
             ' On disconnect the worker is not joined; it leaves its loop at its next flag check.
             ' The remaining queue is flushed here.
-            If STEnum = False Then
+            If isConnected = False Then
                 Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(True))
                 If isTerminate = False Then
                     FlushQueue()
@@ -268,7 +267,7 @@ Module LogModule
                 End If
             Else
 
-                If STEnum = stAM Then
+                If isConnected Then
                     Dim isTerminate As Object = Interlocked.Exchange(_stopped, CInt(False))
                     If isTerminate = True Then
 

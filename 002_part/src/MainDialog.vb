@@ -8,7 +8,7 @@ Friend Class MainDialog
     ''' <summary>
     ''' The form has no control box, so this is its close path.
     ''' </summary>
-    Private Sub View_KdbTE_Me() Handles KdbTools1.Finished
+    Private Sub KdbTools1_Finished() Handles KdbTools1.Finished
         Me.Close()
     End Sub
 

@@ -38,17 +38,17 @@ Public Class ModeSwitchView
         End Try
     End Sub
 
-    Private Sub UpDateTI() Handles RMX.Error
+    Private Sub UpdateEnabled() Handles RMX.Error
         ' Error may be raised off the UI thread, so it is marshalled with Invoke before controls
         ' are touched.
         If Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpDateTI_Execute))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateEnabledOnUiThread))
         Else
-            UpDateTI_Execute()
+            UpdateEnabledOnUiThread()
         End If
     End Sub
 
-    Private Sub UpDateTI_Execute()
+    Private Sub UpdateEnabledOnUiThread()
         ' The panels are usable only while the device reports connected.
         RHEmptyTabControl.Enabled = RMX.GetConnectedFlag()
         UMEmptyTabControl.Enabled = RMX.GetConnectedFlag()
@@ -86,7 +86,7 @@ Public Class ModeSwitchView
 
 #End Region
 
-    Private Sub S_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub ModeSwitchView_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         AddHandler DisplayController.SwitchBig1, AddressOf Updateswitchbig1
         AddHandler DisplayController.SwitchBig2, AddressOf Updateswitchbig2
     End Sub
