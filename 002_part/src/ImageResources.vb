@@ -52,13 +52,13 @@ Friend Module ImageResources
     ''' the name is absent, so the result can be Nothing. A stored object that is not a Bitmap makes
     ''' CType throw InvalidCastException.
     ''' </summary>
-    Friend Function GetBitmap01() As System.Drawing.Bitmap
+    Friend Function GetCloseImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861051), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
     ''' <summary>
-    ''' Same lookup as GetBitmap01; only the decoded resource name differs, and the same holds for
+    ''' Same lookup as GetCloseImage; only the decoded resource name differs, and the same holds for
     ''' the getters that follow.
     ''' </summary>
     Friend Function GetBitmap02() As System.Drawing.Bitmap
@@ -81,7 +81,7 @@ Friend Module ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap06() As System.Drawing.Bitmap
+    Friend Function GetStopImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001860880), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -106,27 +106,27 @@ Friend Module ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap11() As System.Drawing.Bitmap
+    Friend Function GetLoadImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861324), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap12() As System.Drawing.Bitmap
+    Friend Function GetExportImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861370), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap13() As System.Drawing.Bitmap
+    Friend Function GetSyncImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861266), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap14() As System.Drawing.Bitmap
+    Friend Function GetCancelImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861253), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap15() As System.Drawing.Bitmap
+    Friend Function GetDeleteImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861300), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -146,12 +146,12 @@ Friend Module ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap19() As System.Drawing.Bitmap
+    Friend Function GetImportImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861227), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Function GetBitmap20() As System.Drawing.Bitmap
+    Friend Function GetSaveImage() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringDecoder.DecodeString(2001861151), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function

@@ -82,7 +82,7 @@ Partial Class KdbTools
         Me.DBCancelButton.TabIndex = 22
         Me.DBCancelButton.Text = "取消任务"
         Me.DBCancelButton.Values.ExtraText = String.Empty
-        Me.DBCancelButton.Values.Image = ImageResources.GetBitmap14()
+        Me.DBCancelButton.Values.Image = ImageResources.GetCancelImage()
         Me.DBCancelButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.DBCancelButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.DBCancelButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -129,7 +129,7 @@ Partial Class KdbTools
         Me.ImportButton.TabIndex = 14
         Me.ImportButton.Text = "导入信息"
         Me.ImportButton.Values.ExtraText = String.Empty
-        Me.ImportButton.Values.Image = ImageResources.GetBitmap19()
+        Me.ImportButton.Values.Image = ImageResources.GetImportImage()
         Me.ImportButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.ImportButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.ImportButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -150,7 +150,7 @@ Partial Class KdbTools
         Me.DBCloseButton.TabIndex = 18
         Me.DBCloseButton.Text = "关闭本地数据库"
         Me.DBCloseButton.Values.ExtraText = String.Empty
-        Me.DBCloseButton.Values.Image = ImageResources.GetBitmap01()
+        Me.DBCloseButton.Values.Image = ImageResources.GetCloseImage()
         Me.DBCloseButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.DBCloseButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.DBCloseButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -206,7 +206,7 @@ Partial Class KdbTools
         Me.CentralSaveButton.TabIndex = 8
         Me.CentralSaveButton.Text = "将数据库另存到云端"
         Me.CentralSaveButton.Values.ExtraText = String.Empty
-        Me.CentralSaveButton.Values.Image = ImageResources.GetBitmap20()
+        Me.CentralSaveButton.Values.Image = ImageResources.GetSaveImage()
         Me.CentralSaveButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.CentralSaveButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.CentralSaveButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -226,7 +226,7 @@ Partial Class KdbTools
         Me.SyncButton.TabIndex = 6
         Me.SyncButton.Text = "同步所有客户信息"
         Me.SyncButton.Values.ExtraText = String.Empty
-        Me.SyncButton.Values.Image = ImageResources.GetBitmap13()
+        Me.SyncButton.Values.Image = ImageResources.GetSyncImage()
         Me.SyncButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.SyncButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.SyncButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -246,7 +246,7 @@ Partial Class KdbTools
         Me.CentralLoadButton.TabIndex = 9
         Me.CentralLoadButton.Text = "从云端载入"
         Me.CentralLoadButton.Values.ExtraText = String.Empty
-        Me.CentralLoadButton.Values.Image = ImageResources.GetBitmap11()
+        Me.CentralLoadButton.Values.Image = ImageResources.GetLoadImage()
         Me.CentralLoadButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.CentralLoadButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.CentralLoadButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -266,7 +266,7 @@ Partial Class KdbTools
         Me.CentralDeleteButton.TabIndex = 10
         Me.CentralDeleteButton.Text = "删除云端全部信息"
         Me.CentralDeleteButton.Values.ExtraText = String.Empty
-        Me.CentralDeleteButton.Values.Image = ImageResources.GetBitmap15()
+        Me.CentralDeleteButton.Values.Image = ImageResources.GetDeleteImage()
         Me.CentralDeleteButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.CentralDeleteButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.CentralDeleteButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -286,7 +286,7 @@ Partial Class KdbTools
         Me.DBDeleteButton.TabIndex = 12
         Me.DBDeleteButton.Text = "删除本地数据库信息"
         Me.DBDeleteButton.Values.ExtraText = String.Empty
-        Me.DBDeleteButton.Values.Image = ImageResources.GetBitmap15()
+        Me.DBDeleteButton.Values.Image = ImageResources.GetDeleteImage()
         Me.DBDeleteButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.DBDeleteButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.DBDeleteButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -306,7 +306,7 @@ Partial Class KdbTools
         Me.DBSaveButton.TabIndex = 11
         Me.DBSaveButton.Text = "将数据另存到本地文件"
         Me.DBSaveButton.Values.ExtraText = String.Empty
-        Me.DBSaveButton.Values.Image = ImageResources.GetBitmap20()
+        Me.DBSaveButton.Values.Image = ImageResources.GetSaveImage()
         Me.DBSaveButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.DBSaveButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.DBSaveButton.Values.ImageStates.ImageCheckedTracking = Nothing
@@ -327,7 +327,7 @@ Partial Class KdbTools
         Me.ExportButton.TabIndex = 13
         Me.ExportButton.Text = "设备信息一键生成"
         Me.ExportButton.Values.ExtraText = String.Empty
-        Me.ExportButton.Values.Image = ImageResources.GetBitmap12()
+        Me.ExportButton.Values.Image = ImageResources.GetExportImage()
         Me.ExportButton.Values.ImageStates.ImageCheckedNormal = Nothing
         Me.ExportButton.Values.ImageStates.ImageCheckedPressed = Nothing
         Me.ExportButton.Values.ImageStates.ImageCheckedTracking = Nothing

@@ -1018,7 +1018,7 @@ Partial Friend NotInheritable Class MainForm
         Me.tsmiStop.AutoSize = False
         Me.tsmiStop.Enabled = False
         Me.tsmiStop.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.tsmiStop.Image = ImageResources.GetBitmap06()
+        Me.tsmiStop.Image = ImageResources.GetStopImage()
         Me.tsmiStop.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.tsmiStop.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.tsmiStop.ImageTransparentColor = System.Drawing.Color.Transparent
@@ -1098,7 +1098,7 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.MachineStop.AutoSize = False
         Me.MachineStop.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.MachineStop.Image = ImageResources.GetBitmap06()
+        Me.MachineStop.Image = ImageResources.GetStopImage()
         Me.MachineStop.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.MachineStop.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.MachineStop.ImageTransparentColor = System.Drawing.Color.Transparent

@@ -308,7 +308,7 @@ Partial Friend NotInheritable Class MainForm
                 RefreshToggleButton()
             Else
                 GetStatusButton().Text = StringDecoder.DecodeString(2001820133)
-                GetStatusButton().Image = ImageResources.GetBitmap06()
+                GetStatusButton().Image = ImageResources.GetStopImage()
             End If
 
             ' The toggle button works only while the system is on. The zoom, import, logo and full
