@@ -264,7 +264,7 @@ Namespace DataServices
         ''' Item index of total done: 1 to 100 percent.
         ''' </summary>
         Private Sub Report(ByVal index As Integer, ByVal total As Integer, ByVal text As String)
-            _worker.ReportProgress(CInt((index + 1) * 100 \ total), text)
+            _worker.ReportProgress((index + 1) * 100 \ total, text)
         End Sub
 
         Private Sub RaiseProgress(ByVal percent As Integer, ByVal text As String)

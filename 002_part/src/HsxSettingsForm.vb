@@ -37,7 +37,7 @@ Partial Class HsxSettingsForm
         If InterfaceType7RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.DmpNano)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -48,7 +48,7 @@ Partial Class HsxSettingsForm
         If InterfaceType5RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial115k)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -62,7 +62,7 @@ Partial Class HsxSettingsForm
         If InterfaceType6RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.HsxControllerBox)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -73,7 +73,7 @@ Partial Class HsxSettingsForm
         If InterfaceType0RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.SerialUsb)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = False
             Bus2EnabledCheckBox.Checked = False
@@ -107,13 +107,13 @@ Partial Class HsxSettingsForm
         End Select
 
         PortComboBox.Items.Clear()
-        PortComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverNames()))
+        PortComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverNames())
         PortComboBox.Text = My.Settings.HSXPort
 
         BaudRateComboBox.Items.Clear()
         ' Each handler has already filled this list. It is refilled here so the saved rate can be
         ' put back after the handler chose item 0.
-        BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+        BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
         BaudRateComboBox.Text = My.Settings.HSXBaudRate
 
         AutoConnectCheckBox.Checked = My.Settings.HSXAutoConnect
@@ -155,7 +155,7 @@ Partial Class HsxSettingsForm
         If InterfaceType1RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.ParallelPort)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -166,7 +166,7 @@ Partial Class HsxSettingsForm
         If InterfaceType4RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.Serial57600)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = False : Bus2EnabledCheckBox.Enabled = False
             Bus1EnabledCheckBox.Checked = False : Bus2EnabledCheckBox.Checked = False
@@ -180,7 +180,7 @@ Partial Class HsxSettingsForm
         If InterfaceType2RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.AutoHsxController)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If
@@ -190,7 +190,7 @@ Partial Class HsxSettingsForm
         If InterfaceType3RadioButton.Checked Then
             DeviceModule.ErrorWatcher.SetInterfaceType(ProtocolTypes.InterfaceType.MidiTimingFix)
             BaudRateComboBox.Items.Clear()
-            BaudRateComboBox.Items.AddRange((DeviceModule.ErrorWatcher.GetDriverBaudRates()))
+            BaudRateComboBox.Items.AddRange(DeviceModule.ErrorWatcher.GetDriverBaudRates())
             BaudRateComboBox.Text = BaudRateComboBox.Items(0)
             Bus1EnabledCheckBox.Enabled = True : Bus2EnabledCheckBox.Enabled = True
         End If
