@@ -14,9 +14,9 @@ Partial Module Solvers
         Private WithEvents RMX As DeviceModule.Commands = AppState.GetRmxStore()
         Private WithEvents SX As New DeviceModule.BitStore
         Private DelayAC(127) As Byte
-        Private DelayT(9999) As Byte
-        Private DelayTA(9999) As Byte
-        Private DelayMe(9999) As Byte
+        Private _weightCache(9999) As Byte
+        Private _counterCache(9999) As Byte
+        Private _priorityCache(9999) As Byte
         Private DelayCut(9999) As Byte
         Private _cacheLock As New Object
         Private _sendingEnabled As Boolean
@@ -33,9 +33,9 @@ Partial Module Solvers
         Public Sub RunPass() Handles RMX.Initialized
             DisableSending()
             ReDim DelayAC(127)
-            ReDim DelayT(9999)
-            ReDim DelayTA(9999)
-            ReDim DelayMe(9999)
+            ReDim _weightCache(9999)
+            ReDim _counterCache(9999)
+            ReDim _priorityCache(9999)
             ReDim DelayCut(9999)
             Dim n As Byte
             Dim value As Byte
@@ -88,13 +88,13 @@ Partial Module Solvers
                             Case &H7E, &H7F
                                 xS = TX * 4
                         End Select
-                        Interlocked.Exchange(DelayTA(PCZ), CByte((int And &H20) \ &H20))
-                        Interlocked.Exchange(DelayT(PCZ), xS)
+                        Interlocked.Exchange(_counterCache(PCZ), CByte((int And &H20) \ &H20))
+                        Interlocked.Exchange(_weightCache(PCZ), xS)
                         ' Keeps priority bits 2-7 and replaces bits 0-1 with slot bits 6-7.
-                        Interlocked.Exchange(DelayMe(PCZ), CByte(Interlocked.Read(DelayMe(PCZ) And &HFC) Or int \ &H40))
-                        cx = Interlocked.Read(DelayTA(PCZ))
-                        cy = Interlocked.Read(DelayT(PCZ))
-                        cz = Interlocked.Read(DelayMe(PCZ))
+                        Interlocked.Exchange(_priorityCache(PCZ), CByte(Interlocked.Read(_priorityCache(PCZ) And &HFC) Or int \ &H40))
+                        cx = Interlocked.Read(_counterCache(PCZ))
+                        cy = Interlocked.Read(_weightCache(PCZ))
+                        cz = Interlocked.Read(_priorityCache(PCZ))
                     End If
                 End SyncLock
 
@@ -112,7 +112,7 @@ Partial Module Solvers
             Dim _DataChanged As Boolean = False
             Dim cx, xS As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(DelayT(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_weightCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     Select Case RMX.GetCode(PCZ)
                         Case 14
@@ -142,7 +142,7 @@ Partial Module Solvers
             Dim _DataChanged As Boolean = False
             Dim cx As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(DelayTA(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_counterCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' The counter occupies bit 5 alone, so a value of 0 or 1 leaves the other
                     ' fields intact.
@@ -160,7 +160,7 @@ Partial Module Solvers
             Dim _DataChanged As Boolean = False
             Dim cx As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(DelayMe(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_priorityCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' Only priority bits 0-1 are carried. The remaining bits exist on the device
                     ' alone.

@@ -25,11 +25,11 @@ Partial Module Solvers
         Private LinkedB(103, 16) As Integer
         Private TonEQ(9999, 16) As Byte
         Private InitialTONEEx(127, 255) As Byte
-        Private InitialTONE(9999) As Byte
-        Private TonCut(9999) As Byte
-        Private TonRelatedA(9999) As Byte
-        Private TonRelatedA2(9999) As Byte
-        Private TongRelated(9999) As Byte
+        Private _weightCache(9999) As Byte
+        Private _counterCache(9999) As Byte
+        Private _priorityCache(9999) As Byte
+        Private _countCache(9999) As Byte
+        Private _offsetCache(9999) As Byte
         Private ds As BRIRODEX.RMXDataDataSet = New BRIRODEX.RMXDataDataSet
         Private ta As DataStore = New DataStore
         ''' <summary>
@@ -49,11 +49,11 @@ Partial Module Solvers
             ReDim LinkedB(103, 8)
             ReDim TonEQ(9999, 8)
             ReDim InitialTONEEx(127, 8)
-            ReDim InitialTONE(9999)
-            ReDim TonCut(9999)
-            ReDim TonRelatedA(9999)
-            ReDim TonRelatedA2(9999)
-            ReDim TongRelated(9999)
+            ReDim _weightCache(9999)
+            ReDim _counterCache(9999)
+            ReDim _priorityCache(9999)
+            ReDim _countCache(9999)
+            ReDim _offsetCache(9999)
             Dim _RData As Boolean
             Dim n, k As Byte
             Dim RCode As Integer
@@ -151,31 +151,31 @@ Partial Module Solvers
                                 Case &H7E, &H7F
                                     xT = xl * 4
                             End Select
-                            Interlocked.Exchange(TonCut(_S), CByte((SV And &H20) \ &H20))
-                            Interlocked.Exchange(InitialTONE(_S), xT)
-                            Interlocked.Exchange(TonRelatedA(_S), CByte(Interlocked.Read(TonRelatedA(_S) And &HFC) Or SV \ &H40))
-                            XC = Interlocked.Read(TonCut(_S))
-                            XW = Interlocked.Read(InitialTONE(_S))
-                            XP = Interlocked.Read(TonRelatedA(_S))
+                            Interlocked.Exchange(_counterCache(_S), CByte((SV And &H20) \ &H20))
+                            Interlocked.Exchange(_weightCache(_S), xT)
+                            Interlocked.Exchange(_priorityCache(_S), CByte(Interlocked.Read(_priorityCache(_S) And &HFC) Or SV \ &H40))
+                            XC = Interlocked.Read(_counterCache(_S))
+                            XW = Interlocked.Read(_weightCache(_S))
+                            XP = Interlocked.Read(_priorityCache(_S))
                         End If
                         If _A > 0 AndAlso RMX.GetTag(_A) > 0 AndAlso RMX.GetTag(_A) <> &H1F Then
                             _AData = True
                             ' For the code one tone below, slot bits 0-5 become priority bits 2-7
                             ' and slot bits 6-7 become count bits 0-1. With a slot byte of &HC5,
                             ' priority becomes (old And 3) Or &H14 and count bits 0-1 become 3.
-                            Interlocked.Exchange(TonRelatedA(_A), CByte(Interlocked.Read(TonRelatedA(_A) And 3) Or SV * 4 Mod 256))
-                            Interlocked.Exchange(TonRelatedA2(_A), CByte(Interlocked.Read(TonRelatedA2(_A) And &HFC) Or SV \ &H40))
-                            AP = Interlocked.Read(TonRelatedA(_A))
-                            AC = Interlocked.Read(TonRelatedA2(_A))
+                            Interlocked.Exchange(_priorityCache(_A), CByte(Interlocked.Read(_priorityCache(_A) And 3) Or SV * 4 Mod 256))
+                            Interlocked.Exchange(_countCache(_A), CByte(Interlocked.Read(_countCache(_A) And &HFC) Or SV \ &H40))
+                            AP = Interlocked.Read(_priorityCache(_A))
+                            AC = Interlocked.Read(_countCache(_A))
                         End If
                         If _B > 0 AndAlso RMX.GetTag(_B) > 0 AndAlso RMX.GetTag(_B) <> &H1F Then
                             _BData = True
                             ' For the code two tones below, the same split feeds count bits 2-7
                             ' and offset bits 0-1.
-                            Interlocked.Exchange(TonRelatedA2(_B), CByte(Interlocked.Read(TonRelatedA2(_B) And 3) Or SV * 4 Mod 256))
-                            Interlocked.Exchange(TongRelated(_B), CByte(Interlocked.Read(TongRelated(_B) And &HFC) Or SV \ &H40))
-                            BC = Interlocked.Read(TonRelatedA2(_B))
-                            BO = Interlocked.Read(TongRelated(_B))
+                            Interlocked.Exchange(_countCache(_B), CByte(Interlocked.Read(_countCache(_B) And 3) Or SV * 4 Mod 256))
+                            Interlocked.Exchange(_offsetCache(_B), CByte(Interlocked.Read(_offsetCache(_B) And &HFC) Or SV \ &H40))
+                            BC = Interlocked.Read(_countCache(_B))
+                            BO = Interlocked.Read(_offsetCache(_B))
                         End If
                     End If
                 End SyncLock
@@ -208,7 +208,7 @@ Partial Module Solvers
             SyncLock _cacheLock
                 ' Each slot's tone from TonEQ must fall within 1 to 103 before a write. Zero means
                 ' the code is not assigned in that slot.
-                If Interlocked.Exchange(InitialTONE(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_weightCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         If SlotTone(k) > 0 AndAlso SlotTone(k) < 104 Then
@@ -248,7 +248,7 @@ Partial Module Solvers
             Dim SlotTone(8) As Byte
             Dim k As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(TonCut(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_counterCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         If SlotTone(k) > 0 AndAlso SlotTone(k) < 104 Then
@@ -278,7 +278,7 @@ Partial Module Solvers
             Dim NextTone(8) As Byte
             Dim k As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(TonRelatedA(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_priorityCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         NextTone(k) = SlotTone(k) + 1
@@ -318,7 +318,7 @@ Partial Module Solvers
             Dim NextTone(8) As Byte
             Dim k As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(TonRelatedA2(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_countCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Count starts one tone above the code, so LinkedA or LinkedB must name
                         ' this code before that neighbour is written.
@@ -359,7 +359,7 @@ Partial Module Solvers
             Dim SlotTone(8) As Byte
             Dim k As Byte
             SyncLock _cacheLock
-                If Interlocked.Exchange(TongRelated(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_offsetCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Offset bits 0-1 fill bits 6-7 of the tone two above, and only when it is
                         ' linked. Offset bits 2-7 are not carried.

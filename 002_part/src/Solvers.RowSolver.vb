@@ -19,9 +19,9 @@ Partial Module Solvers
         ''' write to one echoes back with the same byte and is ignored.
         ''' </summary>
         Private InitialTONEEx(127) As Byte
-        Private InitialSTONE(9999) As Byte
-        Private InitialTONE(9999) As Byte
-        Private InitialTONEA(9999) As Byte
+        Private _weightCache(9999) As Byte
+        Private _counterCache(9999) As Byte
+        Private _priorityCache(9999) As Byte
         Private InitialTOneCut(9999) As Byte
 
         Private _cacheLock As New Object
@@ -34,9 +34,9 @@ Partial Module Solvers
         Public Sub RunPass() Handles RMX.Initialized
             DisableSending()
             ReDim InitialTONEEx(127)
-            ReDim InitialSTONE(9999)
-            ReDim InitialTONE(9999)
-            ReDim InitialTONEA(9999)
+            ReDim _weightCache(9999)
+            ReDim _counterCache(9999)
+            ReDim _priorityCache(9999)
             ReDim InitialTOneCut(9999)
 
             ' Channel 0 and the mirrored channels are seeded from slot 1, so the first
@@ -113,13 +113,13 @@ Partial Module Solvers
                                     Case &H7E, &H7F
                                         xS = xl * 4
                                 End Select
-                                Interlocked.Exchange(InitialTONE(PCZ), CByte((int And &H20) \ &H20))
-                                Interlocked.Exchange(InitialSTONE(PCZ), xS)
+                                Interlocked.Exchange(_counterCache(PCZ), CByte((int And &H20) \ &H20))
+                                Interlocked.Exchange(_weightCache(PCZ), xS)
                                 ' Keeps bits 2-7 of the cached priority and takes bits 0-1 from
                                 ' slot bits 6-7.
-                                Interlocked.Exchange(InitialTONEA(PCZ), CByte(Interlocked.Read(InitialTONEA(PCZ) And &HFC) Or int \ &H40))
-                                AB = Interlocked.Read(InitialTONE(PCZ)) : CD = Interlocked.Read(InitialSTONE(PCZ))
-                                EF = Interlocked.Read(InitialTONEA(PCZ))
+                                Interlocked.Exchange(_priorityCache(PCZ), CByte(Interlocked.Read(_priorityCache(PCZ) And &HFC) Or int \ &H40))
+                                AB = Interlocked.Read(_counterCache(PCZ)) : CD = Interlocked.Read(_weightCache(PCZ))
+                                EF = Interlocked.Read(_priorityCache(PCZ))
                             Else
                                 ISMonitor = False : XT = int
                             End If
@@ -167,7 +167,7 @@ Partial Module Solvers
             Dim XT, xS As Byte
 
             SyncLock _cacheLock
-                If Interlocked.Exchange(InitialSTONE(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_weightCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     Select Case RMX.GetCode(PCZ)
                         Case 14
@@ -197,7 +197,7 @@ Partial Module Solvers
             Dim XT As Byte
 
             SyncLock _cacheLock
-                If Interlocked.Exchange(InitialTONE(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_counterCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' The counter occupies bit 5 alone, so a value of 0 or 1 leaves the other
                     ' fields intact.
@@ -216,7 +216,7 @@ Partial Module Solvers
             Dim XT As Byte
 
             SyncLock _cacheLock
-                If Interlocked.Exchange(InitialTONEA(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
+                If Interlocked.Exchange(_priorityCache(PCZ), int) <> int AndAlso RMX.GetTag(PCZ) > 0 AndAlso RMX.GetTag(PCZ) <> &H1F AndAlso PCZ > 0 AndAlso PCZ < 104 Then
                     _DataChanged = True
                     ' Only the low two priority bits fit in slot bits 6-7.
                     Interlocked.Exchange(InitialTONEEx(PCZ), CByte(Interlocked.Read(InitialTONEEx(PCZ) And &H3F) Or (int And 3) * 64))
