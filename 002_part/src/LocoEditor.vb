@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.designer.vb,
+''' The Set*/Get* pairs InitializeComponent calls, one pair per field of LocoEditor.Controls.vb,
 ''' and the load that fills the view's tables.
 ''' </summary>
 Partial Friend NotInheritable Class LocoEditor
@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class LocoEditor
     ''' The grid's loco list and the combo's names come from the two adapters of the designer.
     ''' </summary>
     Private Sub LocoEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        GetComponentBundle().Fill(GetDataSet().frk())
+        GetComponentBundle().Fill(GetDataSet().GetLocoRecords())
         GetBindingHost().Fill(GetDataSet().Tables(StringDecoder.DecodeString(2001829871)))
     End Sub
 

@@ -25,23 +25,23 @@ Partial Module Solvers
         Private LinkedB(103, 16) As Integer
         Private TonEQ(9999, 16) As Byte
         Private InitialTONEEx(127, 255) As Byte
-        Private InitialTONE(9999) As Byte
-        Private TonCut(9999) As Byte
-        Private TonRelatedA(9999) As Byte
-        Private TonRelatedA2(9999) As Byte
-        Private TongRelated(9999) As Byte
+        Private _weightCache(9999) As Byte
+        Private _counterCache(9999) As Byte
+        Private _priorityCache(9999) As Byte
+        Private _countCache(9999) As Byte
+        Private _offsetCache(9999) As Byte
         Private ds As BRIRODEX.RMXDataDataSet = New BRIRODEX.RMXDataDataSet
         Private ta As DataStore = New DataStore
         ''' <summary>
         ''' One lock guards all caches. Each merge reads a byte and writes it back in separate
         ''' calls, so the lock stops two handlers from losing each other's bits.
         ''' </summary>
-        Private LockRTOneEx As New Object
-        Private InRTONEAC As Boolean
+        Private _cacheLock As New Object
+        Private _sendingEnabled As Boolean
 #End Region
 
         Public Sub RunPass() Handles RMX.Initialized
-            ClearChanged()
+            DisableSending()
             ta.Connection.ConnectionString = AppState._connectionString
             ' Every pass reshapes the arrays to slots 0 to 8, which drops the previous link table.
             ReDim CurTone(103, 8)
@@ -49,11 +49,11 @@ Partial Module Solvers
             ReDim LinkedB(103, 8)
             ReDim TonEQ(9999, 8)
             ReDim InitialTONEEx(127, 8)
-            ReDim InitialTONE(9999)
-            ReDim TonCut(9999)
-            ReDim TonRelatedA(9999)
-            ReDim TonRelatedA2(9999)
-            ReDim TongRelated(9999)
+            ReDim _weightCache(9999)
+            ReDim _counterCache(9999)
+            ReDim _priorityCache(9999)
+            ReDim _countCache(9999)
+            ReDim _offsetCache(9999)
             Dim _RData As Boolean
             Dim n, k As Byte
             Dim RCode As Integer
@@ -93,42 +93,42 @@ Partial Module Solvers
                 ' the pass, so this only fills the caches and slot bytes.
                 If _RData Then
                     value = CByte(RMX.GetWeight(RCode))
-                    Call RSet0F(RCode, value)
+                    Call OnWeightChanged(RCode, value)
                     RMX.SetWeight(RCode, value)
                     value = CByte(RMX.ReadCounter(RCode))
-                    Call RSet0G(RCode, value)
+                    Call OnCounterChanged(RCode, value)
                     RMX.WriteCounter(RCode, value)
                     value = CByte(RMX.GetPriority(RCode))
-                    Call RSet0H(RCode, value)
+                    Call OnPriorityChanged(RCode, value)
                     RMX.SetPriority(RCode, value)
                     value = CByte(RMX.GetCount(RCode))
-                    Call RSet0I(RCode, value)
+                    Call OnCountChanged(RCode, value)
                     RMX.SetCount(RCode, value)
                 End If
             Next
 
             ' Sending resumes only when the device reports a connection.
             If RMX.GetConnectedFlag() Then
-                Call MarkChanged()
+                Call EnableSending()
             End If
         End Sub
 
-        Public Sub MarkChanged()
-            Interlocked.Exchange(InRTONEAC, True)
+        Public Sub EnableSending()
+            Interlocked.Exchange(_sendingEnabled, True)
         End Sub
 
-        Public Sub ClearChanged()
-            Interlocked.Exchange(InRTONEAC, False)
+        Public Sub DisableSending()
+            Interlocked.Exchange(_sendingEnabled, False)
         End Sub
 
-        Private Sub RSet0E(ByVal TON As Byte, ByVal SV As Byte, ByVal slot As Byte) Handles SX.StateNotified
+        Private Sub OnSlotChanged(ByVal TON As Byte, ByVal SV As Byte, ByVal slot As Byte) Handles SX.StateNotified
             Dim _XData, _AData, _BData As Boolean
             Dim AP, AC, BO, BC, XP, XC, XW, xT As Byte
             Dim _S, _A, _B As Integer
             ' Slots above 8 have no link table entries.
             If slot <= 8 Then
                 Dim xl As Byte
-                SyncLock LockRTOneEx
+                SyncLock _cacheLock
                     ' The exchange runs first, so a repeated byte stops here, including an echo of
                     ' a SetState below.
                     If Interlocked.Exchange(InitialTONEEx(TON, slot), SV) <> SV AndAlso TON > 0 AndAlso TON < 104 Then
@@ -151,37 +151,37 @@ Partial Module Solvers
                                 Case &H7E, &H7F
                                     xT = xl * 4
                             End Select
-                            Interlocked.Exchange(TonCut(_S), CByte((SV And &H20) \ &H20))
-                            Interlocked.Exchange(InitialTONE(_S), xT)
-                            Interlocked.Exchange(TonRelatedA(_S), CByte(Interlocked.Read(TonRelatedA(_S) And &HFC) Or SV \ &H40))
-                            XC = Interlocked.Read(TonCut(_S))
-                            XW = Interlocked.Read(InitialTONE(_S))
-                            XP = Interlocked.Read(TonRelatedA(_S))
+                            Interlocked.Exchange(_counterCache(_S), CByte((SV And &H20) \ &H20))
+                            Interlocked.Exchange(_weightCache(_S), xT)
+                            Interlocked.Exchange(_priorityCache(_S), CByte(Interlocked.Read(_priorityCache(_S) And &HFC) Or SV \ &H40))
+                            XC = Interlocked.Read(_counterCache(_S))
+                            XW = Interlocked.Read(_weightCache(_S))
+                            XP = Interlocked.Read(_priorityCache(_S))
                         End If
                         If _A > 0 AndAlso RMX.GetTag(_A) > 0 AndAlso RMX.GetTag(_A) <> &H1F Then
                             _AData = True
                             ' For the code one tone below, slot bits 0-5 become priority bits 2-7
                             ' and slot bits 6-7 become count bits 0-1. With a slot byte of &HC5,
                             ' priority becomes (old And 3) Or &H14 and count bits 0-1 become 3.
-                            Interlocked.Exchange(TonRelatedA(_A), CByte(Interlocked.Read(TonRelatedA(_A) And 3) Or SV * 4 Mod 256))
-                            Interlocked.Exchange(TonRelatedA2(_A), CByte(Interlocked.Read(TonRelatedA2(_A) And &HFC) Or SV \ &H40))
-                            AP = Interlocked.Read(TonRelatedA(_A))
-                            AC = Interlocked.Read(TonRelatedA2(_A))
+                            Interlocked.Exchange(_priorityCache(_A), CByte(Interlocked.Read(_priorityCache(_A) And 3) Or SV * 4 Mod 256))
+                            Interlocked.Exchange(_countCache(_A), CByte(Interlocked.Read(_countCache(_A) And &HFC) Or SV \ &H40))
+                            AP = Interlocked.Read(_priorityCache(_A))
+                            AC = Interlocked.Read(_countCache(_A))
                         End If
                         If _B > 0 AndAlso RMX.GetTag(_B) > 0 AndAlso RMX.GetTag(_B) <> &H1F Then
                             _BData = True
                             ' For the code two tones below, the same split feeds count bits 2-7
                             ' and offset bits 0-1.
-                            Interlocked.Exchange(TonRelatedA2(_B), CByte(Interlocked.Read(TonRelatedA2(_B) And 3) Or SV * 4 Mod 256))
-                            Interlocked.Exchange(TongRelated(_B), CByte(Interlocked.Read(TongRelated(_B) And &HFC) Or SV \ &H40))
-                            BC = Interlocked.Read(TonRelatedA2(_B))
-                            BO = Interlocked.Read(TongRelated(_B))
+                            Interlocked.Exchange(_countCache(_B), CByte(Interlocked.Read(_countCache(_B) And 3) Or SV * 4 Mod 256))
+                            Interlocked.Exchange(_offsetCache(_B), CByte(Interlocked.Read(_offsetCache(_B) And &HFC) Or SV \ &H40))
+                            BC = Interlocked.Read(_countCache(_B))
+                            BO = Interlocked.Read(_offsetCache(_B))
                         End If
                     End If
                 End SyncLock
                 ' The flags are set only inside the changed branch, so a repeated byte sends
                 ' nothing.
-                If Interlocked.Read(InRTONEAC) Then
+                If Interlocked.Read(_sendingEnabled) Then
                     If _XData Then
                         RMX.WriteCounter(_S, XC)
                         RMX.SetWeight(_S, XW)
@@ -199,16 +199,16 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0F(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.StatusChanged
+        Private Sub OnWeightChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.StatusChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
             Dim xT As Byte
-            SyncLock LockRTOneEx
+            SyncLock _cacheLock
                 ' Each slot's tone from TonEQ must fall within 1 to 103 before a write. Zero means
                 ' the code is not assigned in that slot.
-                If Interlocked.Exchange(InitialTONE(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+                If Interlocked.Exchange(_weightCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         If SlotTone(k) > 0 AndAlso SlotTone(k) < 104 Then
@@ -233,7 +233,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -242,13 +242,13 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0G(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.SessionChanged
+        Private Sub OnCounterChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.SessionChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
-                If Interlocked.Exchange(TonCut(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+            SyncLock _cacheLock
+                If Interlocked.Exchange(_counterCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         If SlotTone(k) > 0 AndAlso SlotTone(k) < 104 Then
@@ -261,7 +261,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -270,15 +270,15 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0H(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.IndexChanged
+        Private Sub OnPriorityChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.IndexChanged
             Dim _XData(8) As Boolean
             Dim _NData(8) As Boolean
             Dim NextValue(8), SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim NextTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
-                If Interlocked.Exchange(TonRelatedA(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+            SyncLock _cacheLock
+                If Interlocked.Exchange(_priorityCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         SlotTone(k) = TonEQ(TON, k)
                         NextTone(k) = SlotTone(k) + 1
@@ -298,7 +298,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -310,15 +310,15 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0I(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.CountChanged
+        Private Sub OnCountChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.CountChanged
             Dim _XData(8) As Boolean
             Dim _NData(8) As Boolean
             Dim NextValue(8), SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim NextTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
-                If Interlocked.Exchange(TonRelatedA2(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+            SyncLock _cacheLock
+                If Interlocked.Exchange(_countCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Count starts one tone above the code, so LinkedA or LinkedB must name
                         ' this code before that neighbour is written.
@@ -341,7 +341,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -353,13 +353,13 @@ Partial Module Solvers
             End If
         End Sub
 
-        Private Sub RSet0J(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.LevelChanged
+        Private Sub OnOffsetChanged(ByRef TON As Integer, ByRef SV As Byte) Handles RMX.LevelChanged
             Dim _XData(8) As Boolean
             Dim SlotValue(8) As Byte
             Dim SlotTone(8) As Byte
             Dim k As Byte
-            SyncLock LockRTOneEx
-                If Interlocked.Exchange(TongRelated(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
+            SyncLock _cacheLock
+                If Interlocked.Exchange(_offsetCache(TON), SV) <> SV AndAlso RMX.GetTag(TON) > 0 AndAlso RMX.GetTag(TON) <> &H1F Then
                     For k = 1 To 8
                         ' Offset bits 0-1 fill bits 6-7 of the tone two above, and only when it is
                         ' linked. Offset bits 2-7 are not carried.
@@ -372,7 +372,7 @@ Partial Module Solvers
                     Next
                 End If
             End SyncLock
-            If Interlocked.Read(InRTONEAC) Then
+            If Interlocked.Read(_sendingEnabled) Then
                 For k = 1 To 8
                     If _XData(k) Then
                         SX.SetState(SlotTone(k), k, SlotValue(k))
@@ -386,9 +386,9 @@ Partial Module Solvers
         ''' </summary>
         Private Sub RMX_Error(ByRef e As Boolean) Handles RMX.ConnectedChanged
             If e Then
-                MarkChanged()
+                EnableSending()
             Else
-                ClearChanged()
+                DisableSending()
             End If
         End Sub
 

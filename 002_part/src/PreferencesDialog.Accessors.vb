@@ -1,7 +1,8 @@
 ''' <summary>
-''' The accessors, settings type and button handlers the programming run of SignalMonitorForm.2.vb
-''' uses. GetLabel1/2 and GetNumericUpDown1/2 are the status and address controls the run reports
-''' to (the two address labels and boxes stand side by side in the designer).
+''' The accessors, settings type and button handlers the programming run of
+''' PreferencesDialog.SignalRun.vb uses. GetLabel1/2 and GetNumericUpDown1/2 are the status and
+''' address controls the run reports to (the two address labels and boxes stand side by side in
+''' the designer).
 ''' </summary>
 Partial Friend NotInheritable Class PreferencesDialog
 
@@ -107,7 +108,7 @@ Partial Friend NotInheritable Class PreferencesDialog
     ''' Button6 shows while RunSequence waits at progress 1; it gives the go signal that wait reads.
     ''' </summary>
     Private Sub HandleContinueClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click
-        _cancelRequested = True
+        _continueRequested = True
     End Sub
 
 End Class
