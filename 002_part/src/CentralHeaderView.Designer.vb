@@ -91,10 +91,10 @@ Partial Class CentralHeaderView
         '
         Me.KLoco1.CausesValidation = False
         Me.KLoco1.Location = New System.Drawing.Point(885, 3)
-        Me.KLoco1.SetSelectedDay(0)
+        Me.KLoco1.SetLoco(0)
         Me.KLoco1.Margin = New System.Windows.Forms.Padding(0)
         Me.KLoco1.Name = "KLoco1"
-        Me.KLoco1.SetMonth(21)
+        Me.KLoco1.SetSlot(21)
         Me.KLoco1.Size = New System.Drawing.Size(202, 308)
         Me.KLoco1.TabIndex = 2
         '

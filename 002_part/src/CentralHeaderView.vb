@@ -10,7 +10,7 @@ Friend NotInheritable Class CentralHeaderView
 #Region "Loco renumbering"
     WithEvents SwitcherChild As New BigSwitcher
     Private Sub LocoControlShow(ByVal width As Integer) Handles BusMonitor1.LocoRenumbered
-        KLoco1.SetSelectedDay(width)
+        KLoco1.SetLoco(width)
     End Sub
 
     Private Sub Number_Click(ByVal Add As Integer, ByVal LocoTheme As Byte) Handles BusMonitor1.Number_Click

@@ -866,10 +866,10 @@ Partial Friend NotInheritable Class LocoEditor
 
         GetScheduleControl().CausesValidation = False
         GetScheduleControl().Location = New System.Drawing.Point(632, 4)
-        GetScheduleControl().SetSelectedDay(0)
+        GetScheduleControl().SetLoco(0)
         GetScheduleControl().Margin = New System.Windows.Forms.Padding(0)
         GetScheduleControl().Name = StringDecoder.DecodeString(2001819344)
-        GetScheduleControl().SetMonth(22)
+        GetScheduleControl().SetSlot(22)
         GetScheduleControl().Size = New System.Drawing.Size(202, 308)
         GetScheduleControl().TabIndex = 0
 

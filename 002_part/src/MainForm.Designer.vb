@@ -491,10 +491,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGlokdirect1.CausesValidation = False
         Me.bHGlokdirect1.Location = New System.Drawing.Point(1010, 0)
-        Me.bHGlokdirect1.SetSelectedDay(0)
+        Me.bHGlokdirect1.SetLoco(0)
         Me.bHGlokdirect1.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGlokdirect1.Name = "bHGlokdirect1"
-        Me.bHGlokdirect1.SetMonth(12)
+        Me.bHGlokdirect1.SetSlot(12)
         Me.bHGlokdirect1.Size = New System.Drawing.Size(202, 308)
         Me.bHGlokdirect1.TabIndex = 6
         '
@@ -502,10 +502,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokdirect2.CausesValidation = False
         Me.bHGLokdirect2.Location = New System.Drawing.Point(808, 0)
-        Me.bHGLokdirect2.SetSelectedDay(0)
+        Me.bHGLokdirect2.SetLoco(0)
         Me.bHGLokdirect2.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokdirect2.Name = "bHGLokdirect2"
-        Me.bHGLokdirect2.SetMonth(11)
+        Me.bHGLokdirect2.SetSlot(11)
         Me.bHGLokdirect2.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokdirect2.TabIndex = 5
         '
@@ -513,10 +513,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokdirect3.CausesValidation = False
         Me.bHGLokdirect3.Location = New System.Drawing.Point(606, 0)
-        Me.bHGLokdirect3.SetSelectedDay(0)
+        Me.bHGLokdirect3.SetLoco(0)
         Me.bHGLokdirect3.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokdirect3.Name = "bHGLokdirect3"
-        Me.bHGLokdirect3.SetMonth(10)
+        Me.bHGLokdirect3.SetSlot(10)
         Me.bHGLokdirect3.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokdirect3.TabIndex = 4
         '
@@ -524,10 +524,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokdirect4.CausesValidation = False
         Me.bHGLokdirect4.Location = New System.Drawing.Point(404, 0)
-        Me.bHGLokdirect4.SetSelectedDay(0)
+        Me.bHGLokdirect4.SetLoco(0)
         Me.bHGLokdirect4.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokdirect4.Name = "bHGLokdirect4"
-        Me.bHGLokdirect4.SetMonth(9)
+        Me.bHGLokdirect4.SetSlot(9)
         Me.bHGLokdirect4.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokdirect4.TabIndex = 3
         '
@@ -535,10 +535,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokdirect5.CausesValidation = False
         Me.bHGLokdirect5.Location = New System.Drawing.Point(202, -1)
-        Me.bHGLokdirect5.SetSelectedDay(0)
+        Me.bHGLokdirect5.SetLoco(0)
         Me.bHGLokdirect5.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokdirect5.Name = "bHGLokdirect5"
-        Me.bHGLokdirect5.SetMonth(8)
+        Me.bHGLokdirect5.SetSlot(8)
         Me.bHGLokdirect5.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokdirect5.TabIndex = 2
         '
@@ -546,10 +546,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokdirect6.CausesValidation = False
         Me.bHGLokdirect6.Location = New System.Drawing.Point(0, 0)
-        Me.bHGLokdirect6.SetSelectedDay(0)
+        Me.bHGLokdirect6.SetLoco(0)
         Me.bHGLokdirect6.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokdirect6.Name = "bHGLokdirect6"
-        Me.bHGLokdirect6.SetMonth(7)
+        Me.bHGLokdirect6.SetSlot(7)
         Me.bHGLokdirect6.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokdirect6.TabIndex = 0
         '
@@ -598,10 +598,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokFunk1.CausesValidation = False
         Me.bHGLokFunk1.Location = New System.Drawing.Point(1010, 0)
-        Me.bHGLokFunk1.SetSelectedDay(0)
+        Me.bHGLokFunk1.SetLoco(0)
         Me.bHGLokFunk1.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokFunk1.Name = "bHGLokFunk1"
-        Me.bHGLokFunk1.SetMonth(6)
+        Me.bHGLokFunk1.SetSlot(6)
         Me.bHGLokFunk1.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokFunk1.TabIndex = 5
         '
@@ -609,10 +609,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokFunk2.CausesValidation = False
         Me.bHGLokFunk2.Location = New System.Drawing.Point(808, 0)
-        Me.bHGLokFunk2.SetSelectedDay(0)
+        Me.bHGLokFunk2.SetLoco(0)
         Me.bHGLokFunk2.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokFunk2.Name = "bHGLokFunk2"
-        Me.bHGLokFunk2.SetMonth(5)
+        Me.bHGLokFunk2.SetSlot(5)
         Me.bHGLokFunk2.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokFunk2.TabIndex = 4
         '
@@ -620,10 +620,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokFunk3.CausesValidation = False
         Me.bHGLokFunk3.Location = New System.Drawing.Point(606, 0)
-        Me.bHGLokFunk3.SetSelectedDay(0)
+        Me.bHGLokFunk3.SetLoco(0)
         Me.bHGLokFunk3.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokFunk3.Name = "bHGLokFunk3"
-        Me.bHGLokFunk3.SetMonth(4)
+        Me.bHGLokFunk3.SetSlot(4)
         Me.bHGLokFunk3.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokFunk3.TabIndex = 3
         '
@@ -631,10 +631,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokFunk4.CausesValidation = False
         Me.bHGLokFunk4.Location = New System.Drawing.Point(404, 0)
-        Me.bHGLokFunk4.SetSelectedDay(0)
+        Me.bHGLokFunk4.SetLoco(0)
         Me.bHGLokFunk4.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokFunk4.Name = "bHGLokFunk4"
-        Me.bHGLokFunk4.SetMonth(3)
+        Me.bHGLokFunk4.SetSlot(3)
         Me.bHGLokFunk4.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokFunk4.TabIndex = 2
         '
@@ -642,10 +642,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.bHGLokFunk5.CausesValidation = False
         Me.bHGLokFunk5.Location = New System.Drawing.Point(202, 0)
-        Me.bHGLokFunk5.SetSelectedDay(0)
+        Me.bHGLokFunk5.SetLoco(0)
         Me.bHGLokFunk5.Margin = New System.Windows.Forms.Padding(0)
         Me.bHGLokFunk5.Name = "bHGLokFunk5"
-        Me.bHGLokFunk5.SetMonth(2)
+        Me.bHGLokFunk5.SetSlot(2)
         Me.bHGLokFunk5.Size = New System.Drawing.Size(202, 308)
         Me.bHGLokFunk5.TabIndex = 1
         '
@@ -653,10 +653,10 @@ Partial Friend NotInheritable Class MainForm
         '
         Me.DetailsPane.CausesValidation = False
         Me.DetailsPane.Location = New System.Drawing.Point(0, 0)
-        Me.DetailsPane.SetSelectedDay(0)
+        Me.DetailsPane.SetLoco(0)
         Me.DetailsPane.Margin = New System.Windows.Forms.Padding(0)
         Me.DetailsPane.Name = "DetailsPane"
-        Me.DetailsPane.SetMonth(1)
+        Me.DetailsPane.SetSlot(1)
         Me.DetailsPane.Size = New System.Drawing.Size(202, 308)
         Me.DetailsPane.TabIndex = 0
         '

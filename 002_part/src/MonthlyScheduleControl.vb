@@ -1,6 +1,6 @@
 ''' <summary>
-''' One loco panel. SetMonth gives its slot (1 to 12 in the main window, matching LocoNo1-12; 21
-''' and 22 in the central view and the loco editor), SetSelectedDay the loco number it shows, which
+''' One loco panel. SetSlot gives its slot (1 to 12 in the main window, matching LocoNo1-12; 21
+''' and 22 in the central view and the loco editor), SetLoco the loco number it shows, which
 ''' the number box at its top also sets. The number of a slot 1 to 12 is kept in the store's
 ''' category value of that slot, so the panel also follows LocoNumberPersister. It shows the
 ''' store's record of the loco (number, name and speed) and drives it through its CounterChannel:
@@ -48,7 +48,7 @@ Friend NotInheritable Class MonthlyScheduleControl
         Controls.Add(LocoBox)
     End Sub
 
-    Public Sub SetMonth(ByVal slot As Integer)
+    Public Sub SetSlot(ByVal slot As Integer)
         _slot = slot
         ' Only slots 1 to 12 have a category value in the store.
         If slot >= 1 AndAlso slot <= 12 Then
@@ -57,7 +57,7 @@ Friend NotInheritable Class MonthlyScheduleControl
         ShowLoco(_loco)
     End Sub
 
-    Public Sub SetSelectedDay(ByVal loco As Integer)
+    Public Sub SetLoco(ByVal loco As Integer)
         ShowLoco(loco)
         RMX.SetCategoryValue(_slot, loco)
     End Sub
@@ -97,7 +97,7 @@ Friend NotInheritable Class MonthlyScheduleControl
 
     Private Sub OnLocoBoxChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LocoBox.ValueChanged
         If Not _showing AndAlso CInt(LocoBox.Value) <> _loco Then
-            SetSelectedDay(CInt(LocoBox.Value))
+            SetLoco(CInt(LocoBox.Value))
         End If
     End Sub
 
