@@ -6,25 +6,25 @@ Partial Friend NotInheritable Class MainForm
 #Region "Methods"
 
     '=============================================================
-    ' SetCompactLayout
+    ' ToggleCompactLayout
     '=============================================================
     ' Toggles the layout of the top header between its expanded
     ' and its compact form
     '-------------------------------------------------------------
-    Private Function SetCompactLayout(ByVal firstClick As Boolean) As Boolean
+    Private Function ToggleCompactLayout(ByVal compact As Boolean) As Boolean
 
-        If firstClick Then
+        If compact Then
             ' Panel1 is fixed in both layouts, so resizing the window changes only the other panel
             ' and the splitter distance set here stays put.
             GetSystemSplitContainer().FixedPanel = Windows.Forms.FixedPanel.Panel1
             ' The expanded form puts back the splitter distance and header height kept in
-            ' _loadStep and _retryCount; the compact form below uses a fixed distance of 44
+            ' _expandedSplitterDistance and _expandedHeaderHeight; the compact form below uses a fixed distance of 44
             ' instead.
-            GetSystemSplitContainer().SplitterDistance = _loadStep
+            GetSystemSplitContainer().SplitterDistance = _expandedSplitterDistance
             GetTopHeader().ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Inherit
             GetTopHeader().Orientation = VisualOrientation.Top
             GetTopHeader().AutoSize = True
-            GetTopHeader().Height = _retryCount
+            GetTopHeader().Height = _expandedHeaderHeight
             GetTopHeader().StateNormal.Border.DrawBorders = PaletteDrawBorders.Top Or PaletteDrawBorders.Left Or PaletteDrawBorders.Right
 
         Else
@@ -41,7 +41,7 @@ Partial Friend NotInheritable Class MainForm
         End If
         ' Returns the opposite of its argument, so the caller can pass the result back in on the
         ' next click and alternate between the two layouts.
-        Return (Not firstClick)
+        Return (Not compact)
     End Function
 #End Region
 

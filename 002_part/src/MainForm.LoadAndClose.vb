@@ -83,8 +83,8 @@ Partial Friend NotInheritable Class MainForm
         ' unless the licence is Demo.
         Text = String.Format(StringDecoder.DecodeString(2001855698), CStr(My.Application.Info.Version.Major), CStr(My.Application.Info.Version.Minor), titleSuffix)
         ' Both values are read before the panel visibility below is applied.
-        _loadStep = GetMainSplitContainer.SplitterDistance
-        _retryCount = GetTopHeader.Height
+        _expandedSplitterDistance = GetMainSplitContainer.SplitterDistance
+        _expandedHeaderHeight = GetTopHeader.Height
         GetSettingsItems.Visible = My.Settings.CentralHeaderVisible
         GetListHeaderGroup.Visible = My.Settings.MonitorVisible
         GetBottomHeaderGroup.Visible = My.Settings.SwitchboardVisible
@@ -176,10 +176,10 @@ Partial Friend NotInheritable Class MainForm
         My.Settings.Save()
     End Sub
 
-    Private Sub OnLayoutTimerTick(sender As Object, e As EventArgs) Handles ActionButtonSpec.Click
-        ' The returned value is kept and passed back in on the next tick, so each tick works from
+    Private Sub OnCollapseButtonClick(sender As Object, e As EventArgs) Handles ActionButtonSpec.Click
+        ' The returned value is kept and passed back in on the next click, so each click works from
         ' the previous result.
-        _isBusy = SetCompactLayout(_isBusy)
+        _isCompact = ToggleCompactLayout(_isCompact)
     End Sub
 
     Private Sub OnOutlookBarSelectionChanged(sender As Object, e As EventArgs) Handles OutlookBar.SelectedButtonChanged

@@ -150,12 +150,12 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Friend WithEvents CU As DeviceModule.PortSettings = New DeviceModule.PortSettings()
     ''' <summary>
-    ''' _loadStep and _retryCount have no initializer and start at 0. _isBusy is set to False
+    ''' _expandedSplitterDistance and _expandedHeaderHeight have no initializer and start at 0. _isCompact is set to False
     ''' explicitly, which is the same as its default.
     ''' </summary>
-    Private _loadStep As Integer
-    Private _retryCount As Integer
-    Private _isBusy As Boolean = False
+    Private _expandedSplitterDistance As Integer
+    Private _expandedHeaderHeight As Integer
+    Private _isCompact As Boolean = False
 
     ''' <summary>
     ''' Every control field above stays Nothing until InitializeComponent returns, so nothing in
