@@ -56,62 +56,62 @@ Partial Friend NotInheritable Class MainForm
 
 
     '=============================================================
-    ' ApplyPaletteMode
+    ' Apply...Palette
     '=============================================================
 
     '*************************************************************
     '  Sets the global palette mode and stores it in the settings
     '*************************************************************
-    Private Sub ApplyPaletteMode5(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
+    Private Sub ApplyOffice2010BluePalette(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
         ' The setting is read back from the manager, so it stores the mode the manager actually
-        ' holds. Every ApplyPaletteMode handler follows this same pattern.
+        ' holds. Every palette handler follows this same pattern.
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
+    Private Sub ApplyOffice2010SilverPalette(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
+    Private Sub ApplyOffice2010BlackPalette(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
+    Private Sub ApplyOffice2007BluePalette(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs) Handles FindMenuItem.Click
+    Private Sub ApplyOffice2007SilverPalette(sender As Object, e As EventArgs) Handles FindMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
+    Private Sub ApplyOffice2007BlackPalette(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
+    Private Sub ApplyOffice2003Palette(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
+    Private Sub ApplySystemPalette(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs) Handles CutMenuItem.Click
+    Private Sub ApplySparkleBluePalette(sender As Object, e As EventArgs) Handles CutMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleBlue
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
+    Private Sub ApplySparkleOrangePalette(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleOrange
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
+    Private Sub ApplySparklePurplePalette(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparklePurple
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
