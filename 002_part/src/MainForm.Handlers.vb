@@ -117,13 +117,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ToggleTabPanelVisibility
+    ' ToggleCentralHeaderVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the settings items and selects the tab
     '*************************************************************
-    Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
+    Private Sub ToggleCentralHeaderVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
         Dim showing As Boolean = GetGridLinesMenuItem().Checked
         My.Settings.CentralHeaderVisible = showing
         GetSettingsItems().Visible = showing
@@ -138,13 +138,13 @@ Partial Friend NotInheritable Class MainForm
 
 
     '=============================================================
-    ' ToggleFirstPanelVisibility
+    ' ToggleMonitorVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the list panel
     '*************************************************************
-    Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
+    Private Sub ToggleMonitorVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
         ' while the item is checked. The setting is written first: the panel's binding to it only
         ' starts once the panel is created, and then takes the setting's value.
@@ -153,37 +153,37 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ToggleSecondPanelVisibility
+    ' ToggleSwitchboardVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the bottom panel
     '*************************************************************
-    Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
+    Private Sub ToggleSwitchboardVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
         My.Settings.SwitchboardVisible = GetShowToolbarMenuItem().Checked
         GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
     End Sub
 
     '=============================================================
-    ' ToggleThirdPanelVisibility
+    ' ToggleLocoboardVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the third panel
     '*************************************************************
-    Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
+    Private Sub ToggleLocoboardVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
         My.Settings.LocoboardVisible = GetLastMenuItem().Checked
         GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
     End Sub
 
     '=============================================================
-    ' ToggleFourthPanelVisibility
+    ' ToggleLocoboard2Visibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the fourth panel
     '*************************************************************
-    Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
+    Private Sub ToggleLocoboard2Visibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
         My.Settings.Locoboard2Visible = GetFourthPanelMenuItem().Checked
         GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
     End Sub
@@ -205,13 +205,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogOne
+    ' ShowVirtualCentralSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogOne(sender As Object, e As EventArgs) Handles ZoomOutMenuItem.Click
+    Private Sub ShowVirtualCentralSettings(sender As Object, e As EventArgs) Handles ZoomOutMenuItem.Click
         Dim AlertForm As New VrmxSettingsForm
         ' Manual start position is needed for DesktopLocation to take effect; the mouse position
         ' is in screen coordinates, so the dialog opens at the pointer.
@@ -224,13 +224,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogTwo
+    ' ShowCentralSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogTwo(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click
+    Private Sub ShowCentralSettings(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click
         Dim AlertForm As New PositionedSettingsDialog
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -239,13 +239,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogThree
+    ' ShowVirtualSxSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogThree(sender As Object, e As EventArgs) Handles ZoomResetMenuItem.Click
+    Private Sub ShowVirtualSxSettings(sender As Object, e As EventArgs) Handles ZoomResetMenuItem.Click
         Dim AlertForm As New VsxSettingsForm
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -486,7 +486,7 @@ Partial Friend NotInheritable Class MainForm
         Alert.Dispose()
     End Sub
 
-    Private Sub ShowPointerDialogFour(sender As Object, e As EventArgs) Handles ZoomInMenuItem.Click
+    Private Sub ShowSxSettings(sender As Object, e As EventArgs) Handles ZoomInMenuItem.Click
         Dim AboutForm As New HsxSettingsForm
         AboutForm.StartPosition = FormStartPosition.Manual
         AboutForm.DesktopLocation = Windows.Forms.Control.MousePosition
