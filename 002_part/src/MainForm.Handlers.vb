@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region "Button Clicks"
-    Private Sub OnCloseButtonClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
+    Private Sub OnExitClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         Me.Close()
     End Sub
 
@@ -372,13 +372,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' OnToggleButtonClick
+    ' OnPowerButtonClick
     '=============================================================
 
     '*************************************************************
     '  Toggles the active state of the controller
     '*************************************************************
-    Private Sub OnToggleButtonClick(sender As Object, e As EventArgs) Handles tsmiStop.Click
+    Private Sub OnPowerButtonClick(sender As Object, e As EventArgs) Handles tsmiStop.Click
         Try
             ' Flips the controller between active and inactive; any error is swallowed and leaves
             ' the state as it was.
@@ -398,7 +398,7 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnStatusButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
+    Private Sub OnConnectButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
         ' Connects when the system is off and disconnects when it is on. The button text and image
         ' change only when RefreshStatusPanel runs.
         If Not GetLocoManager().GetConnectedFlag() Then
@@ -425,7 +425,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
+    Private Sub ShowDatabaseManager(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
         Dim AboutForm As New MainDialog
         AboutForm.ShowDialog()
         AboutForm.Dispose()
@@ -467,7 +467,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
+    Private Sub OnDebugModeCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
         ' Mirrors the check box into the shared flag on every change.
         AppState._isEnabled = GetSaveCheckBox().Checked
     End Sub
@@ -480,7 +480,7 @@ Partial Friend NotInheritable Class MainForm
         Alert.Show()
     End Sub
 
-    Private Sub ShowConfirmDialog(sender As Object, e As EventArgs) Handles ChangeMobilePCtoDisplayToolbar.Click
+    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs) Handles ChangeMobilePCtoDisplayToolbar.Click
         Dim Alert = New SimpleDialog
         Alert.ShowDialog()
         Alert.Dispose()
@@ -584,13 +584,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' OnLaunchExternalClick
+    ' OnRemoteMaintenanceClick
     '=============================================================
 
     '*************************************************************
-    '  Opens the Application Folder on the PC
+    '  Starts the remote-maintenance program
     '*************************************************************
-    Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
+    Private Sub OnRemoteMaintenanceClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
         Try
             ' A failure to start the process is written to the log and not shown to the user.
             Shell(My.Application.Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)

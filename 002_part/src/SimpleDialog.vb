@@ -1,5 +1,5 @@
 ''' <summary>
-''' The dialog MainForm's ShowConfirmDialog opens and closes again; its caller uses only Form
+''' The dialog MainForm's ShowSimpleDialog opens and closes again; its caller uses only Form
 ''' members.
 ''' </summary>
 Friend NotInheritable Class SimpleDialog
