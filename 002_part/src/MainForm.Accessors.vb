@@ -146,20 +146,20 @@ Partial Friend NotInheritable Class MainForm
     ''' The store's flag and counter handlers; each refreshes the part of the window that follows
     ''' that value. Added at load and removed at closing with the same methods.
     ''' </summary>
-    Private Sub ForwardRefreshStatusPanel(ByRef value As Boolean)
-        RefreshStatusPanelSafe()
+    Private Sub ForwardRefreshConnectButton(ByRef value As Boolean)
+        RefreshConnectButtonSafe()
     End Sub
-    Private Sub ForwardUpdateFirstButton(ByRef value As Boolean)
-        UpdateFirstButtonSafe()
+    Private Sub ForwardUpdateVirtualCentralSettingsItem(ByRef value As Boolean)
+        UpdateVirtualCentralSettingsItemSafe()
     End Sub
-    Private Sub ForwardUpdateSecondButton(ByRef value As Boolean)
-        UpdateSecondButtonSafe()
+    Private Sub ForwardUpdateVirtualSxSettingsItem(ByRef value As Boolean)
+        UpdateVirtualSxSettingsItemSafe()
     End Sub
-    Private Sub ForwardUpdateThirdButton(ByRef value As Boolean)
-        UpdateThirdButtonSafe()
+    Private Sub ForwardUpdateSxSettingsItem(ByRef value As Boolean)
+        UpdateSxSettingsItemSafe()
     End Sub
-    Private Sub ForwardRefreshToggleButton(ByRef value As Integer)
-        RefreshToggleButtonSafe()
+    Private Sub ForwardRefreshPowerButton(ByRef value As Integer)
+        RefreshPowerButtonSafe()
     End Sub
 
 End Class

@@ -258,60 +258,60 @@ Partial Friend NotInheritable Class MainForm
     '   Status updates. They invoke the update code in the UI thread
     '   when they are called from another thread.
     '----------------------------------------------------------------------------
-    Private Sub RefreshStatusPanelSafe()
+    Private Sub RefreshConnectButtonSafe()
         ' Any exception here or in the update is swallowed, so the buttons keep whatever state
         ' they had.
         Try
             ' Marshals to the UI thread only while the form is visible; otherwise it runs in
             ' place. Invoke waits until the UI thread has run the update.
             If Me.Visible AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf RefreshStatusPanel))
+                Me.Invoke(New MethodInvoker(AddressOf RefreshConnectButton))
                 Return
             End If
-            RefreshStatusPanel()
+            RefreshConnectButton()
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub UpdateFirstButtonSafe()
+    Private Sub UpdateVirtualCentralSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateFirstButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateVirtualCentralSettingsItem))
         Else
-            UpdateFirstButtonEnabled()
+            UpdateVirtualCentralSettingsItem()
         End If
     End Sub
 
-    Private Sub UpdateSecondButtonSafe()
+    Private Sub UpdateVirtualSxSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateSecondButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateVirtualSxSettingsItem))
         Else
-            UpdateSecondButtonEnabled()
+            UpdateVirtualSxSettingsItem()
         End If
     End Sub
 
-    Private Sub UpdateThirdButtonSafe()
+    Private Sub UpdateSxSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateThirdButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateSxSettingsItem))
         Else
-            UpdateThirdButtonEnabled()
+            UpdateSxSettingsItem()
         End If
     End Sub
 
-    Private Sub RefreshStatusPanel()
+    Private Sub RefreshConnectButton()
         Try
-            ' When the system is on, the toggle button text and image are refreshed too. An
+            ' When the system is on, the power button text and image are refreshed too. An
             ' exception at any step skips the enable updates after it.
             If GetLocoManager().GetConnectedFlag() Then
                 GetStatusButton().Text = StringDecoder.DecodeString(2001826586)
                 GetStatusButton().Image = ImageResources.GetBitmap04()
-                RefreshToggleButton()
+                RefreshPowerButton()
             Else
                 GetStatusButton().Text = StringDecoder.DecodeString(2001820133)
                 GetStatusButton().Image = ImageResources.GetBitmap06()
             End If
 
-            ' The toggle button works only while the system is on. The zoom, import, logo and full
+            ' The power button works only while the system is on. The zoom, import, logo and full
             ' screen items work only while it is off.
             GetToggleButton().Enabled = GetLocoManager().GetConnectedFlag()
             GetZoomMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
@@ -324,40 +324,40 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub UpdateFirstButtonEnabled()
+    Private Sub UpdateVirtualCentralSettingsItem()
         GetZoomOutMenuItem().Enabled = Not GetLocoManager().GetBusyFlag()
     End Sub
 
-    Private Sub UpdateSecondButtonEnabled()
+    Private Sub UpdateVirtualSxSettingsItem()
         GetZoomResetMenuItem().Enabled = Not GetLocoManager().GetReadyFlag()
     End Sub
 
-    Private Sub UpdateThirdButtonEnabled()
+    Private Sub UpdateSxSettingsItem()
         GetZoomInMenuItem().Enabled = Not GetLocoManager().GetErrorFlag()
     End Sub
 
-    Private Sub RefreshToggleButtonSafe()
+    Private Sub RefreshPowerButtonSafe()
         Try
             ' Unlike the other wrappers, this one marshals whenever it is called from another
             ' thread, whether the form is visible or not.
             If Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf RefreshToggleButton))
+                Me.Invoke(New MethodInvoker(AddressOf RefreshPowerButton))
                 Return
             End If
-            RefreshToggleButton()
+            RefreshPowerButton()
         Catch ex As Exception
 
         End Try
     End Sub
 
     '=============================================================
-    ' RefreshToggleButton
+    ' RefreshPowerButton
     '=============================================================
 
     '*************************************************************
-    '  Updates the state of the toggle button
+    '  Updates the state of the power button
     '*************************************************************
-    Private Sub RefreshToggleButton()
+    Private Sub RefreshPowerButton()
         Try
             If GetController().IsActive() Then
                 GetToggleButton().Image = ImageResources.GetBitmap04()
@@ -400,7 +400,7 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OnConnectButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
         ' Connects when the system is off and disconnects when it is on. The button text and image
-        ' change only when RefreshStatusPanel runs.
+        ' change only when RefreshConnectButton runs.
         If Not GetLocoManager().GetConnectedFlag() Then
             GetController().Connect(0)
         Else

@@ -64,11 +64,11 @@ Partial Friend NotInheritable Class MainForm
         End If
         ' These subscriptions are made on the shared Commands type rather than on an instance, so
         ' each one needs a matching removal when the form closes.
-        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.AddDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.AddConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
-        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
+        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshConnectButton))
+        DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))
+        DeviceModule.Commands.AddDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateVirtualCentralSettingsItem))
+        DeviceModule.Commands.AddConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateVirtualSxSettingsItem))
+        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.AddRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
     End Sub
 
@@ -101,9 +101,9 @@ Partial Friend NotInheritable Class MainForm
         GetContentHeaderGroup.ValuesPrimary.Heading = GetOutlookBar.SelectedButton.ToString()
         ' The status and button state is drawn once here, because the device event subscriptions
         ' in OnMainFormLoad are only made after this method returns.
-        RefreshStatusPanelSafe()
-        UpdateFirstButtonSafe()
-        UpdateSecondButtonSafe()
+        RefreshConnectButtonSafe()
+        UpdateVirtualCentralSettingsItemSafe()
+        UpdateVirtualSxSettingsItemSafe()
         HideControlsOutsideBounds(GetLowerPanel)
         HideControlsOutsideBounds(GetFooterPanel)
         HideControlsOutsideBounds(kryptonPanelLoco)
@@ -130,12 +130,12 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
+        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
-        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
+        DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshConnectButton))
+        DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))
+        DeviceModule.Commands.RemoveDisconnected(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateVirtualCentralSettingsItem))
+        DeviceModule.Commands.RemoveConnected(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateVirtualSxSettingsItem))
         ' Settings are saved only after the device handlers are removed.
         Call New AppState.LocoNumberPersister().SaveLocoNumbers()
         SaveSettingsOnClose()
