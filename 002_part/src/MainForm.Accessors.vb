@@ -3,9 +3,6 @@ Partial Friend NotInheritable Class MainForm
     ''' <summary>
     ''' The controls the layout, view and status code works on, as InitializeComponent creates them.
     ''' </summary>
-    Private Function GetMainSplitContainer() As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-        Return SplitContainer
-    End Function
     Private Function GetSystemSplitContainer() As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
         Return SplitContainer
     End Function
@@ -24,13 +21,7 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetContentTabControl() As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
         Return SecondNavigatorTabs
     End Function
-    Private Function GetFunctionTabs() As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
-        Return SecondNavigatorTabs
-    End Function
     Private Function GetContentHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-        Return LBGroup
-    End Function
-    Private Function GetKeyHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return LBGroup
     End Function
     Private Function GetListHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
@@ -42,10 +33,7 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetLocoboardHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return SideHeaderGroup
     End Function
-    Private Function GetThirdHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-        Return SideHeaderGroup
-    End Function
-    Private Function GetFourthHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetLocoboard2HeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return kpnl_LoGDirect
     End Function
     Private Function GetLowerPanel() As ComponentFactory.Krypton.Toolkit.KryptonPanel
@@ -99,13 +87,13 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetLastMenuItem() As ToolStripMenuItem
         Return LastMenuItem
     End Function
-    Private Function GetFourthPanelMenuItem() As ToolStripMenuItem
+    Private Function GetLocoboard2MenuItem() As ToolStripMenuItem
         Return Locoboard2MenuItem
     End Function
     Private Function GetAlphaSortMenuItem() As ToolStripMenuItem
         Return mmiLocoAlpha
     End Function
-    Private Function GetSaveCheckBox() As ToolStripMenuItem
+    Private Function GetDebugModeMenuItem() As ToolStripMenuItem
         Return mmiLogTimespanOnOff
     End Function
     Private Function GetZoomMenuItem() As ToolStripMenuItem
@@ -123,16 +111,16 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetImportMenuItem() As ToolStripMenuItem
         Return ImportMenuItem
     End Function
-    Private Function GetLogoMenuItem() As ToolStripMenuItem
+    Private Function GetOptionsMenuItem() As ToolStripMenuItem
         Return PrintMenuItem
     End Function
-    Private Function GetFullScreenMenuItem() As ToolStripMenuItem
+    Private Function GetPreferencesMenuItem() As ToolStripMenuItem
         Return tstStopAll
     End Function
-    Private Function GetToggleButton() As ToolStripButton
+    Private Function GetPowerButton() As ToolStripButton
         Return tsmiStop
     End Function
-    Private Function GetStatusButton() As ToolStripButton
+    Private Function GetConnectButton() As ToolStripButton
         Return MachineStop
     End Function
     Private Function GetLocoManager() As DeviceModule.Commands

@@ -173,7 +173,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ToggleLocoboardVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
         My.Settings.LocoboardVisible = GetLastMenuItem().Checked
-        GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
+        GetLocoboardHeaderGroup().Visible = GetLastMenuItem().Checked
     End Sub
 
     '=============================================================
@@ -184,8 +184,8 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the fourth panel
     '*************************************************************
     Private Sub ToggleLocoboard2Visibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
-        My.Settings.Locoboard2Visible = GetFourthPanelMenuItem().Checked
-        GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
+        My.Settings.Locoboard2Visible = GetLocoboard2MenuItem().Checked
+        GetLocoboard2HeaderGroup().Visible = GetLocoboard2MenuItem().Checked
     End Sub
 
     '=============================================================
@@ -303,21 +303,21 @@ Partial Friend NotInheritable Class MainForm
             ' When the system is on, the power button text and image are refreshed too. An
             ' exception at any step skips the enable updates after it.
             If GetLocoManager().GetConnectedFlag() Then
-                GetStatusButton().Text = StringDecoder.DecodeString(2001826586)
-                GetStatusButton().Image = ImageResources.GetBitmap04()
+                GetConnectButton().Text = StringDecoder.DecodeString(2001826586)
+                GetConnectButton().Image = ImageResources.GetBitmap04()
                 RefreshPowerButton()
             Else
-                GetStatusButton().Text = StringDecoder.DecodeString(2001820133)
-                GetStatusButton().Image = ImageResources.GetBitmap06()
+                GetConnectButton().Text = StringDecoder.DecodeString(2001820133)
+                GetConnectButton().Image = ImageResources.GetBitmap06()
             End If
 
-            ' The power button works only while the system is on. The zoom, import, logo and full
-            ' screen items work only while it is off.
-            GetToggleButton().Enabled = GetLocoManager().GetConnectedFlag()
+            ' The power button works only while the system is on. The zoom, import, options and
+            ' preferences items work only while it is off.
+            GetPowerButton().Enabled = GetLocoManager().GetConnectedFlag()
             GetZoomMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
             GetImportMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
-            GetLogoMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
-            GetFullScreenMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetOptionsMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetPreferencesMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
         Catch ex As Exception
 
         End Try
@@ -360,11 +360,11 @@ Partial Friend NotInheritable Class MainForm
     Private Sub RefreshPowerButton()
         Try
             If GetController().IsActive() Then
-                GetToggleButton().Image = ImageResources.GetBitmap04()
-                GetToggleButton().Text = StringDecoder.DecodeString(2001820367)
+                GetPowerButton().Image = ImageResources.GetBitmap04()
+                GetPowerButton().Text = StringDecoder.DecodeString(2001820367)
             Else
-                GetToggleButton().Image = ImageResources.GetBitmap08()
-                GetToggleButton().Text = StringDecoder.DecodeString(2001819690)
+                GetPowerButton().Image = ImageResources.GetBitmap08()
+                GetPowerButton().Text = StringDecoder.DecodeString(2001819690)
             End If
         Catch ex As Exception
 
@@ -417,7 +417,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ResetStatusImage()
         Try
-            GetStatusButton().Image = ImageResources.GetBitmap10()
+            GetConnectButton().Image = ImageResources.GetBitmap10()
 
         Catch ex As Exception
 
@@ -469,7 +469,7 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OnDebugModeCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
         ' Mirrors the check box into the shared flag on every change.
-        AppState._isEnabled = GetSaveCheckBox().Checked
+        AppState._isEnabled = GetDebugModeMenuItem().Checked
     End Sub
 
     Private Sub ShowTopMostNotice(sender As Object, e As EventArgs) Handles ChangeTimeSpanToolStripMenuItem.Click
@@ -528,30 +528,30 @@ Partial Friend NotInheritable Class MainForm
                 ' index. The two sets must keep the same order, and each needs at least four
                 ' entries for F1 to F4.
                 GetOutlookBar().Buttons(0).Selected = True
-                GetFunctionTabs().SelectedIndex = 0
+                GetContentTabControl().SelectedIndex = 0
                 ' The heading is taken from the button just selected, so it always matches the
                 ' chosen tab.
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(0).ToString
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(0).ToString
 
 
             Case Keys.F2
 
                 GetOutlookBar().Buttons(1).Selected = True
-                GetFunctionTabs().SelectedIndex = 1
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(1).ToString
+                GetContentTabControl().SelectedIndex = 1
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(1).ToString
 
 
             Case Keys.F3
 
                 GetOutlookBar().Buttons(2).Selected = True
-                GetFunctionTabs().SelectedIndex = 2
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(2).ToString
+                GetContentTabControl().SelectedIndex = 2
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(2).ToString
 
 
             Case Keys.F4
                 GetOutlookBar().Buttons(3).Selected = True
-                GetFunctionTabs().SelectedIndex = 3
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(3).ToString
+                GetContentTabControl().SelectedIndex = 3
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(3).ToString
 
 
         End Select

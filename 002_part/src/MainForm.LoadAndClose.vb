@@ -83,7 +83,7 @@ Partial Friend NotInheritable Class MainForm
         ' unless the licence is Demo.
         Text = String.Format(StringDecoder.DecodeString(2001855698), CStr(My.Application.Info.Version.Major), CStr(My.Application.Info.Version.Minor), titleSuffix)
         ' Both values are read before the panel visibility below is applied.
-        _expandedSplitterDistance = GetMainSplitContainer.SplitterDistance
+        _expandedSplitterDistance = GetSystemSplitContainer.SplitterDistance
         _expandedHeaderHeight = GetTopHeader.Height
         GetSettingsItems.Visible = My.Settings.CentralHeaderVisible
         GetListHeaderGroup.Visible = My.Settings.MonitorVisible
