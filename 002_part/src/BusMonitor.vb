@@ -2,12 +2,12 @@
 ''' The bus monitor: one row per number with its value and bits. On an SX bus (SetSxBus) it shows
 ''' channels SetBusAddress to 111 from the store and follows StateNotified; in RMX mode it shows the
 ''' central's loco records with name and speed and follows StatusChanged. Out of monitor mode
-''' (SetMonitorMode(False)) a click on a row picks its number: LocoRenumbered and Number_Click.
+''' (SetMonitorMode(False)) a click on a row picks its number: NumberPicked and Number_Click.
 ''' </summary>
 Friend Class BusMonitor
     Inherits UserControl
 
-    Public Event LocoRenumbered(ByVal number As Integer)
+    Public Event NumberPicked(ByVal number As Integer)
     Public Event Number_Click(ByVal number As Integer, ByVal value As Byte)
 
     Public Property AllByteTransferMode As Integer
@@ -99,7 +99,7 @@ Friend Class BusMonitor
 
     Private Sub Grid_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellClick
         If _monitorMode Then Exit Sub
-        RaiseEvent LocoRenumbered(CInt(Grid.Rows(e.RowIndex).Cells(0).Value))
+        RaiseEvent NumberPicked(CInt(Grid.Rows(e.RowIndex).Cells(0).Value))
         RaiseEvent Number_Click(CInt(Grid.Rows(e.RowIndex).Cells(0).Value), CByte(CInt(Grid.Rows(e.RowIndex).Cells(2).Value) And 255))
     End Sub
 
