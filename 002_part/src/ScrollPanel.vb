@@ -13,7 +13,7 @@ Public NotInheritable Class ScrollPanel
 
 #Region " Event Handlers "
 
-    Private Sub openRMXEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton1.Click
+    Private Sub OpenCentralSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton1.Click
         Dim frm As New PositionedSettingsDialog
         ' Manual placement keeps the location set next, so the dialog opens at the mouse cursor,
         ' in screen coordinates.
@@ -24,7 +24,7 @@ Public NotInheritable Class ScrollPanel
         frm = Nothing
     End Sub
 
-    Private Sub openLineEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
+    Private Sub OpenSxSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
         Dim frm As New HsxSettingsForm
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
@@ -32,7 +32,7 @@ Public NotInheritable Class ScrollPanel
         frm.Dispose()
     End Sub
 
-    Private Sub openEquipEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton3.Click
+    Private Sub OpenVirtualCentralSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton3.Click
         Dim frm As New VrmxSettingsForm
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
@@ -41,7 +41,7 @@ Public NotInheritable Class ScrollPanel
         frm = Nothing
     End Sub
 
-    Private Sub openPartEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
+    Private Sub OpenVirtualSxSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
         Dim frm As New VsxSettingsForm
         frm.StartPosition = FormStartPosition.Manual
         frm.DesktopLocation = MousePosition
@@ -50,7 +50,7 @@ Public NotInheritable Class ScrollPanel
         frm = Nothing
     End Sub
 
-    Private Sub openTreeEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton5.Click
+    Private Sub OpenSignalProgrammer(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton5.Click
         Dim frm As New PreferencesDialog
         Dim result As DialogResult = frm.ShowDialog()
         frm.Dispose()
@@ -60,68 +60,68 @@ Public NotInheritable Class ScrollPanel
 
 #Region " Threading "
 
-    Private Sub ThreadingUpdateUIHandleRMX()
+    Private Sub UpdateCentralAndSignalButtonsSafe()
         ' Any exception is discarded, so a failed update leaves the buttons as they were.
         Try
             ' The update is marshalled to the UI thread whenever the panel has a window, hidden or
             ' not; before that it runs on the calling thread.
             If InvokeRequired Then
-                Invoke(New MethodInvoker(AddressOf UpdateUIHandleRMX))
+                Invoke(New MethodInvoker(AddressOf UpdateCentralAndSignalButtons))
             Else
-                UpdateUIHandleRMX()
+                UpdateCentralAndSignalButtons()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ThreadingUpdateUIHandleLines()
+    Private Sub UpdateVirtualCentralButtonSafe()
         Try
             If InvokeRequired Then
-                Invoke(New MethodInvoker(AddressOf UpdateUIHandleLines))
+                Invoke(New MethodInvoker(AddressOf UpdateVirtualCentralButton))
             Else
-                UpdateUIHandleLines()
+                UpdateVirtualCentralButton()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ThreadingUpdateUIHandleEquipment()
+    Private Sub UpdateVirtualSxButtonSafe()
         Try
             If InvokeRequired Then
-                Invoke(New MethodInvoker(AddressOf UpdateUIHandleEquipment))
+                Invoke(New MethodInvoker(AddressOf UpdateVirtualSxButton))
             Else
-                UpdateUIHandleEquipment()
+                UpdateVirtualSxButton()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ThreadingUpdateUIHandleParts()
+    Private Sub UpdateSxButtonSafe()
         Try
             If InvokeRequired Then
-                Invoke(New MethodInvoker(AddressOf UpdateUIHandleParts))
+                Invoke(New MethodInvoker(AddressOf UpdateSxButton))
             Else
-                UpdateUIHandleParts()
+                UpdateSxButton()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub UpdateUIHandleRMX()
+    Private Sub UpdateCentralAndSignalButtons()
         ' Buttons 1 and 5 stay usable only while the device is not connected.
         KryptonButton1.Enabled = Not RMX.GetConnectedFlag()
         KryptonButton5.Enabled = Not RMX.GetConnectedFlag()
     End Sub
 
-    Private Sub UpdateUIHandleLines()
+    Private Sub UpdateVirtualCentralButton()
         KryptonButton3.Enabled = Not RMX.GetBusyFlag()
     End Sub
 
-    Private Sub UpdateUIHandleEquipment()
+    Private Sub UpdateVirtualSxButton()
         KryptonButton4.Enabled = Not RMX.GetReadyFlag()
     End Sub
 
-    Private Sub UpdateUIHandleParts()
+    Private Sub UpdateSxButton()
         KryptonButton2.Enabled = Not RMX.GetErrorFlag()
     End Sub
 
@@ -133,16 +133,16 @@ Public NotInheritable Class ScrollPanel
     ''' </summary>
     Private Sub ScrollPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'event handles - threading
-        DeviceModule.Commands.AddError(AddressOf ThreadingUpdateUIHandleRMX)
-        DeviceModule.Commands.AddTimedOut(AddressOf ThreadingUpdateUIHandleParts)
-        DeviceModule.Commands.AddDisconnected(AddressOf ThreadingUpdateUIHandleLines)
-        DeviceModule.Commands.AddConnected(AddressOf ThreadingUpdateUIHandleEquipment)
+        DeviceModule.Commands.AddError(AddressOf UpdateCentralAndSignalButtonsSafe)
+        DeviceModule.Commands.AddTimedOut(AddressOf UpdateSxButtonSafe)
+        DeviceModule.Commands.AddDisconnected(AddressOf UpdateVirtualCentralButtonSafe)
+        DeviceModule.Commands.AddConnected(AddressOf UpdateVirtualSxButtonSafe)
         ' The panel loads when first shown, perhaps after a connect: the buttons start from the
         ' flags as they are now.
-        UpdateUIHandleRMX()
-        UpdateUIHandleLines()
-        UpdateUIHandleEquipment()
-        UpdateUIHandleParts()
+        UpdateCentralAndSignalButtons()
+        UpdateVirtualCentralButton()
+        UpdateVirtualSxButton()
+        UpdateSxButton()
     End Sub
 
 End Class
