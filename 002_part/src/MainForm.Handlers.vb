@@ -629,7 +629,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub OnPreferencesClick(sender As Object, e As EventArgs) Handles tstStopAll.Click
         Dim iform As New PreferencesDialog
 
-        Dim dlgr As DialogResult = iform.ShowDialog()
+        iform.ShowDialog()
 
         iform.Dispose()
     End Sub

@@ -21,7 +21,6 @@ Public NotInheritable Class ScrollPanel
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
         frm.Dispose()
-        frm = Nothing
     End Sub
 
     Private Sub OpenSxSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
@@ -38,7 +37,6 @@ Public NotInheritable Class ScrollPanel
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
         frm.Dispose()
-        frm = Nothing
     End Sub
 
     Private Sub OpenVirtualSxSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
@@ -47,12 +45,11 @@ Public NotInheritable Class ScrollPanel
         frm.DesktopLocation = MousePosition
         frm.ShowDialog()
         frm.Dispose()
-        frm = Nothing
     End Sub
 
     Private Sub OpenSignalProgrammer(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonButton5.Click
         Dim frm As New PreferencesDialog
-        Dim result As DialogResult = frm.ShowDialog()
+        frm.ShowDialog()
         frm.Dispose()
     End Sub
 
