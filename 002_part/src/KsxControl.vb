@@ -1,24 +1,24 @@
 Public Class KsxControl
 	Private WithEvents RMX As DeviceModule.Commands = AppState.GetRmxStore()
-	Private _Rmx_Sps As New DeviceModule.PortSettings
+	Private _connection As New DeviceModule.PortSettings
 	Public Sub New()
 		InitializeComponent()
 	End Sub
 
-	Private Sub ds_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-		DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
-		DeviceModule.Commands.AddStarted(New DeviceModule.Commands.ResumeHandler(AddressOf ErrorAvailable))
-		DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
-		AddHandler Application.ThreadExit, AddressOf ds_Unload
+	Private Sub KsxControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+		DeviceModule.Commands.AddTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf OnSxConnectedChanged))
+		DeviceModule.Commands.AddStarted(New DeviceModule.Commands.ResumeHandler(AddressOf OnSxOpenFailed))
+		DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf OnCentralConnectedChanged))
+		AddHandler Application.ThreadExit, AddressOf KsxControl_Unload
 	End Sub
-	Private Sub ds_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
-		RemoveHandler Application.ThreadExit, AddressOf ds_Unload
-		DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf TransferAvailable))
-		DeviceModule.Commands.RemoveStarted(New DeviceModule.Commands.ResumeHandler(AddressOf ErrorAvailable))
-		DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf NewRMXData))
+	Private Sub KsxControl_Unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+		RemoveHandler Application.ThreadExit, AddressOf KsxControl_Unload
+		DeviceModule.Commands.RemoveTimedOut(New DeviceModule.Commands.ErrorChangedHandler(AddressOf OnSxConnectedChanged))
+		DeviceModule.Commands.RemoveStarted(New DeviceModule.Commands.ResumeHandler(AddressOf OnSxOpenFailed))
+		DeviceModule.Commands.RemoveError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf OnCentralConnectedChanged))
 	End Sub
 
-	Private Sub setTransferButton()
+	Private Sub ShowSxState()
 		If Not RMX.GetErrorFlag() Then
 			Me.KryptonButton4.Enabled = RMX.GetConnectedFlag()
 			Me.KryptonButton4.Text = "&Transfer"
@@ -30,45 +30,45 @@ Public Class KsxControl
 			Me.LbLed5.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.On
 		End If
 	End Sub
-	Private Sub TransferAvailable(ByRef Cancel As Boolean)
+	Private Sub OnSxConnectedChanged(ByRef Cancel As Boolean)
 		If Me.InvokeRequired Then
-			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf setTransferButton))
+			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf ShowSxState))
 		Else
-			setTransferButton()
+			ShowSxState()
 		End If
 	End Sub
 
 	Private Sub KryptonButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton4.Click
 		If Not RMX.GetErrorFlag() Then
-			_Rmx_Sps.Process(0)
+			_connection.Process(0)
 		Else
 			Me.KryptonButton4.Enabled = False
-			_Rmx_Sps.ProcessError(0)
+			_connection.ProcessError(0)
 		End If
 	End Sub
 
-	Private Sub setErrorButton()
+	Private Sub ShowSxError()
 		Me.KryptonButton4.Text = "&Error"
 		Me.KryptonButton4.Enabled = False
 		Me.LbLed5.LedColor = Color.Yellow
 		Me.LbLed5.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Blink
 	End Sub
-	Private Sub ErrorAvailable()
+	Private Sub OnSxOpenFailed()
 		If Me.InvokeRequired Then
-			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf setErrorButton))
+			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf ShowSxError))
 		Else
-			setErrorButton()
+			ShowSxError()
 		End If
 	End Sub
 
-	Private Sub setNewRmxDataButton()
+	Private Sub ShowCentralState()
 		KryptonButton4.Enabled = RMX.GetConnectedFlag()
 	End Sub
-	Private Sub NewRMXData(ByRef Cancel As Boolean)
+	Private Sub OnCentralConnectedChanged(ByRef Cancel As Boolean)
 		If Me.InvokeRequired Then
-			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf setNewRmxDataButton))
+			Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf ShowCentralState))
 		Else
-			setNewRmxDataButton()
+			ShowCentralState()
 		End If
 	End Sub
 
