@@ -4,15 +4,15 @@ Friend NotInheritable Class RemoteControlPanel
     Private WithEvents CU As New DeviceModule.PortSettings
 
 
-    Private Sub ControlCarcaza_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf MupanHandlerModoMantenimientoRMX))
-        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf MupanHandlerHabilitadorMarchaChanged))
+    Private Sub RemoteControlPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DeviceModule.Commands.AddError(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf OnCentralConnectedChanged))
+        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf OnPowerStateChanged))
         ' Applies the current connection state once, so lamps and button are right before any
         ' event arrives.
-        MupanHandlerModoMantenimientoRMX()
+        OnCentralConnectedChanged()
     End Sub
 
-    Private Sub KryptonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
+    Private Sub KryptonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton2.Click
         Try
             CU.CU_SolMarchaRMX = Not CU.CU_SolMarchaRMX
         Catch ex As Exception
@@ -20,19 +20,19 @@ Friend NotInheritable Class RemoteControlPanel
         End Try
         ' Repaints from the stored flag, so the lamps show the actual mode even if the toggle
         ' failed.
-        CambioModoOperacionRMX()
+        ShowPowerState()
     End Sub
 
-    Private Sub ActualizarModoOperacionRMX()
+    Private Sub ShowPowerStateSafe()
         If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             ' Events may come from another thread, so controls are only changed on the UI thread.
-            Invoke(New MethodInvoker(AddressOf CambioModoOperacionRMX))
+            Invoke(New MethodInvoker(AddressOf ShowPowerState))
         Else
-            CambioModoOperacionRMX()
+            ShowPowerState()
         End If
     End Sub
 
-    Private Sub CambioModoOperacionRMX()
+    Private Sub ShowPowerState()
         ' True lights the green lamp and shows AUTO; false lights the red lamp.
         If CU.CU_SolMarchaRMX Then
             LbLed2.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Off
@@ -49,18 +49,18 @@ Friend NotInheritable Class RemoteControlPanel
     ''' Matches the handler signature; the value is ignored and the connection is read again from
     ''' RMX.
     ''' </summary>
-    Private Sub MupanHandlerModoMantenimientoRMX(ByRef value As Boolean)
+    Private Sub OnCentralConnectedChanged(ByRef value As Boolean)
         If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
-            Invoke(New MethodInvoker(AddressOf MupanHandlerModoMantenimientoRMX))
+            Invoke(New MethodInvoker(AddressOf OnCentralConnectedChanged))
         Else
-            MupanHandlerModoMantenimientoRMX()
+            OnCentralConnectedChanged()
         End If
     End Sub
 
-    Private Sub MupanHandlerModoMantenimientoRMX()
+    Private Sub OnCentralConnectedChanged()
         If RMX.GetConnectedFlag() Then
             Me.KryptonButton2.Enabled = True
-            CambioModoOperacionRMX()
+            ShowPowerState()
         Else
             LbLed2.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Off
             LbLed1.State = LBSoft.IndustrialCtrls.Leds.LBLed.LedState.Off
@@ -69,8 +69,8 @@ Friend NotInheritable Class RemoteControlPanel
 
     End Sub
 
-    Private Sub MupanHandlerHabilitadorMarchaChanged(ByRef value As Integer)
-        ActualizarModoOperacionRMX()
+    Private Sub OnPowerStateChanged(ByRef value As Integer)
+        ShowPowerStateSafe()
     End Sub
 
 End Class
