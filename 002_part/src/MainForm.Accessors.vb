@@ -24,10 +24,10 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetContentHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return LBGroup
     End Function
-    Private Function GetListHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetMonitorHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return ListHeaderGroup
     End Function
-    Private Function GetBottomHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetSwitchboardHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return BottomHeaderGroup
     End Function
     Private Function GetLocoboardHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
@@ -42,7 +42,7 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetFooterPanel() As ComponentFactory.Krypton.Toolkit.KryptonPanel
         Return FooterPanel
     End Function
-    Private Function GetSettingsItems() As StatusPanelControl
+    Private Function GetCentralInfo() As StatusPanelControl
         Return SettingsItems
     End Function
     Private Function GetGroupItems() As BusMonitor
@@ -75,16 +75,16 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetNinthPage() As StatusTile
         Return NinthPage
     End Function
-    Private Function GetGridLinesMenuItem() As ToolStripMenuItem
+    Private Function GetCentralInfoMenuItem() As ToolStripMenuItem
         Return GridLinesMenuItem
     End Function
-    Private Function GetShowStatusMenuItem() As ToolStripMenuItem
+    Private Function GetMonitorMenuItem() As ToolStripMenuItem
         Return ShowStatusMenuItem
     End Function
-    Private Function GetShowToolbarMenuItem() As ToolStripMenuItem
+    Private Function GetSwitchboardMenuItem() As ToolStripMenuItem
         Return ShowToolbarMenuItem
     End Function
-    Private Function GetLastMenuItem() As ToolStripMenuItem
+    Private Function GetLocoboardMenuItem() As ToolStripMenuItem
         Return LastMenuItem
     End Function
     Private Function GetLocoboard2MenuItem() As ToolStripMenuItem

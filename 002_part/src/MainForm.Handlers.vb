@@ -124,9 +124,9 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the settings items and selects the tab
     '*************************************************************
     Private Sub ToggleCentralHeaderVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
-        Dim showing As Boolean = GetGridLinesMenuItem().Checked
+        Dim showing As Boolean = GetCentralInfoMenuItem().Checked
         My.Settings.CentralHeaderVisible = showing
-        GetSettingsItems().Visible = showing
+        GetCentralInfo().Visible = showing
         ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
         ' when they are hidden.
         If showing Then
@@ -148,8 +148,8 @@ Partial Friend NotInheritable Class MainForm
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
         ' while the item is checked. The setting is written first: the panel's binding to it only
         ' starts once the panel is created, and then takes the setting's value.
-        My.Settings.MonitorVisible = GetShowStatusMenuItem().Checked
-        GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
+        My.Settings.MonitorVisible = GetMonitorMenuItem().Checked
+        GetMonitorHeaderGroup().Visible = GetMonitorMenuItem().Checked
     End Sub
 
     '=============================================================
@@ -160,8 +160,8 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the bottom panel
     '*************************************************************
     Private Sub ToggleSwitchboardVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
-        My.Settings.SwitchboardVisible = GetShowToolbarMenuItem().Checked
-        GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
+        My.Settings.SwitchboardVisible = GetSwitchboardMenuItem().Checked
+        GetSwitchboardHeaderGroup().Visible = GetSwitchboardMenuItem().Checked
     End Sub
 
     '=============================================================
@@ -172,8 +172,8 @@ Partial Friend NotInheritable Class MainForm
     '  Shows or hides the third panel
     '*************************************************************
     Private Sub ToggleLocoboardVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
-        My.Settings.LocoboardVisible = GetLastMenuItem().Checked
-        GetLocoboardHeaderGroup().Visible = GetLastMenuItem().Checked
+        My.Settings.LocoboardVisible = GetLocoboardMenuItem().Checked
+        GetLocoboardHeaderGroup().Visible = GetLocoboardMenuItem().Checked
     End Sub
 
     '=============================================================

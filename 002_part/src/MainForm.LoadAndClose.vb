@@ -54,8 +54,8 @@ Partial Friend NotInheritable Class MainForm
         Call New AppState.LocoNumberPersister().LoadLocoNumbers()
         ApplyLoadedSettings()
         LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001855237))
-        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
-        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        GetCentralInfoMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetCentralInfo.Visible = GetCentralInfoMenuItem.Checked
         AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
         If My.Settings.SystemPanelCollapsed Then
             ' Restores the collapsed state: the simulated click folds the panel and turns the
@@ -85,13 +85,13 @@ Partial Friend NotInheritable Class MainForm
         ' Both values are read before the panel visibility below is applied.
         _expandedSplitterDistance = GetSystemSplitContainer.SplitterDistance
         _expandedHeaderHeight = GetTopHeader.Height
-        GetSettingsItems.Visible = My.Settings.CentralHeaderVisible
-        GetListHeaderGroup.Visible = My.Settings.MonitorVisible
-        GetBottomHeaderGroup.Visible = My.Settings.SwitchboardVisible
+        GetCentralInfo.Visible = My.Settings.CentralHeaderVisible
+        GetMonitorHeaderGroup.Visible = My.Settings.MonitorVisible
+        GetSwitchboardHeaderGroup.Visible = My.Settings.SwitchboardVisible
         GetLocoboardHeaderGroup.Visible = My.Settings.LocoboardVisible
         kpnl_LoGDirect.Visible = My.Settings.Locoboard2Visible
-        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
-        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        GetCentralInfoMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetCentralInfo.Visible = GetCentralInfoMenuItem.Checked
         GetGroupItems.SetRmxMode(My.Settings.MonitorRMXMode)
         ' CByte throws OverflowException if the stored bus number is outside 0 to 255.
         GetGroupItems.SetSxBus(CByte(My.Settings.MonitorSXBus))
