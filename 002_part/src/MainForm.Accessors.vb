@@ -3,9 +3,6 @@ Partial Friend NotInheritable Class MainForm
     ''' <summary>
     ''' The controls the layout, view and status code works on, as InitializeComponent creates them.
     ''' </summary>
-    Private Function GetMainSplitContainer() As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-        Return SplitContainer
-    End Function
     Private Function GetSystemSplitContainer() As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
         Return SplitContainer
     End Function
@@ -24,28 +21,19 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetContentTabControl() As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
         Return SecondNavigatorTabs
     End Function
-    Private Function GetFunctionTabs() As AC.ExtendedRenderer.Navigator.KryptonEmptyTabControl
-        Return SecondNavigatorTabs
-    End Function
     Private Function GetContentHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return LBGroup
     End Function
-    Private Function GetKeyHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-        Return LBGroup
-    End Function
-    Private Function GetListHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetMonitorHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return ListHeaderGroup
     End Function
-    Private Function GetBottomHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetSwitchboardHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return BottomHeaderGroup
     End Function
     Private Function GetLocoboardHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return SideHeaderGroup
     End Function
-    Private Function GetThirdHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-        Return SideHeaderGroup
-    End Function
-    Private Function GetFourthHeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
+    Private Function GetLocoboard2HeaderGroup() As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Return kpnl_LoGDirect
     End Function
     Private Function GetLowerPanel() As ComponentFactory.Krypton.Toolkit.KryptonPanel
@@ -54,7 +42,7 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetFooterPanel() As ComponentFactory.Krypton.Toolkit.KryptonPanel
         Return FooterPanel
     End Function
-    Private Function GetSettingsItems() As StatusPanelControl
+    Private Function GetCentralInfo() As StatusPanelControl
         Return SettingsItems
     End Function
     Private Function GetGroupItems() As BusMonitor
@@ -87,25 +75,25 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetNinthPage() As StatusTile
         Return NinthPage
     End Function
-    Private Function GetGridLinesMenuItem() As ToolStripMenuItem
+    Private Function GetCentralInfoMenuItem() As ToolStripMenuItem
         Return GridLinesMenuItem
     End Function
-    Private Function GetShowStatusMenuItem() As ToolStripMenuItem
+    Private Function GetMonitorMenuItem() As ToolStripMenuItem
         Return ShowStatusMenuItem
     End Function
-    Private Function GetShowToolbarMenuItem() As ToolStripMenuItem
+    Private Function GetSwitchboardMenuItem() As ToolStripMenuItem
         Return ShowToolbarMenuItem
     End Function
-    Private Function GetLastMenuItem() As ToolStripMenuItem
+    Private Function GetLocoboardMenuItem() As ToolStripMenuItem
         Return LastMenuItem
     End Function
-    Private Function GetFourthPanelMenuItem() As ToolStripMenuItem
+    Private Function GetLocoboard2MenuItem() As ToolStripMenuItem
         Return Locoboard2MenuItem
     End Function
     Private Function GetAlphaSortMenuItem() As ToolStripMenuItem
         Return mmiLocoAlpha
     End Function
-    Private Function GetSaveCheckBox() As ToolStripMenuItem
+    Private Function GetDebugModeMenuItem() As ToolStripMenuItem
         Return mmiLogTimespanOnOff
     End Function
     Private Function GetZoomMenuItem() As ToolStripMenuItem
@@ -123,16 +111,16 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetImportMenuItem() As ToolStripMenuItem
         Return ImportMenuItem
     End Function
-    Private Function GetLogoMenuItem() As ToolStripMenuItem
+    Private Function GetOptionsMenuItem() As ToolStripMenuItem
         Return PrintMenuItem
     End Function
-    Private Function GetFullScreenMenuItem() As ToolStripMenuItem
+    Private Function GetPreferencesMenuItem() As ToolStripMenuItem
         Return tstStopAll
     End Function
-    Private Function GetToggleButton() As ToolStripButton
+    Private Function GetPowerButton() As ToolStripButton
         Return tsmiStop
     End Function
-    Private Function GetStatusButton() As ToolStripButton
+    Private Function GetConnectButton() As ToolStripButton
         Return MachineStop
     End Function
     Private Function GetLocoManager() As DeviceModule.Commands
@@ -146,20 +134,20 @@ Partial Friend NotInheritable Class MainForm
     ''' The store's flag and counter handlers; each refreshes the part of the window that follows
     ''' that value. Added at load and removed at closing with the same methods.
     ''' </summary>
-    Private Sub ForwardRefreshStatusPanel(ByRef value As Boolean)
-        RefreshStatusPanelSafe()
+    Private Sub ForwardRefreshConnectButton(ByRef value As Boolean)
+        RefreshConnectButtonSafe()
     End Sub
-    Private Sub ForwardUpdateFirstButton(ByRef value As Boolean)
-        UpdateFirstButtonSafe()
+    Private Sub ForwardUpdateVirtualCentralSettingsItem(ByRef value As Boolean)
+        UpdateVirtualCentralSettingsItemSafe()
     End Sub
-    Private Sub ForwardUpdateSecondButton(ByRef value As Boolean)
-        UpdateSecondButtonSafe()
+    Private Sub ForwardUpdateVirtualSxSettingsItem(ByRef value As Boolean)
+        UpdateVirtualSxSettingsItemSafe()
     End Sub
-    Private Sub ForwardUpdateThirdButton(ByRef value As Boolean)
-        UpdateThirdButtonSafe()
+    Private Sub ForwardUpdateSxSettingsItem(ByRef value As Boolean)
+        UpdateSxSettingsItemSafe()
     End Sub
-    Private Sub ForwardRefreshToggleButton(ByRef value As Integer)
-        RefreshToggleButtonSafe()
+    Private Sub ForwardRefreshPowerButton(ByRef value As Integer)
+        RefreshPowerButtonSafe()
     End Sub
 
 End Class

@@ -6,25 +6,25 @@ Partial Friend NotInheritable Class MainForm
 #Region "Methods"
 
     '=============================================================
-    ' SetCompactLayout
+    ' ToggleCompactLayout
     '=============================================================
     ' Toggles the layout of the top header between its expanded
     ' and its compact form
     '-------------------------------------------------------------
-    Private Function SetCompactLayout(ByVal firstClick As Boolean) As Boolean
+    Private Function ToggleCompactLayout(ByVal compact As Boolean) As Boolean
 
-        If firstClick Then
+        If compact Then
             ' Panel1 is fixed in both layouts, so resizing the window changes only the other panel
             ' and the splitter distance set here stays put.
             GetSystemSplitContainer().FixedPanel = Windows.Forms.FixedPanel.Panel1
             ' The expanded form puts back the splitter distance and header height kept in
-            ' _loadStep and _retryCount; the compact form below uses a fixed distance of 44
+            ' _expandedSplitterDistance and _expandedHeaderHeight; the compact form below uses a fixed distance of 44
             ' instead.
-            GetSystemSplitContainer().SplitterDistance = _loadStep
+            GetSystemSplitContainer().SplitterDistance = _expandedSplitterDistance
             GetTopHeader().ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Inherit
             GetTopHeader().Orientation = VisualOrientation.Top
             GetTopHeader().AutoSize = True
-            GetTopHeader().Height = _retryCount
+            GetTopHeader().Height = _expandedHeaderHeight
             GetTopHeader().StateNormal.Border.DrawBorders = PaletteDrawBorders.Top Or PaletteDrawBorders.Left Or PaletteDrawBorders.Right
 
         Else
@@ -41,12 +41,12 @@ Partial Friend NotInheritable Class MainForm
         End If
         ' Returns the opposite of its argument, so the caller can pass the result back in on the
         ' next click and alternate between the two layouts.
-        Return (Not firstClick)
+        Return (Not compact)
     End Function
 #End Region
 
 #Region "Button Clicks"
-    Private Sub OnCloseButtonClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
+    Private Sub OnExitClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         Me.Close()
     End Sub
 
@@ -56,77 +56,77 @@ Partial Friend NotInheritable Class MainForm
 
 
     '=============================================================
-    ' ApplyPaletteMode
+    ' Apply...Palette
     '=============================================================
 
     '*************************************************************
     '  Sets the global palette mode and stores it in the settings
     '*************************************************************
-    Private Sub ApplyPaletteMode5(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
+    Private Sub ApplyOffice2010BluePalette(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
         ' The setting is read back from the manager, so it stores the mode the manager actually
-        ' holds. Every ApplyPaletteMode handler follows this same pattern.
+        ' holds. Every palette handler follows this same pattern.
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode6(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
+    Private Sub ApplyOffice2010SilverPalette(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode7(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
+    Private Sub ApplyOffice2010BlackPalette(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode2(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
+    Private Sub ApplyOffice2007BluePalette(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode3(sender As Object, e As EventArgs) Handles FindMenuItem.Click
+    Private Sub ApplyOffice2007SilverPalette(sender As Object, e As EventArgs) Handles FindMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode4(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
+    Private Sub ApplyOffice2007BlackPalette(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode1(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
+    Private Sub ApplyOffice2003Palette(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode0(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
+    Private Sub ApplySystemPalette(sender As Object, e As EventArgs) Handles RedoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyPaletteMode8(sender As Object, e As EventArgs) Handles CutMenuItem.Click
+    Private Sub ApplySparkleBluePalette(sender As Object, e As EventArgs) Handles CutMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleBlue
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode9(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
+    Private Sub ApplySparkleOrangePalette(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparkleOrange
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyPaletteMode10(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
+    Private Sub ApplySparklePurplePalette(sender As Object, e As EventArgs) Handles PasteMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.SparklePurple
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
     '=============================================================
-    ' ToggleTabPanelVisibility
+    ' ToggleCentralHeaderVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the settings items and selects the tab
     '*************************************************************
-    Private Sub ToggleTabPanelVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
-        Dim showing As Boolean = GetGridLinesMenuItem().Checked
+    Private Sub ToggleCentralHeaderVisibility(sender As Object, e As EventArgs) Handles GridLinesMenuItem.Click
+        Dim showing As Boolean = GetCentralInfoMenuItem().Checked
         My.Settings.CentralHeaderVisible = showing
-        GetSettingsItems().Visible = showing
+        GetCentralInfo().Visible = showing
         ' The selected tab follows the menu item: tab 1 while the settings items are shown, tab 0
         ' when they are hidden.
         If showing Then
@@ -138,54 +138,54 @@ Partial Friend NotInheritable Class MainForm
 
 
     '=============================================================
-    ' ToggleFirstPanelVisibility
+    ' ToggleMonitorVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the list panel
     '*************************************************************
-    Private Sub ToggleFirstPanelVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
+    Private Sub ToggleMonitorVisibility(sender As Object, e As EventArgs) Handles ShowStatusMenuItem.Click
         ' Each panel toggle copies the Checked state of its menu item, so the panel shows exactly
         ' while the item is checked. The setting is written first: the panel's binding to it only
         ' starts once the panel is created, and then takes the setting's value.
-        My.Settings.MonitorVisible = GetShowStatusMenuItem().Checked
-        GetListHeaderGroup().Visible = GetShowStatusMenuItem().Checked
+        My.Settings.MonitorVisible = GetMonitorMenuItem().Checked
+        GetMonitorHeaderGroup().Visible = GetMonitorMenuItem().Checked
     End Sub
 
     '=============================================================
-    ' ToggleSecondPanelVisibility
+    ' ToggleSwitchboardVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the bottom panel
     '*************************************************************
-    Private Sub ToggleSecondPanelVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
-        My.Settings.SwitchboardVisible = GetShowToolbarMenuItem().Checked
-        GetBottomHeaderGroup().Visible = GetShowToolbarMenuItem().Checked
+    Private Sub ToggleSwitchboardVisibility(sender As Object, e As EventArgs) Handles ShowToolbarMenuItem.Click
+        My.Settings.SwitchboardVisible = GetSwitchboardMenuItem().Checked
+        GetSwitchboardHeaderGroup().Visible = GetSwitchboardMenuItem().Checked
     End Sub
 
     '=============================================================
-    ' ToggleThirdPanelVisibility
+    ' ToggleLocoboardVisibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the third panel
     '*************************************************************
-    Private Sub ToggleThirdPanelVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
-        My.Settings.LocoboardVisible = GetLastMenuItem().Checked
-        GetThirdHeaderGroup().Visible = GetLastMenuItem().Checked
+    Private Sub ToggleLocoboardVisibility(sender As Object, e As EventArgs) Handles LastMenuItem.Click
+        My.Settings.LocoboardVisible = GetLocoboardMenuItem().Checked
+        GetLocoboardHeaderGroup().Visible = GetLocoboardMenuItem().Checked
     End Sub
 
     '=============================================================
-    ' ToggleFourthPanelVisibility
+    ' ToggleLocoboard2Visibility
     '=============================================================
 
     '*************************************************************
     '  Shows or hides the fourth panel
     '*************************************************************
-    Private Sub ToggleFourthPanelVisibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
-        My.Settings.Locoboard2Visible = GetFourthPanelMenuItem().Checked
-        GetFourthHeaderGroup().Visible = GetFourthPanelMenuItem().Checked
+    Private Sub ToggleLocoboard2Visibility(sender As Object, e As EventArgs) Handles Locoboard2MenuItem.Click
+        My.Settings.Locoboard2Visible = GetLocoboard2MenuItem().Checked
+        GetLocoboard2HeaderGroup().Visible = GetLocoboard2MenuItem().Checked
     End Sub
 
     '=============================================================
@@ -205,13 +205,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogOne
+    ' ShowVirtualCentralSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogOne(sender As Object, e As EventArgs) Handles ZoomOutMenuItem.Click
+    Private Sub ShowVirtualCentralSettings(sender As Object, e As EventArgs) Handles ZoomOutMenuItem.Click
         Dim AlertForm As New VrmxSettingsForm
         ' Manual start position is needed for DesktopLocation to take effect; the mouse position
         ' is in screen coordinates, so the dialog opens at the pointer.
@@ -224,13 +224,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogTwo
+    ' ShowCentralSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogTwo(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click
+    Private Sub ShowCentralSettings(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click
         Dim AlertForm As New PositionedSettingsDialog
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -239,13 +239,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' ShowPointerDialogThree
+    ' ShowVirtualSxSettings
     '=============================================================
 
     '*************************************************************
     '  Shows a settings dialog at the mouse position
     '*************************************************************
-    Private Sub ShowPointerDialogThree(sender As Object, e As EventArgs) Handles ZoomResetMenuItem.Click
+    Private Sub ShowVirtualSxSettings(sender As Object, e As EventArgs) Handles ZoomResetMenuItem.Click
         Dim AlertForm As New VsxSettingsForm
         AlertForm.StartPosition = FormStartPosition.Manual
         AlertForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -258,113 +258,113 @@ Partial Friend NotInheritable Class MainForm
     '   Status updates. They invoke the update code in the UI thread
     '   when they are called from another thread.
     '----------------------------------------------------------------------------
-    Private Sub RefreshStatusPanelSafe()
+    Private Sub RefreshConnectButtonSafe()
         ' Any exception here or in the update is swallowed, so the buttons keep whatever state
         ' they had.
         Try
             ' Marshals to the UI thread only while the form is visible; otherwise it runs in
             ' place. Invoke waits until the UI thread has run the update.
             If Me.Visible AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf RefreshStatusPanel))
+                Me.Invoke(New MethodInvoker(AddressOf RefreshConnectButton))
                 Return
             End If
-            RefreshStatusPanel()
+            RefreshConnectButton()
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub UpdateFirstButtonSafe()
+    Private Sub UpdateVirtualCentralSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateFirstButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateVirtualCentralSettingsItem))
         Else
-            UpdateFirstButtonEnabled()
+            UpdateVirtualCentralSettingsItem()
         End If
     End Sub
 
-    Private Sub UpdateSecondButtonSafe()
+    Private Sub UpdateVirtualSxSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateSecondButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateVirtualSxSettingsItem))
         Else
-            UpdateSecondButtonEnabled()
+            UpdateVirtualSxSettingsItem()
         End If
     End Sub
 
-    Private Sub UpdateThirdButtonSafe()
+    Private Sub UpdateSxSettingsItemSafe()
         If Me.Visible AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateThirdButtonEnabled))
+            Me.Invoke(New MethodInvoker(AddressOf UpdateSxSettingsItem))
         Else
-            UpdateThirdButtonEnabled()
+            UpdateSxSettingsItem()
         End If
     End Sub
 
-    Private Sub RefreshStatusPanel()
+    Private Sub RefreshConnectButton()
         Try
-            ' When the system is on, the toggle button text and image are refreshed too. An
+            ' When the system is on, the power button text and image are refreshed too. An
             ' exception at any step skips the enable updates after it.
             If GetLocoManager().GetConnectedFlag() Then
-                GetStatusButton().Text = StringDecoder.DecodeString(2001826586)
-                GetStatusButton().Image = ImageResources.GetBitmap04()
-                RefreshToggleButton()
+                GetConnectButton().Text = StringDecoder.DecodeString(2001826586)
+                GetConnectButton().Image = ImageResources.GetBitmap04()
+                RefreshPowerButton()
             Else
-                GetStatusButton().Text = StringDecoder.DecodeString(2001820133)
-                GetStatusButton().Image = ImageResources.GetStopImage()
+                GetConnectButton().Text = StringDecoder.DecodeString(2001820133)
+                GetConnectButton().Image = ImageResources.GetStopImage()
             End If
 
-            ' The toggle button works only while the system is on. The zoom, import, logo and full
-            ' screen items work only while it is off.
-            GetToggleButton().Enabled = GetLocoManager().GetConnectedFlag()
+            ' The power button works only while the system is on. The zoom, import, options and
+            ' preferences items work only while it is off.
+            GetPowerButton().Enabled = GetLocoManager().GetConnectedFlag()
             GetZoomMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
             GetImportMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
-            GetLogoMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
-            GetFullScreenMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetOptionsMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
+            GetPreferencesMenuItem().Enabled = Not GetLocoManager().GetConnectedFlag()
         Catch ex As Exception
 
         End Try
 
     End Sub
 
-    Private Sub UpdateFirstButtonEnabled()
+    Private Sub UpdateVirtualCentralSettingsItem()
         GetZoomOutMenuItem().Enabled = Not GetLocoManager().GetVrmxFlag()
     End Sub
 
-    Private Sub UpdateSecondButtonEnabled()
+    Private Sub UpdateVirtualSxSettingsItem()
         GetZoomResetMenuItem().Enabled = Not GetLocoManager().GetVsxFlag()
     End Sub
 
-    Private Sub UpdateThirdButtonEnabled()
+    Private Sub UpdateSxSettingsItem()
         GetZoomInMenuItem().Enabled = Not GetLocoManager().GetHsxFlag()
     End Sub
 
-    Private Sub RefreshToggleButtonSafe()
+    Private Sub RefreshPowerButtonSafe()
         Try
             ' Unlike the other wrappers, this one marshals whenever it is called from another
             ' thread, whether the form is visible or not.
             If Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf RefreshToggleButton))
+                Me.Invoke(New MethodInvoker(AddressOf RefreshPowerButton))
                 Return
             End If
-            RefreshToggleButton()
+            RefreshPowerButton()
         Catch ex As Exception
 
         End Try
     End Sub
 
     '=============================================================
-    ' RefreshToggleButton
+    ' RefreshPowerButton
     '=============================================================
 
     '*************************************************************
-    '  Updates the state of the toggle button
+    '  Updates the state of the power button
     '*************************************************************
-    Private Sub RefreshToggleButton()
+    Private Sub RefreshPowerButton()
         Try
             If GetController().IsActive() Then
-                GetToggleButton().Image = ImageResources.GetBitmap04()
-                GetToggleButton().Text = StringDecoder.DecodeString(2001820367)
+                GetPowerButton().Image = ImageResources.GetBitmap04()
+                GetPowerButton().Text = StringDecoder.DecodeString(2001820367)
             Else
-                GetToggleButton().Image = ImageResources.GetBitmap08()
-                GetToggleButton().Text = StringDecoder.DecodeString(2001819690)
+                GetPowerButton().Image = ImageResources.GetBitmap08()
+                GetPowerButton().Text = StringDecoder.DecodeString(2001819690)
             End If
         Catch ex As Exception
 
@@ -372,13 +372,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' OnToggleButtonClick
+    ' OnPowerButtonClick
     '=============================================================
 
     '*************************************************************
     '  Toggles the active state of the controller
     '*************************************************************
-    Private Sub OnToggleButtonClick(sender As Object, e As EventArgs) Handles tsmiStop.Click
+    Private Sub OnPowerButtonClick(sender As Object, e As EventArgs) Handles tsmiStop.Click
         Try
             ' Flips the controller between active and inactive; any error is swallowed and leaves
             ' the state as it was.
@@ -398,9 +398,9 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnStatusButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
+    Private Sub OnConnectButtonClick(sender As Object, e As EventArgs) Handles MachineStop.Click
         ' Connects when the system is off and disconnects when it is on. The button text and image
-        ' change only when RefreshStatusPanel runs.
+        ' change only when RefreshConnectButton runs.
         If Not GetLocoManager().GetConnectedFlag() Then
             GetController().Connect(0)
         Else
@@ -417,7 +417,7 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     Private Sub ResetStatusImage()
         Try
-            GetStatusButton().Image = ImageResources.GetBitmap10()
+            GetConnectButton().Image = ImageResources.GetBitmap10()
 
         Catch ex As Exception
 
@@ -425,7 +425,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
+    Private Sub ShowDatabaseManager(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
         Dim AboutForm As New MainDialog
         AboutForm.ShowDialog()
         AboutForm.Dispose()
@@ -467,9 +467,9 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSaveCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
+    Private Sub OnDebugModeCheckedChanged(sender As Object, e As EventArgs) Handles mmiLogTimespanOnOff.CheckedChanged
         ' Mirrors the check box into the shared flag on every change.
-        AppState._loggingEnabled = GetSaveCheckBox().Checked
+        AppState._loggingEnabled = GetDebugModeMenuItem().Checked
     End Sub
 
     Private Sub ShowTopMostNotice(sender As Object, e As EventArgs) Handles ChangeTimeSpanToolStripMenuItem.Click
@@ -480,13 +480,13 @@ Partial Friend NotInheritable Class MainForm
         Alert.Show()
     End Sub
 
-    Private Sub ShowConfirmDialog(sender As Object, e As EventArgs) Handles ChangeMobilePCtoDisplayToolbar.Click
+    Private Sub ShowSimpleDialog(sender As Object, e As EventArgs) Handles ChangeMobilePCtoDisplayToolbar.Click
         Dim Alert = New SimpleDialog
         Alert.ShowDialog()
         Alert.Dispose()
     End Sub
 
-    Private Sub ShowPointerDialogFour(sender As Object, e As EventArgs) Handles ZoomInMenuItem.Click
+    Private Sub ShowSxSettings(sender As Object, e As EventArgs) Handles ZoomInMenuItem.Click
         Dim AboutForm As New HsxSettingsForm
         AboutForm.StartPosition = FormStartPosition.Manual
         AboutForm.DesktopLocation = Windows.Forms.Control.MousePosition
@@ -528,30 +528,30 @@ Partial Friend NotInheritable Class MainForm
                 ' index. The two sets must keep the same order, and each needs at least four
                 ' entries for F1 to F4.
                 GetOutlookBar().Buttons(0).Selected = True
-                GetFunctionTabs().SelectedIndex = 0
+                GetContentTabControl().SelectedIndex = 0
                 ' The heading is taken from the button just selected, so it always matches the
                 ' chosen tab.
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(0).ToString
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(0).ToString
 
 
             Case Keys.F2
 
                 GetOutlookBar().Buttons(1).Selected = True
-                GetFunctionTabs().SelectedIndex = 1
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(1).ToString
+                GetContentTabControl().SelectedIndex = 1
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(1).ToString
 
 
             Case Keys.F3
 
                 GetOutlookBar().Buttons(2).Selected = True
-                GetFunctionTabs().SelectedIndex = 2
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(2).ToString
+                GetContentTabControl().SelectedIndex = 2
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(2).ToString
 
 
             Case Keys.F4
                 GetOutlookBar().Buttons(3).Selected = True
-                GetFunctionTabs().SelectedIndex = 3
-                GetKeyHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(3).ToString
+                GetContentTabControl().SelectedIndex = 3
+                GetContentHeaderGroup().ValuesPrimary.Heading = GetOutlookBar().Buttons(3).ToString
 
 
         End Select
@@ -584,13 +584,13 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     '=============================================================
-    ' OnLaunchExternalClick
+    ' OnRemoteMaintenanceClick
     '=============================================================
 
     '*************************************************************
-    '  Opens the Application Folder on the PC
+    '  Starts the remote-maintenance program
     '*************************************************************
-    Private Sub OnLaunchExternalClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
+    Private Sub OnRemoteMaintenanceClick(sender As Object, e As EventArgs) Handles RMXPCZTooltipsAktivToolStripMenuItem.Click
         Try
             ' A failure to start the process is written to the log and not shown to the user.
             Shell(My.Application.Info.DirectoryPath & StringDecoder.DecodeString(2001855712), AppWinStyle.NormalFocus)
@@ -629,7 +629,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub OnPreferencesClick(sender As Object, e As EventArgs) Handles tstStopAll.Click
         Dim iform As New PreferencesDialog
 
-        Dim dlgr As DialogResult = iform.ShowDialog()
+        iform.ShowDialog()
 
         iform.Dispose()
     End Sub

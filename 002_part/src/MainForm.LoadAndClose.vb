@@ -54,8 +54,8 @@ Partial Friend NotInheritable Class MainForm
         Call New AppState.LocoNumberPersister().LoadLocoNumbers()
         ApplyLoadedSettings()
         LogModule.LogWriter.WriteLine(StringDecoder.DecodeString(2001855237))
-        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
-        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        GetCentralInfoMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetCentralInfo.Visible = GetCentralInfoMenuItem.Checked
         AddHandler GetActionButtonSpec.Click, AddressOf ToggleSystemPanelCollapsed
         If My.Settings.SystemPanelCollapsed Then
             ' Restores the collapsed state: the simulated click folds the panel and turns the
@@ -64,11 +64,11 @@ Partial Friend NotInheritable Class MainForm
         End If
         ' These subscriptions are made on the shared Commands type rather than on an instance, so
         ' each one needs a matching removal when the form closes.
-        DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.AddVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.AddVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
-        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
+        DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshConnectButton))
+        DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))
+        DeviceModule.Commands.AddVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateVirtualCentralSettingsItem))
+        DeviceModule.Commands.AddVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateVirtualSxSettingsItem))
+        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.AddRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
     End Sub
 
@@ -83,15 +83,15 @@ Partial Friend NotInheritable Class MainForm
         ' unless the licence is Demo.
         Text = String.Format(StringDecoder.DecodeString(2001855698), CStr(My.Application.Info.Version.Major), CStr(My.Application.Info.Version.Minor), titleSuffix)
         ' Both values are read before the panel visibility below is applied.
-        _loadStep = GetMainSplitContainer.SplitterDistance
-        _retryCount = GetTopHeader.Height
-        GetSettingsItems.Visible = My.Settings.CentralHeaderVisible
-        GetListHeaderGroup.Visible = My.Settings.MonitorVisible
-        GetBottomHeaderGroup.Visible = My.Settings.SwitchboardVisible
+        _expandedSplitterDistance = GetSystemSplitContainer.SplitterDistance
+        _expandedHeaderHeight = GetTopHeader.Height
+        GetCentralInfo.Visible = My.Settings.CentralHeaderVisible
+        GetMonitorHeaderGroup.Visible = My.Settings.MonitorVisible
+        GetSwitchboardHeaderGroup.Visible = My.Settings.SwitchboardVisible
         GetLocoboardHeaderGroup.Visible = My.Settings.LocoboardVisible
         kpnl_LoGDirect.Visible = My.Settings.Locoboard2Visible
-        GetGridLinesMenuItem.Checked = My.Settings.CentralHeaderVisible
-        GetSettingsItems.Visible = GetGridLinesMenuItem.Checked
+        GetCentralInfoMenuItem.Checked = My.Settings.CentralHeaderVisible
+        GetCentralInfo.Visible = GetCentralInfoMenuItem.Checked
         GetGroupItems.SetRmxMode(My.Settings.MonitorRMXMode)
         ' CByte throws OverflowException if the stored bus number is outside 0 to 255.
         GetGroupItems.SetSxBus(CByte(My.Settings.MonitorSXBus))
@@ -101,9 +101,9 @@ Partial Friend NotInheritable Class MainForm
         GetContentHeaderGroup.ValuesPrimary.Heading = GetOutlookBar.SelectedButton.ToString()
         ' The status and button state is drawn once here, because the device event subscriptions
         ' in OnMainFormLoad are only made after this method returns.
-        RefreshStatusPanelSafe()
-        UpdateFirstButtonSafe()
-        UpdateSecondButtonSafe()
+        RefreshConnectButtonSafe()
+        UpdateVirtualCentralSettingsItemSafe()
+        UpdateVirtualSxSettingsItemSafe()
         HideControlsOutsideBounds(GetLowerPanel)
         HideControlsOutsideBounds(GetFooterPanel)
         HideControlsOutsideBounds(kryptonPanelLoco)
@@ -130,12 +130,12 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshToggleButton))
+        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
-        DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshStatusPanel))
-        DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateThirdButton))
-        DeviceModule.Commands.RemoveVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateFirstButton))
-        DeviceModule.Commands.RemoveVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateSecondButton))
+        DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshConnectButton))
+        DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))
+        DeviceModule.Commands.RemoveVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateVirtualCentralSettingsItem))
+        DeviceModule.Commands.RemoveVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateVirtualSxSettingsItem))
         ' Settings are saved only after the device handlers are removed.
         Call New AppState.LocoNumberPersister().SaveLocoNumbers()
         SaveSettingsOnClose()
@@ -176,10 +176,10 @@ Partial Friend NotInheritable Class MainForm
         My.Settings.Save()
     End Sub
 
-    Private Sub OnLayoutTimerTick(sender As Object, e As EventArgs) Handles ActionButtonSpec.Click
-        ' The returned value is kept and passed back in on the next tick, so each tick works from
+    Private Sub OnCollapseButtonClick(sender As Object, e As EventArgs) Handles ActionButtonSpec.Click
+        ' The returned value is kept and passed back in on the next click, so each click works from
         ' the previous result.
-        _isBusy = SetCompactLayout(_isBusy)
+        _isCompact = ToggleCompactLayout(_isCompact)
     End Sub
 
     Private Sub OnOutlookBarSelectionChanged(sender As Object, e As EventArgs) Handles OutlookBar.SelectedButtonChanged
