@@ -62,37 +62,37 @@ Partial Friend NotInheritable Class MainForm
     '*************************************************************
     '  Sets the global palette mode and stores it in the settings
     '*************************************************************
-    Private Sub ApplyOffice2010BluePalette(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
+    Private Sub Apply2010BluePalette(sender As Object, e As EventArgs) Handles ImportFirstMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Blue
         ' The setting is read back from the manager, so it stores the mode the manager actually
         ' holds. Every palette handler follows this same pattern.
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyOffice2010SilverPalette(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
+    Private Sub Apply2010SilverPalette(sender As Object, e As EventArgs) Handles ImportSecondMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyOffice2010BlackPalette(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
+    Private Sub Apply2010BlackPalette(sender As Object, e As EventArgs) Handles ImportThirdMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2010Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyOffice2007BluePalette(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
+    Private Sub Apply2007BluePalette(sender As Object, e As EventArgs) Handles SearchMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Blue
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyOffice2007SilverPalette(sender As Object, e As EventArgs) Handles FindMenuItem.Click
+    Private Sub Apply2007SilverPalette(sender As Object, e As EventArgs) Handles FindMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Silver
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
-    Private Sub ApplyOffice2007BlackPalette(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
+    Private Sub Apply2007BlackPalette(sender As Object, e As EventArgs) Handles ReplaceMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.Office2007Black
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
 
-    Private Sub ApplyOffice2003Palette(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
+    Private Sub ApplyProfessional2003Palette(sender As Object, e As EventArgs) Handles UndoMenuItem.Click
         AppState.GetManager().GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
         My.Settings.KGlobalPalette = AppState.GetManager().GlobalPaletteMode
     End Sub
