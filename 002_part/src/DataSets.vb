@@ -198,21 +198,3 @@ Namespace RMXPCZ
     End Class
 
 End Namespace
-
-Namespace BRIRODEX
-
-    ''' <summary>
-    ''' The same DataSet under its second name.
-    ''' </summary>
-    Public Class RMXDataDataSet
-        Inherits RMXPCZ.RMXDataDataSet
-    End Class
-
-    ''' <summary>
-    ''' The same DataSet under its second name.
-    ''' </summary>
-    Public Class SignalDataSet
-        Inherits RMXPCZ.SignalDataSet
-    End Class
-
-End Namespace

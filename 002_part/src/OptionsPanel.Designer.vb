@@ -68,7 +68,7 @@ Partial Public NotInheritable Class OptionsPanel
         Me.ProgressLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.SignalComboBox = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
         Me.SignalBindingSource = New System.Windows.Forms.BindingSource(Me._components)
-        Me.SignalData = New BRIRODEX.SignalDataSet
+        Me.SignalData = New RMXPCZ.SignalDataSet
         Me.SignalPictureBox = New System.Windows.Forms.PictureBox
         Me.ActionButton1 = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ActionButton2 = New ComponentFactory.Krypton.Toolkit.KryptonButton

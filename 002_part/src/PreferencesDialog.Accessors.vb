@@ -71,7 +71,7 @@ Partial Friend NotInheritable Class PreferencesDialog
     Private Function GetWorker1() As System.ComponentModel.BackgroundWorker
         Return Worker1
     End Function
-    Private Function GetSignalData() As BRIRODEX.SignalDataSet
+    Private Function GetSignalData() As RMXPCZ.SignalDataSet
         Return SignalData
     End Function
     Private Function GetDeviceLink() As DeviceModule.BitStore

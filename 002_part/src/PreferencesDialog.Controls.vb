@@ -6,7 +6,7 @@ Partial Friend NotInheritable Class PreferencesDialog
     Friend WithEvents GroupBox1 As ComponentFactory.Krypton.Toolkit.KryptonGroupBox
     Friend WithEvents Worker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Worker2 As System.ComponentModel.BackgroundWorker
-    Friend WithEvents SignalData As BRIRODEX.SignalDataSet
+    Friend WithEvents SignalData As RMXPCZ.SignalDataSet
     Friend WithEvents Source1 As System.Windows.Forms.BindingSource
     Friend WithEvents Source2 As System.Windows.Forms.BindingSource
     Friend WithEvents Source3 As System.Windows.Forms.BindingSource

@@ -81,7 +81,7 @@ Partial Friend NotInheritable Class PreferencesDialog
         Me.Source2 = New System.Windows.Forms.BindingSource(Me._components)
         Me.Source3 = New System.Windows.Forms.BindingSource(Me._components)
         Me.Source1 = New System.Windows.Forms.BindingSource(Me._components)
-        Me.SignalData = New BRIRODEX.SignalDataSet
+        Me.SignalData = New RMXPCZ.SignalDataSet
         Me.CheckBox2 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.ComboBox1 = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
         Me.Button2 = New ComponentFactory.Krypton.Toolkit.KryptonButton

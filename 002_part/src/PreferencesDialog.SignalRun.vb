@@ -258,7 +258,7 @@ Partial Class PreferencesDialog
 
         Dim isExtended As Boolean
 
-        Dim signalRow As BRIRODEX.SignalDataSet.SignalRow
+        Dim signalRow As RMXPCZ.SignalDataSet.SignalRow
 
         Dim readValue As Integer
 

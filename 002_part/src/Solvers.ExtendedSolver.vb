@@ -30,7 +30,7 @@ Partial Module Solvers
         Private _priorityCache(9999) As Byte
         Private _countCache(9999) As Byte
         Private _offsetCache(9999) As Byte
-        Private ds As BRIRODEX.RMXDataDataSet = New BRIRODEX.RMXDataDataSet
+        Private ds As RMXPCZ.RMXDataDataSet = New RMXPCZ.RMXDataDataSet
         Private ta As DataStore = New DataStore
         ''' <summary>
         ''' One lock guards all caches. Each merge reads a byte and writes it back in separate
