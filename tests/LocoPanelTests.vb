@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The loco panels and the CounterChannel each one drives its loco through. Each test works on its
-''' own database (AppState._connectionString), whose table of codes gives kind 28 the code 28: 28 speed
-''' steps, the limit of a loco of that kind.
+''' own database (AppState._connectionString), whose table of codes gives kind 28 the code 28: 28
+''' speed steps, the limit of a loco of that kind.
 ''' </summary>
 Public Class LocoPanelTests
     Implements IDisposable
@@ -115,7 +115,7 @@ Public Class LocoPanelTests
         AddHandler channel.CountChanged, Sub(value, index)
                                              If index = 14 Then SyncLock counts : counts.Add(value) : End SyncLock
                                          End Sub
-        AddHandler channel.RunStateChanged, Sub(loco, running) runs.Add(running)
+        AddHandler channel.RunStateChanged, Sub(loco, stopped) runs.Add(stopped)
         channel.AddCount(4)
         Assert.True(MainFormTests.Pump(Function() counts.Contains(4)))
         Assert.Empty(runs)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The program's virtual interfaces (VirtualCentral, the virtual central, and VirtualSxInterface, the
-''' virtual SX interface) against the device stand-in's client modes. Each begins behind the
+''' The program's virtual interfaces (VirtualCentral, the virtual central, and VirtualSxInterface,
+''' the virtual SX interface) against the device stand-in's client modes. Each begins behind the
 ''' licence check with the connected flag set as a central connection sets it.
 ''' </summary>
 Public Class VirtualInterfaceTests

@@ -13,18 +13,18 @@ Friend NotInheritable Class CentralHeaderView
         KLoco1.SetLoco(loco)
     End Sub
 
-    Private Sub Number_Click(ByVal locoId As Integer, ByVal LocoTheme As Byte) Handles BusMonitor1.Number_Click
+    Private Sub Number_Click(ByVal LocoID As Integer, ByVal LocoTheme As Byte) Handles BusMonitor1.Number_Click
         ' The filter narrows the binding source to one loco and theme; it must be removed
         ' afterwards or later lookups stay restricted.
-        SwitchBoardBindingSource.Filter = String.Format("LocoID = {0} AND LocoTheme = {1}", locoId, LocoTheme)
+        SwitchBoardBindingSource.Filter = String.Format("LocoID = {0} AND LocoTheme = {1}", LocoID, LocoTheme)
 
         ' Only a theme with no saved row gets a new switcher and row, so clicking an existing pair
         ' adds no duplicate.
         If SwitchBoardBindingSource.Count = 0 Then
-            LoadSwitch(locoId, LocoTheme)
+            LoadSwitch(LocoID, LocoTheme)
             SwitchBoardBindingSource.AddNew()
             SwitchBoardBindingSource.MoveLast()
-            SwitchBoardBindingSource.Current("LocoID") = locoId
+            SwitchBoardBindingSource.Current("LocoID") = LocoID
             SwitchBoardBindingSource.Current("LocoTheme") = LocoTheme
             SwitchBoardBindingSource.EndEdit()
             ' Writes the new row to the database at once.
@@ -35,8 +35,8 @@ Friend NotInheritable Class CentralHeaderView
 #End Region
 
 #Region "Loading routines"
-    Private Sub Number_Delete(ByVal locoId As Integer, ByVal LocoTheme As Byte) Handles SwitcherChild.Number_Delete
-        SwitchBoardBindingSource.Filter = String.Format("LocoID = {0} AND LocoTheme = {1}", locoId, LocoTheme)
+    Private Sub Number_Delete(ByVal LocoID As Integer, ByVal LocoTheme As Byte) Handles SwitcherChild.Number_Delete
+        SwitchBoardBindingSource.Filter = String.Format("LocoID = {0} AND LocoTheme = {1}", LocoID, LocoTheme)
         SwitchBoardBindingSource.MoveFirst()
         SwitchBoardBindingSource.RemoveCurrent()
         SwitchBoardBindingSource.RemoveFilter()

@@ -13,8 +13,8 @@ Partial Module DeviceModule
         Private Shared _reloaded As ItemAddedHandler
         Private Shared _session As SessionHandler
         Private Shared _listChanged As ListChangedHandler
-        Private Shared _globalCounterChangedHandler As GlobalCounterChangedHandler
-        Private Shared _globalValueChangedHandler As GlobalValueChangedHandler
+        Private Shared _centralStatusChangedHandler As CentralStatusChangedHandler
+        Private Shared _centralStatusNotifyHandler As CentralStatusNotifyHandler
         Private Shared _connectedChangedHandler As ConnectedChangedHandler
         Private Shared _vsxFlagChangedHandler As ConnectedHandler
         Private Shared _vrmxFlagChangedHandler As BusyChangedHandler
@@ -119,19 +119,19 @@ Partial Module DeviceModule
         End Function
 
         Public Sub WriteCentralStatus(ByVal value As Integer)
-            ' Same pattern as WriteCounter: the value handler runs immediately, the
-            ' counter-changed handler is queued, and repeat writes of an equal value are silent.
+            ' Same pattern as WriteCounter: the notify handler runs immediately, the
+            ' changed handler is queued, and repeat writes of an equal value are silent.
             If Interlocked.Exchange(_centralStatus, value) <> value Then
-                Dim handler As GlobalValueChangedHandler = _globalValueChangedHandler
+                Dim handler As CentralStatusNotifyHandler = _centralStatusNotifyHandler
                 If handler IsNot Nothing Then
                     handler.Invoke(value)
                 End If
-                AppState._dataCache.Enqueue(AddressOf OnGlobalCounterChanged, value)
+                AppState._dataCache.Enqueue(AddressOf OnCentralStatusChanged, value)
             End If
         End Sub
 
-        Private Sub OnGlobalCounterChanged(ByVal value As Integer)
-            Dim handler As GlobalCounterChangedHandler = _globalCounterChangedHandler
+        Private Sub OnCentralStatusChanged(ByVal value As Integer)
+            Dim handler As CentralStatusChangedHandler = _centralStatusChangedHandler
             If handler IsNot Nothing Then
                 handler.Invoke(value)
             End If
@@ -277,7 +277,7 @@ Partial Module DeviceModule
         Public Delegate Sub DisplayValueHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub ErrorHandler(ByRef index As Integer, ByRef value As Integer)
         Public Delegate Sub MessageHandler(ByRef message As String)
-        Public Delegate Sub GlobalCounterChangedHandler(ByRef value As Integer)
+        Public Delegate Sub CentralStatusChangedHandler(ByRef value As Integer)
         Public Delegate Sub BlockWriteHandler(ByRef map As Integer(,), ByRef status As Byte())
         Public Delegate Sub ConnectedChangedHandler(ByRef Value As Boolean)
         Public Delegate Sub IndexUpdateHandler(ByRef index As Integer, ByRef value As Integer)
@@ -291,7 +291,7 @@ Partial Module DeviceModule
         Public Delegate Sub PauseHandler()
         Public Delegate Sub ResumeHandler()
         Public Delegate Sub CounterResetHandler()
-        Public Delegate Sub GlobalValueChangedHandler(ByRef value As Integer)
+        Public Delegate Sub CentralStatusNotifyHandler(ByRef value As Integer)
         Public Delegate Sub ErrorChangedHandler(ByRef Value As Boolean)
         Public Delegate Sub DataReceivedHandler(ByRef index As Integer, ByRef value As Integer)
     End Class
@@ -518,7 +518,7 @@ Partial Module DeviceModule
             If My.Settings.StopOnDisconnect Then
                 SetPowerState(False)
             End If
-            ' The watchdog-off command, and the optional power-off, are sent while the port is still open.
+            ' The watchdog-off command and the optional power-off go out while the port is open.
             DisableWatchdog()
             IsOpening = False
             _pollThread = Nothing

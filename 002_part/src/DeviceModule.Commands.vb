@@ -48,26 +48,26 @@ Partial Module DeviceModule
                 If _listChanged IsNot Nothing Then _listChanged.Invoke(index, title)
             End RaiseEvent
         End Event
-        Public Shared Custom Event Reset As GlobalCounterChangedHandler
-            AddHandler(ByVal value As GlobalCounterChangedHandler)
-                _globalCounterChangedHandler = [Delegate].Combine(_globalCounterChangedHandler, value)
+        Public Shared Custom Event CentralStatusChanged As CentralStatusChangedHandler
+            AddHandler(ByVal value As CentralStatusChangedHandler)
+                _centralStatusChangedHandler = [Delegate].Combine(_centralStatusChangedHandler, value)
             End AddHandler
-            RemoveHandler(ByVal value As GlobalCounterChangedHandler)
-                _globalCounterChangedHandler = [Delegate].Remove(_globalCounterChangedHandler, value)
+            RemoveHandler(ByVal value As CentralStatusChangedHandler)
+                _centralStatusChangedHandler = [Delegate].Remove(_centralStatusChangedHandler, value)
             End RemoveHandler
             RaiseEvent(ByRef value As Integer)
-                If _globalCounterChangedHandler IsNot Nothing Then _globalCounterChangedHandler.Invoke(value)
+                If _centralStatusChangedHandler IsNot Nothing Then _centralStatusChangedHandler.Invoke(value)
             End RaiseEvent
         End Event
-        Public Shared Custom Event ModeChanged As GlobalValueChangedHandler
-            AddHandler(ByVal value As GlobalValueChangedHandler)
-                _globalValueChangedHandler = [Delegate].Combine(_globalValueChangedHandler, value)
+        Public Shared Custom Event CentralStatusNotified As CentralStatusNotifyHandler
+            AddHandler(ByVal value As CentralStatusNotifyHandler)
+                _centralStatusNotifyHandler = [Delegate].Combine(_centralStatusNotifyHandler, value)
             End AddHandler
-            RemoveHandler(ByVal value As GlobalValueChangedHandler)
-                _globalValueChangedHandler = [Delegate].Remove(_globalValueChangedHandler, value)
+            RemoveHandler(ByVal value As CentralStatusNotifyHandler)
+                _centralStatusNotifyHandler = [Delegate].Remove(_centralStatusNotifyHandler, value)
             End RemoveHandler
             RaiseEvent(ByRef value As Integer)
-                If _globalValueChangedHandler IsNot Nothing Then _globalValueChangedHandler.Invoke(value)
+                If _centralStatusNotifyHandler IsNot Nothing Then _centralStatusNotifyHandler.Invoke(value)
             End RaiseEvent
         End Event
         Public Shared Custom Event ConnectedChanged As ConnectedChangedHandler
@@ -161,12 +161,12 @@ Partial Module DeviceModule
             RemoveHandler VsxFlagChanged, handler
         End Sub
 
-        Public Shared Sub AddReset(ByVal handler As GlobalCounterChangedHandler)
-            AddHandler Reset, handler
+        Public Shared Sub AddCentralStatusChanged(ByVal handler As CentralStatusChangedHandler)
+            AddHandler CentralStatusChanged, handler
         End Sub
 
-        Public Shared Sub RemoveReset(ByVal handler As GlobalCounterChangedHandler)
-            RemoveHandler Reset, handler
+        Public Shared Sub RemoveCentralStatusChanged(ByVal handler As CentralStatusChangedHandler)
+            RemoveHandler CentralStatusChanged, handler
         End Sub
 
         Public Shared Sub AddRefresh(ByVal handler As PauseHandler)

@@ -170,8 +170,8 @@ Partial Module DeviceModule
             End Select
         End Sub
         Private Sub CheckTimeout()
-            ' Only while the watchdog is on, and only after 5000 ms with no frame, good or bad, the address,
-            ' busy flag and both channels are reset and output is turned off.
+            ' Only while the watchdog is on, and only after 5000 ms with no frame, good or bad, the
+            ' address, busy flag and both channels are reset and output is turned off.
             If _watchdogEnabled AndAlso _lastActivity.AddMilliseconds(5000) < Now Then
                 _currentAddress = 0
                 _isBusy = False

@@ -32,8 +32,8 @@ Partial Friend Module DeviceModule
                     frame(3) = CByte(e.Column)
                     frame(4) = CByte(System.Threading.Interlocked.Read(_channels(e.Row).LevelHigh))
 
-                    ' An SX address of 0 means the channel has no device-side value yet, so nothing is
-                    ' sent.
+                    ' An SX address of 0 means the channel has no device-side value yet, so nothing
+                    ' is sent.
                     If frame(1) <> 0 Then
 
                         SyncLock _syncLock
@@ -536,8 +536,8 @@ Partial Friend Module DeviceModule
 
 
         ''' <summary>
-        ''' Sends command 3, subcode 2, and only while the watchdog is enabled. Callers use it before
-        ''' long-running commands.
+        ''' Sends command 3, subcode 2, and only while the watchdog is enabled. Callers use it
+        ''' before long-running commands.
         ''' </summary>
         Private Sub DisableWatchdog()
 
@@ -1146,8 +1146,8 @@ Partial Friend Module DeviceModule
 
 
         ''' <summary>
-        ''' _channels must have at least 10000 entries. Every channel with a nonzero SX address is zeroed
-        ''' first. A 2 s pause then separates that from the clear command.
+        ''' _channels must have at least 10000 entries. Every channel with a nonzero SX address is
+        ''' zeroed first. A 2 s pause then separates that from the clear command.
         ''' </summary>
         Public Overrides Sub ClearAllChannels()
 
@@ -1509,8 +1509,8 @@ Partial Friend Module DeviceModule
             pending = New Queue(Of Byte())
 
 
-            ' A nonzero cached SX address is returned without any device traffic. Only a zero address
-            ' triggers a query.
+            ' A nonzero cached SX address is returned without any device traffic. Only a zero
+            ' address triggers a query.
             If (_channels(channel).SxAddress = 0) Then
 
                 ReDim frame(2)

@@ -76,8 +76,8 @@ Partial Friend Module DeviceModule
                             Loop Until idleCount >= 1000
                         End SyncLock
                     Else
-                        ' With _watchdogEnabled clear, no poll is sent, but the 3-second timer is still
-                        ' rearmed.
+                        ' With _watchdogEnabled clear, no poll is sent, but the 3-second timer is
+                        ' still rearmed.
                         _lastActivity = Now
                     End If
                 Else

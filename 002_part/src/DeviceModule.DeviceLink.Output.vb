@@ -118,8 +118,8 @@ Partial Friend Module DeviceModule
                 Do
                     Select Case ReadFrame(datain, 2000)
                         Case &H24
-                            ' Unlike PushCachedState, the echo itself is also handed to DispatchFrame
-                            ' before it is compared.
+                            ' Unlike PushCachedState, the echo itself is also handed to
+                            ' DispatchFrame before it is compared.
                             DispatchFrame(datain)
                             ACK = True
                             For i = 0 To 3

@@ -51,7 +51,7 @@ Partial Module DeviceModule
             _serialPort.DiscardInBuffer()
             _serialPort.DiscardOutBuffer()
         End Sub
-        Private Sub UpdateRelayState(ByRef state As Byte) Handles _rmxStore.ModeChanged
+        Private Sub UpdateRelayState(ByRef state As Byte) Handles _rmxStore.CentralStatusNotified
             Dim frame(1) As Byte
             Interlocked.Exchange(_relayStates(127, 0), state And 128)
             If _dualChannel Then

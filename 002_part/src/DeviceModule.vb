@@ -97,7 +97,7 @@ Partial Friend Module DeviceModule
         End Sub
 
         ''' <summary>
-        ''' Clears the running and enabled flags and reports not running; stored values and _history
+        ''' Clears the running and enabled flags and reports not stopped; stored values and _history
         ''' are kept.
         ''' </summary>
         Public Sub ResetRunState()
@@ -455,8 +455,8 @@ Partial Friend Module DeviceModule
             RemoveHandler(ByVal value As RunStateChangedHandler)
                 _runStateChanged = [Delegate].Remove(_runStateChanged, value)
             End RemoveHandler
-            RaiseEvent(ByVal channel As Integer, ByVal running As Boolean)
-                If _runStateChanged IsNot Nothing Then _runStateChanged.Invoke(channel, running)
+            RaiseEvent(ByVal channel As Integer, ByVal stopped As Boolean)
+                If _runStateChanged IsNot Nothing Then _runStateChanged.Invoke(channel, stopped)
             End RaiseEvent
         End Event
 
@@ -464,7 +464,7 @@ Partial Friend Module DeviceModule
         Public Delegate Sub ChannelValueHandler(ByVal channel As Integer, ByVal value As Integer, ByVal index As Integer)
         Public Delegate Sub BitChangedHandler(ByVal channel As Integer, ByVal bit As Integer, ByVal state As Boolean)
         Public Delegate Sub ModeChangedHandler(ByVal channel As Integer, ByVal mode As Integer)
-        Public Delegate Sub RunStateChangedHandler(ByVal channel As Integer, ByVal running As Boolean)
+        Public Delegate Sub RunStateChangedHandler(ByVal channel As Integer, ByVal stopped As Boolean)
     End Class
 
     ''' <summary>
@@ -559,9 +559,10 @@ Partial Friend Module DeviceModule
         End Function
 
         ''' <summary>
-        ''' The driver is replaced only while the store's HSX flag is clear; ConnectDriver sets it to
-        ''' the OpenPort result and Disconnect clears it. An interface type not listed below leaves
-        ''' SXDriver Nothing. Each driver has three bus slots, and slots a type lacks are disabled.
+        ''' The driver is replaced only while the store's HSX flag is clear; ConnectDriver sets it
+        ''' to the OpenPort result and Disconnect clears it. An interface type not listed below
+        ''' leaves SXDriver Nothing. Each driver has three bus slots, and slots a type lacks are
+        ''' disabled.
         ''' </summary>
         Public Sub SetInterfaceType(ByVal value As ProtocolTypes.InterfaceType)
             'Сменя ли ако е програмно изключена
@@ -672,7 +673,7 @@ Partial Friend Module DeviceModule
         ''' Keeps channel 127 on bus 0 in step with bit 7 of the central status, only while the
         ''' driver runs.
         ''' </summary>
-        Private Sub RefreshBusState() Handles RMX.ModeChanged
+        Private Sub RefreshBusState() Handles RMX.CentralStatusNotified
             If SXDriver.GetIsRunning() = True Then
                 SXDriver.SetLevel(127, CByte(RMX.ReadCentralStatus() And 128), 0)
             End If

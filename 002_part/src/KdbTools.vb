@@ -10,7 +10,7 @@ Partial Public NotInheritable Class KdbTools
     Private WithEvents DBWorker As DataServices.CentralSyncService
     Private cancelRequested As Boolean
     ' What BeginWork paused, so that EndWork starts it again.
-    Private wasOutputEnabled, wasBusy, wasReady, wasError As Boolean
+    Private wasOutputEnabled, wasVrmx, wasVsx, wasHsx As Boolean
 
     ''' <summary>
     ''' The WithEvents fields are assigned before InitializeComponent, so their Handles methods are
@@ -39,12 +39,12 @@ Partial Public NotInheritable Class KdbTools
         Me.DBButtonGroup.Enabled = False
         Me.DBCloseButton.Enabled = False
         wasOutputEnabled = DeviceModule.CentralProxy.GetOutputEnabled()
-        wasBusy = RMX.GetVrmxFlag()
-        wasReady = RMX.GetVsxFlag()
-        wasError = RMX.GetHsxFlag()
+        wasVrmx = RMX.GetVrmxFlag()
+        wasVsx = RMX.GetVsxFlag()
+        wasHsx = RMX.GetHsxFlag()
         DeviceModule.CentralProxy.SetOutputEnabled(False)
 
-        ' Each watcher is disconnected only when its matching flag is set.
+        ' Each interface is disconnected only when its matching flag is set.
         If (RMX.GetVrmxFlag()) Then DeviceModule.VirtualCentral.Disconnect()
         If (RMX.GetVsxFlag()) Then DeviceModule.VirtualSxInterface.ClosePort()
         If (RMX.GetHsxFlag()) Then DeviceModule.HsxInterface.Disconnect()
@@ -58,9 +58,9 @@ Partial Public NotInheritable Class KdbTools
         Me.DBButtonGroup.Enabled = True
         Me.DBCloseButton.Enabled = True
         If wasOutputEnabled Then DeviceModule.CentralProxy.SetOutputEnabled(True)
-        If wasBusy Then DeviceModule.VirtualCentral.Connect()
-        If wasReady Then DeviceModule.VirtualSxInterface.OpenPort()
-        If wasError Then DeviceModule.HsxInterface.ConnectDriver()
+        If wasVrmx Then DeviceModule.VirtualCentral.Connect()
+        If wasVsx Then DeviceModule.VirtualSxInterface.OpenPort()
+        If wasHsx Then DeviceModule.HsxInterface.ConnectDriver()
         Me.Refresh()
     End Sub
 

@@ -18,8 +18,8 @@ Partial Friend NotInheritable Class MainForm
             ' and the splitter distance set here stays put.
             GetSystemSplitContainer().FixedPanel = Windows.Forms.FixedPanel.Panel1
             ' The expanded form puts back the splitter distance and header height kept in
-            ' _expandedSplitterDistance and _expandedHeaderHeight; the compact form below uses a fixed distance of 44
-            ' instead.
+            ' _expandedSplitterDistance and _expandedHeaderHeight; the compact form below uses a
+            ' fixed distance of 44 instead.
             GetSystemSplitContainer().SplitterDistance = _expandedSplitterDistance
             GetTopHeader().ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Inherit
             GetTopHeader().Orientation = VisualOrientation.Top
@@ -519,7 +519,7 @@ Partial Friend NotInheritable Class MainForm
         Select Case e.KeyCode
 
             Case Keys.Escape
-                ' Escape cancels through the frame builder whatever tab or panel is active.
+                ' Escape cancels through the central proxy whatever tab or panel is active.
                 DeviceModule.CentralProxy.SetOutputEnabled(False)
 
             Case Keys.F1

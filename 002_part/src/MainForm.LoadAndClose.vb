@@ -68,7 +68,7 @@ Partial Friend NotInheritable Class MainForm
         DeviceModule.Commands.AddHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))
         DeviceModule.Commands.AddVrmxFlagChanged(New DeviceModule.Commands.BusyChangedHandler(AddressOf ForwardUpdateVirtualCentralSettingsItem))
         DeviceModule.Commands.AddVsxFlagChanged(New DeviceModule.Commands.ConnectedHandler(AddressOf ForwardUpdateVirtualSxSettingsItem))
-        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
+        DeviceModule.Commands.AddCentralStatusChanged(New DeviceModule.Commands.CentralStatusChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.AddRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
     End Sub
 
@@ -130,7 +130,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        DeviceModule.Commands.RemoveReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf ForwardRefreshPowerButton))
+        DeviceModule.Commands.RemoveCentralStatusChanged(New DeviceModule.Commands.CentralStatusChangedHandler(AddressOf ForwardRefreshPowerButton))
         DeviceModule.Commands.RemoveRefresh(New DeviceModule.Commands.PauseHandler(AddressOf UpdateImageSafe))
         DeviceModule.Commands.RemoveConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf ForwardRefreshConnectButton))
         DeviceModule.Commands.RemoveHsxFlagChanged(New DeviceModule.Commands.ErrorChangedHandler(AddressOf ForwardUpdateSxSettingsItem))

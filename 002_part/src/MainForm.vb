@@ -150,8 +150,8 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Friend WithEvents CU As DeviceModule.PortSettings = New DeviceModule.PortSettings()
     ''' <summary>
-    ''' _expandedSplitterDistance and _expandedHeaderHeight have no initializer and start at 0. _isCompact is set to False
-    ''' explicitly, which is the same as its default.
+    ''' _expandedSplitterDistance and _expandedHeaderHeight have no initializer and start at 0.
+    ''' _isCompact is set to False explicitly, which is the same as its default.
     ''' </summary>
     Private _expandedSplitterDistance As Integer
     Private _expandedHeaderHeight As Integer

@@ -39,8 +39,8 @@ Public Class ModeSwitchView
     End Sub
 
     Private Sub UpdateEnabled() Handles RMX.ConnectedChanged
-        ' Error may be raised off the UI thread, so it is marshalled with Invoke before controls
-        ' are touched.
+        ' ConnectedChanged may be raised off the UI thread, so it is marshalled with Invoke before
+        ' controls are touched.
         If Me.InvokeRequired Then
             Me.Invoke(New MethodInvoker(AddressOf UpdateEnabledOnUiThread))
         Else

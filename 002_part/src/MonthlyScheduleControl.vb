@@ -157,8 +157,8 @@ Friend NotInheritable Class MonthlyScheduleControl
         ShowRecord()
     End Sub
 
-    Private Sub OnRunStateChanged(ByVal channel As Integer, ByVal running As Boolean) Handles _throttle.RunStateChanged
-        _stopped = running
+    Private Sub OnRunStateChanged(ByVal channel As Integer, ByVal stopped As Boolean) Handles _throttle.RunStateChanged
+        _stopped = stopped
         ShowRecord()
     End Sub
 

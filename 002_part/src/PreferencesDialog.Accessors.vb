@@ -80,8 +80,9 @@ Partial Friend NotInheritable Class PreferencesDialog
 
     ''' <summary>
     ''' Fills _channelSettings from the signal table, one entry per signal index (column 2001810230,
-    ''' the index the mapping rows give RunSequence): the signal's name is the title, the name of its
-    ''' group (relation 2001811222) the description. Entry 0, read for unknown codes, always exists.
+    ''' the index the mapping rows give RunSequence): the signal's name is the title, the name of
+    ''' its group (relation 2001811222) the description. Entry 0, read for unknown codes, always
+    ''' exists.
     ''' </summary>
     Private Sub RefreshSettings()
         Dim index As String = StringDecoder.DecodeString(2001810230)

@@ -6,7 +6,7 @@ Friend NotInheritable Class RemoteControlPanel
 
     Private Sub RemoteControlPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DeviceModule.Commands.AddConnectedChanged(New DeviceModule.Commands.ConnectedChangedHandler(AddressOf OnCentralConnectedChanged))
-        DeviceModule.Commands.AddReset(New DeviceModule.Commands.GlobalCounterChangedHandler(AddressOf OnPowerStateChanged))
+        DeviceModule.Commands.AddCentralStatusChanged(New DeviceModule.Commands.CentralStatusChangedHandler(AddressOf OnPowerStateChanged))
         ' Applies the current connection state once, so lamps and button are right before any
         ' event arrives.
         OnCentralConnectedChanged()

@@ -384,7 +384,7 @@ Partial Module Solvers
         ''' <summary>
         ''' True enables sending and False stops it until it is set again.
         ''' </summary>
-        Private Sub RMX_Error(ByRef e As Boolean) Handles RMX.ConnectedChanged
+        Private Sub RMX_ConnectedChanged(ByRef e As Boolean) Handles RMX.ConnectedChanged
             If e Then
                 EnableSending()
             Else

@@ -1,6 +1,6 @@
 ''' <summary>
-''' What the program's table adapters share: a SqlCeDataAdapter on AppState._connectionString that fills
-''' one typed table from the database table of the same name and writes its changes back.
+''' What the program's table adapters share: a SqlCeDataAdapter on AppState._connectionString that
+''' fills one typed table from the database table of the same name and writes its changes back.
 ''' </summary>
 Public MustInherit Class TableAdapterBase(Of TTable As {DataTable, New})
     Inherits System.ComponentModel.Component
